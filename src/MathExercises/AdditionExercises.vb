@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module AdditionExercises
+Module int13
     ''' <summary>
     ''' Exercise 1. Step 1 has the pupil compute three-addend sums and rewrite them with the first
     ''' two addends summed. Step 2 asks whether the two columns differ. ne selects the step and

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module CarSurveyExercises
+Module int15
     Private Sub esercizio01()
         If ne = 1 Then                'Riporta i dati nella prima tabella
             If sotto_es = 1 Then

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseController
+Module int10
     ''' <summary>
     ''' Exercise 1 is a multiple choice on the desk length measured with pencils; only ne = 1 is
     ''' handled.

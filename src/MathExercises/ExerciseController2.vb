@@ -3,7 +3,7 @@ Namespace MathExercises
 ''' Runs the six rounds of the seven times table. The round number comes from esercx, and the step
 ''' within a round comes from ne and sotto_es.
 ''' </summary>
-Module ExerciseController2
+Module int28
 
 
 #Region "DEFINIZIONE ESERCIZI"

@@ -8,7 +8,7 @@ Namespace MathExercises
 ''' sotto_es &gt; 1, only the expected answer is rebuilt, so both branches of a step must list the
 ''' same values.
 ''' </summary>
-Module ExerciseController3
+Module int41
     ''' <summary>
     ''' Twelve alternating steps. An odd ne has the pupil take a number down on the abacus. An even
     ''' ne asks two multiple-choice questions about the regrouping just done, on the screen the odd

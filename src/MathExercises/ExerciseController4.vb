@@ -1,7 +1,7 @@
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 
 Namespace MathExercises
-Module ExerciseController4
+Module int53
 
 #Region "preparazione"
     ''' <summary>
@@ -157,7 +157,7 @@ Module ExerciseController4
                             Dim pos34 = calc_posy(100, 120, 4, 1) 'calcola posizione assey postit
                             ' Font size scales with rsh like the layout. The third argument 1 is
                             ' FontStyle.Bold.
-                            Dim fon = {New Font("arial", 12 * rsh, 1)} 'font e fine
+                            Dim fon = {New Font("arial", 12 * rsh, FontStyle.Bold)} 'font e fine
                             Dim bet = {1}
                             Dim bef = {1}
                             Dim col1 = {Color.GreenYellow}
@@ -241,7 +241,7 @@ Module ExerciseController4
                             Dim don = {d1, d2, d3, d4} 'testo delle domande
                             Dim pos2 = calc_posx(255, 200, 4, 1) 'calcola posizione assex postit
                             Dim pos34 = calc_posy(100, 120, 4, 1) 'calcola posizione assey postit
-                            Dim fon = {New Font("arial", 12 * rsh, 1)} 'font e fine
+                            Dim fon = {New Font("arial", 12 * rsh, FontStyle.Bold)} 'font e fine
                             Dim bet = {1}
                             Dim bef = {1}
                             Dim col1 = {Color.GreenYellow}
@@ -306,7 +306,7 @@ Module ExerciseController4
                             Dim pos2 = calc_posx(280, 200, 3, 1) 'calcola posizione assex postit
                             Dim pos34 = calc_posy(120, 150, 3, 1) 'calcola posizione assey postit
                             Dim don = {d1, d2, d3}
-                            Dim fon = {New Font("arial", 18 * rsh, 1)} 'font e fine
+                            Dim fon = {New Font("arial", 18 * rsh, FontStyle.Bold)} 'font e fine
                             Dim col1 = {Color.Yellow}
                             Dim col2 = {Color.Black}
                             p_t5_10(wid, tav, don, pos2, pos34, col1, col2, fon)
@@ -357,7 +357,7 @@ Module ExerciseController4
                             Dim pos2 = calc_posx(280, 200, 3, 1) 'calcola posizione assex postit
                             Dim pos34 = calc_posy(120, 150, 3, 1) 'calcola posizione assey postit
                             Dim don = {d1, d2, d3}
-                            Dim fon = {New Font("arial", 18 * rsh, 1)} 'font e fine
+                            Dim fon = {New Font("arial", 18 * rsh, FontStyle.Bold)} 'font e fine
                             Dim col1 = {Color.Yellow}
                             Dim col2 = {Color.Black}
                             p_t5_10(wid, tav, don, pos2, pos34, col1, col2, fon)

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseFlow
+Module int29
 
     Private Sub esercizio01()
         Select Case ne

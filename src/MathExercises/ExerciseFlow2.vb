@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseFlow2
+Module int48
     Private Sub esercizio01()
         If ne = 1 Then
             Select Case sotto_es

@@ -3,7 +3,7 @@ Namespace MathExercises
 ''' Each esercizioNN routine is a step machine: ne selects the step and sotto_es the sub-step inside
 ''' it.
 ''' </summary>
-Module ExerciseRouter
+Module int36
 
 
     ''' <summary>

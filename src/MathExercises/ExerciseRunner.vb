@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseRunner
+Module int22
 
     Private Sub esercizio01()
         Select Case ne

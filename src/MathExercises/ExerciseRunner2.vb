@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseRunner2
+Module int05
   Private Sub esercizio01() 'definizione sottoinsieme
     ' Only variants 1–4 exist. Any other ne leaves without drawing or attaching anything.
     If ne <> 1 And ne <> 2 And ne <> 3 And ne <> 4 Then Exit Sub

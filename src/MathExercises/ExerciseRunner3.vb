@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseRunner3
+Module int09
     Private Sub esercizio01()
         Select Case ne
             Case 1

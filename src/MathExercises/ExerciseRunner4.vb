@@ -4,7 +4,7 @@ Namespace MathExercises
 ''' branches on phase ne and attempt sotto_es: 1 builds the screen and arms the check, above 1 only
 ''' re-arms it, and 0 does nothing.
 ''' </summary>
-Module ExerciseRunner4
+Module int11
 
     Private Sub esercizio01()
         Select Case ne

@@ -5,7 +5,7 @@ Namespace MathExercises
 ''' sotto_es the sub-step. Sub-step 1 builds the screen and arms the check. Later sub-steps only arm
 ''' the check again, with the same values.
 ''' </summary>
-Module ExerciseRunner5
+Module int14
     ''' <summary>
     ''' Exercise 1: step 1 adds 23 to 39 with the blocks, and step 2 asks for the same result
     ''' written in the label.

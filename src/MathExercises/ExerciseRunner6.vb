@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseRunner6
+Module int18
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     '
     ' intervento per studenti con deficit di attenzione

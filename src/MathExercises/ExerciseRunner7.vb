@@ -5,7 +5,7 @@ Namespace MathExercises
 ''' Sub-step 1 builds the screen; any higher sub-step repeats only the answer-setup call. So every
 ''' expected answer appears twice, once in each branch, and both copies have to be changed together.
 ''' </summary>
-Module ExerciseRunner7
+Module int19
     ''' <summary>
     ''' Exercise 1 has a single step: three cards asking for the names of the metre, the decimetre
     ''' and the centimetre. The expected words come in the same order as the cards.

@@ -4,7 +4,7 @@ Namespace MathExercises
 ''' and centimetres. Each exercise sub shows one screen per value of ne and branches again on
 ''' sotto_es.
 ''' </summary>
-Module ExerciseRunner8
+Module int26
 
 
     ''' <summary>
@@ -87,7 +87,7 @@ Module ExerciseRunner8
                                 ' step 3 stays on screen.
                                 For a = 1 To 30 : op_t(a).visible = False : Next
                                 For a = 1 To 10 : lin_t(a).visible = False : Next
-                                My.Forms.MainForm.curs.Visible = False
+                                My.Forms.f.curs.Visible = False
                                 ' Written as 24 + 18 = 42, the same digits the grid step accepted.
                                 t2_t(1).text = "24 + 18 = 42"
                                 pt(1).left = pt(1).left + (150 * rs)
@@ -153,7 +153,7 @@ Module ExerciseRunner8
                                 p_cons1("Il problema  è finito, puoi procedere.")
                                 For a = 1 To 30 : op_t(a).visible = False : Next
                                 For a = 1 To 10 : lin_t(a).visible = False : Next
-                                My.Forms.MainForm.curs.Visible = False
+                                My.Forms.f.curs.Visible = False
                                 ' Written as 12 + 18 = 30, matching the digits checked on the
                                 ' grid.
                                 t2_t(1).text = "12 + 18 = 30"
@@ -227,7 +227,7 @@ Module ExerciseRunner8
                                 p_cons1("Il problema  è finito, puoi procedere.")
                                 For a = 1 To 30 : op_t(a).visible = False : Next
                                 For a = 1 To 10 : lin_t(a).visible = False : Next
-                                My.Forms.MainForm.curs.Visible = False
+                                My.Forms.f.curs.Visible = False
                                 t2_t(1).text = "24 + 12 + 18 = 54"
                                 pt(1).left = pt(1).left + (150 * rs)
                                 att_niente()
@@ -294,7 +294,7 @@ Module ExerciseRunner8
                                 p_cons1("Il problema  è finito, puoi procedere.")
                                 For a = 1 To 30 : op_t(a).visible = False : Next
                                 For a = 1 To 10 : lin_t(a).visible = False : Next
-                                My.Forms.MainForm.curs.Visible = False
+                                My.Forms.f.curs.Visible = False
                                 t2_t(1).text = "12 + 18 + 24 = 54"
                                 pt(1).left = pt(1).left + (150 * rs)
                                 att_niente()
@@ -564,7 +564,7 @@ Module ExerciseRunner8
     ''' resets n_intervento to 0 and re-enters the current exercise through the dispatcher.
     ''' </summary>
     Public Sub inizio()
-        Select Case My.Forms.MainForm.rit.Visible
+        Select Case My.Forms.f.rit.Visible
             Case Is = False : p_schermo()
             Case Is = True
                 n_intervento = 0
@@ -606,7 +606,7 @@ Module ExerciseRunner8
     Private Sub ritorno()
         ' Shows the exercises still to go. With ult_eserc = 9, exercise 1 shows 8 and exercise 9
         ' shows 0.
-        My.Forms.MainForm.conta_es.text = ult_eserc - esercx
+        My.Forms.f.conta_es.text = ult_eserc - esercx
         ' Values 10 to 12 reach empty subs. A value of esercx outside 1–12 matches no case and
         ' does nothing.
         Select Case esercx

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseRunner9
+Module int33
     Private Sub esercizio01()
         Dim i
         i = ne
@@ -52,7 +52,7 @@ Module ExerciseRunner9
                     p_2elliss(op1, op2, op3, op4, op5, op6, op7b, op8, col1, col2, spess_linea)
 
                     ' aggiungi i 5 palloni e gli 8 bambini
-                    Dim op11, ris_im, im1, im2, scale, op12, op13 As String
+                    Dim op11, ris_im, im1, im2, scale, op12, op13
                     ris_im = New Integer(0) {}
                     im1 = {110, 360}
                     im2 = {300, 370}
@@ -195,7 +195,7 @@ Module ExerciseRunner9
                     p_2elliss_bis(op1, op2, op3, op4, op5, op6, op7b, op8, col1, col2, spess_linea)
 
                     ' aggiungi le immagini dei due insiemi
-                    Dim op11b, ris_im, im1, im2, scale, op12b, op13b As String
+                    Dim op11b, ris_im, im1, im2, scale, op12b, op13b
                     ris_im = New Integer(0) {}
                     im1 = {110, 360}
                     im2 = {300, 330}
@@ -359,7 +359,7 @@ Module ExerciseRunner9
                     p_2elliss_bis(op1, op2, op3, op4, op5, op6, op7b, op8, col1, col2, spess_linea)
 
                     ' aggiungi le immagini dei due insiemi
-                    Dim op11b, ris_im, im1, im2, scale, op12b, op13b As String
+                    Dim op11b, ris_im, im1, im2, scale, op12b, op13b
                     ris_im = New Integer(0) {}
                     im1 = {110, 360}
                     im2 = {330, 330}

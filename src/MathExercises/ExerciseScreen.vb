@@ -5,7 +5,7 @@ Namespace MathExercises
 ''' and GameEngine.memorizza returns "inizio". Every later attempt only re-activates the same input,
 ''' without redrawing anything.
 ''' </summary>
-Module ExerciseScreen
+Module int27
 
     ''' <summary>
     ''' Problem 1: 12 + 7 = 19 candies bought, then 19 - 5 = 14 left. It has six steps: reading,

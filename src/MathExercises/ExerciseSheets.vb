@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ExerciseSheets
+Module int50
     Private Sub esercizio01()
         Select Case ne
             Case 1

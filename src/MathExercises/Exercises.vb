@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module Exercises
+Module int40
 
     ''' <summary>
     ''' Exercise 1: three sentences to complete with metro, decametro and ettometro. When sotto_es =

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module LessonRunner
+Module int55
     Private Sub esercizio01()
         If ne = 1 Then
             If sotto_es = 1 Then

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module MultiplicationDrill
+Module int58
 
 
     Private Sub esercizio01()

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module ProbabilityExercises
+Module int45
     Private Sub esercizio01()
 
         Select Case (ne)

@@ -1,5 +1,5 @@
 Namespace MathExercises
-Module SubtractionExercises
+Module int54
     ''' <summary>
     ''' Exercise 1: a guided 1304 - 126, then the pupil's own column subtraction. Each call handles
     ''' one step, chosen by ne and sotto_es.

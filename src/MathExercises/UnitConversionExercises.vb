@@ -4,7 +4,7 @@ Namespace MathExercises
 ''' item. When sotto_es is 1 the screen is built; higher values only re-run the answer step on
 ''' controls that already exist.
 ''' </summary>
-Module UnitConversionExercises
+Module int20
 
     ''' <summary>
     ''' The array {2, 3, 1} follows the right-hand symbols in order: dm goes to unit 2 (decimetro),

@@ -1,6 +1,6 @@
 Namespace mat3_1
 Module att_risp
-    Sub att_risposta_c(g, scroll)
+    Sub att_risposta_c(ok, Optional scroll = False)
         Static c0
 
         Select Case sotto_es
@@ -8,7 +8,7 @@ Module att_risp
             Case 1
 
                 'CAMPO LIBERO INIZIO
-                c0 = g
+                c0 = ok
                 '--------------------------------
 
                 f.inizio.Text = ""

@@ -7,7 +7,7 @@ Module entrata
     ''' others), so a text does not identify one index.
     ''' </summary>
     Public Sub definisci_contenuto()
-        ' The index is the key into contenuto. Each index from 1 to 60 has a matching case in
+        ' The index is the key into contenuto. Each lesson of this version has a matching case in
         ' comincia and ritorno; changing one side means changing the other.
         contenuto(1) = "Numeri interi Rappresentare con i blocchi aritmetici i numeri  oltre il 100."
         contenuto(2) = "Numeri interi - Rappresentare con l'abaco i numeri  oltre il 100."
@@ -114,8 +114,9 @@ Module entrata
         inizializza()
 
         ' Negative values pick the special screens and 0 to 60 pick the numbered exercises. -4,
-        ' anything below -7 and anything above 60 match no case, so after inizializza nothing is
-        ' prepared and the call has no further effect.
+        ' the lessons with no module in this version, anything below -7 and anything above 60
+        ' match no case, so after inizializza nothing is prepared and the call has no further
+        ' effect.
         Select Case n_intervento
             Case -7
                 int_schede.prep_int()
@@ -133,56 +134,28 @@ Module entrata
                 int_1.prep_int()
             Case 0
                 int00.prep_int()
-            Case 1
-                int01.prep_int()
-            Case 2
-                int02.prep_int()
-            Case 3
-                int03.prep_int()
-            Case 4
-                int04.prep_int()
             Case 5
                 int05.prep_int()
-            Case 6
-                int06.prep_int()
-            Case 7
-                int07.prep_int()
-            Case 8
-                int08.prep_int()
             Case 9
                 int09.prep_int()
             Case 10
                 int10.prep_int()
             Case 11
                 int11.prep_int()
-            Case 12
-                int12.prep_int()
             Case 13
                 int13.prep_int()
             Case 14
                 int14.prep_int()
             Case 15
                 int15.prep_int()
-            Case 16
-                int16.prep_int()
-            Case 17
-                int17.prep_int()
             Case 18
                 int18.prep_int()
             Case 19
                 int19.prep_int()
             Case 20
                 int20.prep_int()
-            Case 21
-                int21.prep_int()
             Case 22
                 int22.prep_int()
-            Case 23
-                int23.prep_int()
-            Case 24
-                int24.prep_int()
-            Case 25
-                int25.prep_int()
             Case 26
                 int26.prep_int()
             Case 27
@@ -194,64 +167,30 @@ Module entrata
             Case 30
                 int30.prep_int()
 
-            Case 31
-                int31.prep_int()
-            Case 32
-                int32.prep_int()
             Case 33
                 int33.prep_int()
-            Case 34
-                int34.prep_int()
-            Case 35
-                int35.prep_int()
             Case 36
                 int36.prep_int()
-            Case 37
-                int37.prep_int()
-            Case 38
-                int38.prep_int()
-            Case 39
-                int39.prep_int()
             Case 40
                 int40.prep_int()
             Case 41
                 int41.prep_int()
-            Case 42
-                int42.prep_int()
-            Case 43
-                int43.prep_int()
             Case 44
                 int44.prep_int()
             Case 45
                 int45.prep_int()
-            Case 46
-                int46.prep_int()
-            Case 47
-                int47.prep_int()
             Case 48
                 int48.prep_int()
-            Case 49
-                int49.prep_int()
             Case 50
                 int50.prep_int()
-            Case 51
-                int51.prep_int()
-            Case 52
-                int52.prep_int()
             Case 53
                 int53.prep_int()
             Case 54
                 int54.prep_int()
             Case 55
                 int55.prep_int()
-            Case 56
-                int56.prep_int()
-            Case 57
-                int57.prep_int()
             Case 58
                 int58.prep_int()
-            Case 59
-                int59.prep_int()
             Case 60
                 int60.prep_int()
         End Select
@@ -339,56 +278,28 @@ Module entrata
                 int_1.ritorno_int()
             Case 0
                 int00.ritorno_int()
-            Case 1
-                int01.ritorno_int()
-            Case 2
-                int02.ritorno_int()
-            Case 3
-                int03.ritorno_int()
-            Case 4
-                int04.ritorno_int()
             Case 5
                 int05.ritorno_int()
-            Case 6
-                int06.ritorno_int()
-            Case 7
-                int07.ritorno_int()
-            Case 8
-                int08.ritorno_int()
             Case 9
                 int09.ritorno_int()
             Case 10
                 int10.ritorno_int()
             Case 11
                 int11.ritorno_int()
-            Case 12
-                int12.ritorno_int()
             Case 13
                 int13.ritorno_int()
             Case 14
                 int14.ritorno_int()
             Case 15
                 int15.ritorno_int()
-            Case 16
-                int16.ritorno_int()
-            Case 17
-                int17.ritorno_int()
             Case 18
                 int18.ritorno_int()
             Case 19
                 int19.ritorno_int()
             Case 20
                 int20.ritorno_int()
-            Case 21
-                int21.ritorno_int()
             Case 22
                 int22.ritorno_int()
-            Case 23
-                int23.ritorno_int()
-            Case 24
-                int24.ritorno_int()
-            Case 25
-                int25.ritorno_int()
             Case 26
                 int26.ritorno_int()
             Case 27
@@ -400,64 +311,30 @@ Module entrata
             Case 30
                 int30.ritorno_int()
 
-            Case 31
-                int31.ritorno_int()
-            Case 32
-                int32.ritorno_int()
             Case 33
                 int33.ritorno_int()
-            Case 34
-                int34.ritorno_int()
-            Case 35
-                int35.ritorno_int()
             Case 36
                 int36.ritorno_int()
-            Case 37
-                int37.ritorno_int()
-            Case 38
-                int38.ritorno_int()
-            Case 39
-                int39.ritorno_int()
             Case 40
                 int40.ritorno_int()
             Case 41
                 int41.ritorno_int()
-            Case 42
-                int42.ritorno_int()
-            Case 43
-                int43.ritorno_int()
             Case 44
                 int44.ritorno_int()
             Case 45
                 int45.ritorno_int()
-            Case 46
-                int46.ritorno_int()
-            Case 47
-                int47.ritorno_int()
             Case 48
                 int48.ritorno_int()
-            Case 49
-                int49.ritorno_int()
             Case 50
                 int50.ritorno_int()
-            Case 51
-                int51.ritorno_int()
-            Case 52
-                int52.ritorno_int()
             Case 53
                 int53.ritorno_int()
             Case 54
                 int54.ritorno_int()
             Case 55
                 int55.ritorno_int()
-            Case 56
-                int56.ritorno_int()
-            Case 57
-                int57.ritorno_int()
             Case 58
                 int58.ritorno_int()
-            Case 59
-                int59.ritorno_int()
             Case 60
                 int60.ritorno_int()
 

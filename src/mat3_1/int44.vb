@@ -19,12 +19,12 @@ Module int44
                             If ne = 3 Then sotto_tit = "Da che cosa è composto un migliaio?"
 
                             Dim _Righe As String = "Indica con un 'clic' la risposta esatta scritta nei pulsanti in fondo."
-                            prep_cons.p_cons8(t:=sotto_tit, x:=70, y:=18, s:=12, nr:=1, c:=True, z:=_Righe, size:=3)
+                            prep_cons.p_cons8(sotto_tit, 70, 18, 12, 1, True, _Righe, 3)
 
                             ' Picks 10, 100 or 1000 for cards 1 to 3. Choose returns Nothing for
                             ' any other ne.
                             Dim modo = Choose(ne, 10, 100, 1000)
-                            prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, num:=0, modo:=modo)
+                            prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, modo)
 
                             Dim f() As Font = {New Font("arial", 14 * rsh, FontStyle.Bold)}
                             Dim alt() As Integer = {180}
@@ -71,9 +71,9 @@ Module int44
                             If ne = 4 Then sotto_tit = "Metti una pallina sull'asta delle migliaia."
 
                             Dim _Righe = prep_testo.spieg_abaco
-                            prep_cons.p_cons8(t:=sotto_tit, x:=90, y:=18, s:=12, nr:=9, c:=True, z:=_Righe, size:=3)
+                            prep_cons.p_cons8(sotto_tit, 90, 18, 12, 9, True, _Righe, 3)
 
-                            prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4)
+                            prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, 0)
 
 
                             Dim x As Integer = 0
@@ -105,16 +105,16 @@ Module int44
                         If _ok = "inizio" Then
                             Dim _righe As String = "Scrivi il numero rappresentato sull'abaco (8 volte) e poi premi 'Invio'."
                             Dim sot_t As String = ""
-                            prep_cons.p_cons8(t:=_righe, x:=70, y:=18, s:=12, nr:=8, c:=True, z:=sot_t, size:=2)
+                            prep_cons.p_cons8(_righe, 70, 18, 12, 8, True, sot_t, 2)
 
                             ' Cards 2 to 8 use only the digits 2, 1 and 0, placed in different
                             ' positions.
                             Dim num = Choose(ne, 27, 20, 200, 210, 2000, 2100, 2010, 2001)
                             ' The abacus is created only for card 1. Later cards redraw their
                             ' number on the existing abacus through pt.
-                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, modo:=num)
+                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, num)
 
-                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4, modo:=num)
+                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4, 0, num)
 
                             lt(5).Visible = False
 
@@ -152,12 +152,12 @@ Module int44
                             Dim sottot As String = ""
                             ' Instructions are drawn only on card 1. Later cards keep the console
                             ' already shown.
-                            If ne = 1 Then prep_cons.p_cons8(t:=_righe, x:=80, y:=16, s:=12, nr:=4, c:=True, z:=sottot, size:=2)
+                            If ne = 1 Then prep_cons.p_cons8(_righe, 80, 16, 12, 4, True, sottot, 2)
 
                             Dim num = Choose(ne, 27, 20, 200, 210, 2000, 2100, 2010, 2001)
-                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, modo:=num)
+                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, num)
 
-                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4, modo:=num)
+                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4, 0, num)
 
                             lt(5).Visible = False
 
@@ -216,11 +216,11 @@ Module int44
                         If _ok = "inizio" Then
                             Dim _righe As String = "Rappresenta sull'abaco il numero scritto nell'etichetta bianca e poi premi 'Invio'."
                             Dim _Righe2 = prep_testo.spieg_abaco
-                            If ne = 1 Then prep_cons.p_cons8(t:=_righe, x:=70, y:=18, s:=12, nr:=5, c:=True, z:=_Righe2, size:=3)
+                            If ne = 1 Then prep_cons.p_cons8(_righe, 70, 18, 12, 5, True, _Righe2, 3)
 
-                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4)
+                            If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, 0)
 
-                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4)
+                            If ne > 1 Then prep_blocch_abaco.abaco_rappr_num(pt, 4, 0, 0)
 
                             f.ok.Visible = True
                             ' Assigned without Dim, so the value is still there for the Case Is >
@@ -262,7 +262,7 @@ Module int44
                         If _ok = "inizio" Then
                             Dim _righe As String = "Scrivi il numero in lettere come nell'esempio. Premere 'Invio' per passare al cartellino successivo."
                             Dim sot_t As String = "Bisogna porre molta attenzione nello schiacciare le lettere giuste sulla tastiera perchè ogni errore di battitura viene registrato immediatamente e la scrittura non procede fino a quando non si schiaccia il carattere richiesto. Quando si è completato un cartellino bisogna premere 'Invio' per passare al successivo."
-                            prep_cons.p_cons8(t:=_righe, x:=90, y:=18, s:=12, nr:=6, c:=True, z:=sot_t, size:=1)
+                            prep_cons.p_cons8(_righe, 90, 18, 12, 6, True, sot_t, 1)
 
                             Dim c() As Color = {Color.Black}
                             Dim f() As Font = {New Font("courier", 18 * rsh, FontStyle.Bold)}
@@ -299,7 +299,7 @@ Module int44
                         If _ok = "inizio" Then
                             Dim _righe As String = "Scrivi il numero in cifre come nell'esempio."
                             Dim sot_t As String = ""
-                            prep_cons.p_cons8(t:=_righe, x:=90, y:=18, s:=12, nr:=7, c:=True, z:=sot_t, size:=1)
+                            prep_cons.p_cons8(_righe, 90, 18, 12, 7, True, sot_t, 1)
 
                             Dim c() As Color = {Color.Black}
                             Dim f() As Font = {New Font("courier", 18 * rsh, FontStyle.Bold)}

@@ -88,7 +88,7 @@ Module int_1
                     FileClose(1)
 
                     Dim c1x As Integer, anch_c As Object
-                    Dim data As System.IO.FileInfo = New System.IO.FileInfo(Environment.SystemDirectory)
+                    Dim data As System.IO.FileInfo = New System.IO.FileInfo(cartella_sistema())
                     anch_c = Right(data.CreationTime, 2) + 10
                     c1x = trova_codice(anch_c)
                     If c1x = c Then
@@ -114,14 +114,14 @@ Module int_1
                 ' match.
                 f.rtb.Visible = Not f.rtb.Visible
                 If f.rtb.Visible = True Then
-                    l1_t(3).text = "Premere di nuovo il pulsante 'Spiegazioni' per nascondere il testo."
-                    l1_t(3).Left = -200
+                    lt(3).text = "Premere di nuovo il pulsante 'Spiegazioni' per nascondere il testo."
+                    lt(3).Left = -200
                     f.timer.Enabled = True
                     f.timer.Interval = 100
                 End If
                 If f.rtb.Visible = False Then
-                    l1_t(3).text = "Premere il pulsante 'Spiegazioni' per conoscere il funzionamento del programma."
-                    l1_t(3).ForeColor = Color.Black
+                    lt(3).text = "Premere il pulsante 'Spiegazioni' per conoscere il funzionamento del programma."
+                    lt(3).ForeColor = Color.Black
                 End If
             ElseIf rc = 62 Then
                 n_intervento = -2
@@ -287,7 +287,7 @@ Module int_1
         Dim c1x As Object = -1
         codice_si = System.IO.File.Exists("codice.dll")
         If codice_si = False Then
-            Dim data As System.IO.FileInfo = New System.IO.FileInfo(Environment.SystemDirectory)
+            Dim data As System.IO.FileInfo = New System.IO.FileInfo(cartella_sistema())
             Dim anch_c As Integer = Right(data.CreationTime, 2) + 10
             Dim parte1, parte2, parte3 As Integer
             ' For example, anch_c = 15 gives 38,000,000 + 220,000 + 3,300 + 15 = 38,223,315.

@@ -9,7 +9,6 @@ Module variabili_public
     Public c As Integer
     Public d As Integer
     Public rs, rsh, rst, pigreco As Object
-    Public Declare Function GetSystemMetrics Lib "User32" (ByVal nIndex As Integer) As Integer
     Public Declare Function FloodFill Lib "gdi32" (ByVal hdc As Long, ByVal x As Long, ByVal y As Long, ByVal crColor As Long) As Long
     Public Declare Function GetSystemDirectory Lib "kernel32" Alias "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
     Public n_intervento As Integer
