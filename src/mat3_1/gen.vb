@@ -157,11 +157,11 @@ Module gen
     End Sub
 
     ''' <summary>
-    ''' The Ritorno button: the screen's own inizio leaves it (a lesson sets n_intervento to 0),
-    ''' and the screen chosen then opens.
+    ''' The Ritorno button: the screen's own inizio leaves it (a lesson and the worksheets set
+    ''' n_intervento to 0), and the screen chosen then opens.
     ''' </summary>
     Public Sub chiudi()
-        Dim nome = "int" & Format(n_intervento, "00")
+        Dim nome = If(n_intervento = -7, "int_schede", "int" & Format(n_intervento, "00"))
         Dim modulo = GetType(gen).Assembly.GetTypes().FirstOrDefault(Function(t) t.Name = nome)
         If modulo Is Nothing OrElse modulo.GetMethod("inizio") Is Nothing Then Exit Sub
         modulo.GetMethod("inizio").Invoke(Nothing, Nothing)

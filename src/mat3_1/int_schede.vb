@@ -14,6 +14,8 @@ Module int_schede
                     ' other count leaves the page as it is.
                     If var_elem_prec = "c" And var_even = "mouseup" And cont_click = 2 Then pag_succ(True)
                     If var_elem_prec = "c" And var_even = "mouseup" And cont_click = 1 Then pag_succ(False)
+                    ' A click on the page zooms it in or out.
+                    If var_elem_prec = "im" And var_even = "mouseup" And cont_click = 1 Then zuma()
             End Select
         End If
     End Sub
@@ -157,6 +159,10 @@ Module int_schede
         f.c.Visible = True
         f.c.Enabled = True
         f.c.BringToFront()
+        f.anteprima.Bounds = New Rectangle(580 * rs, 515 * rsh, 215 * rs, 30 * rsh)
+        f.anteprima.Font = f.c.Font
+        f.anteprima.Visible = True
+        f.anteprima.BringToFront()
         '*********************** label risultato **************************
         Dim str_dom
         Dim y_l
