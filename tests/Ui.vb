@@ -55,3 +55,33 @@ Public Module Ui
         Return cond()
     End Function
 End Module
+
+Public Module Lezione
+    ''' <summary>
+    ''' Opens lesson n as int00 does, behind the licence check, and presses Inizio.
+    ''' </summary>
+    Function ApriLezione(n As Integer) As f
+        Dim fm = Avvia()
+        scarica_tutto()
+        salva_int = n : n_intervento = n
+        comincia()
+        fm.inizio.PerformClick()
+        Return fm
+    End Function
+
+    ''' <summary>
+    ''' Drags c with the pointer onto the centre of dest.
+    ''' </summary>
+    Sub Trascina(c As Control, dest As Control)
+        Cursor.Position = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
+        Premi(c)
+        Cursor.Position = dest.PointToScreen(New Point(dest.Width \ 2, dest.Height \ 2))
+        Evento(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 1, 1, 0))
+        Rilascia(c)
+    End Sub
+
+    Sub Clic(c As Control)
+        Premi(c)
+        Rilascia(c)
+    End Sub
+End Module

@@ -121,14 +121,16 @@ Module gen
     End Sub
 
     ''' <summary>
-    ''' Moves on as the inizio button says: "Continua" to the next card, "Procedi" to the first
-    ''' card of the next exercise; at "Fine" the lesson is over and nothing moves.
+    ''' Moves on as the inizio button says: "Continua" to the next card, on the same board;
+    ''' "Procedi" to the first card of the next exercise, on a cleared board; at "Fine" the lesson
+    ''' is over and nothing moves.
     ''' </summary>
     Public Sub fine()
         If f.inizio.Text = "Fine" Then Exit Sub
         If f.inizio.Text = "Procedi" Then
             esercx = esercx + 1
             ne = 1
+            scarica_es()
         Else
             ne = ne + 1
         End If

@@ -53,14 +53,14 @@ Module int44
         End Select
     End Sub
     Private Sub esercizio02()
-        ' These calls come before the card and sub-step checks, so they also run when sotto_es >
-        ' 1. In exercise 1 they run only in the first sub-step.
-        Dim _ok = gen.memorizza(key:=True)
-        Dim _nuo = gen.memorizza(azzera:=True)
         Select Case ne
             Case 1, 2, 3, 4
                 Select Case sotto_es
                     Case 1
+                        ' Read and cleared only in the first sub-step, as in exercise 1: the later
+                        ' sub-steps read the pupil's input from the record.
+                        Dim _ok = gen.memorizza(key:=True)
+                        Dim _nuo = gen.memorizza(azzera:=True)
                         If _ok = "inizio" Then
                             gen.scarica_es()
 
@@ -207,12 +207,14 @@ Module int44
         End Select
     End Sub
     Private Sub esercizio05()
-        Dim _ok = gen.memorizza(key:=True)
-        Dim _nuo = gen.memorizza(azzera:=True)
         Select Case ne
             Case 1, 2, 3, 4, 5, 6, 7, 8
                 Select Case sotto_es
                     Case 1
+                        ' Read and cleared only in the first sub-step, as in exercise 1: the later
+                        ' sub-steps read the pupil's input from the record.
+                        Dim _ok = gen.memorizza(key:=True)
+                        Dim _nuo = gen.memorizza(azzera:=True)
                         If _ok = "inizio" Then
                             Dim _righe As String = "Rappresenta sull'abaco il numero scritto nell'etichetta bianca e poi premi 'Invio'."
                             Dim _Righe2 = prep_testo.spieg_abaco
