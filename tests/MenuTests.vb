@@ -73,4 +73,61 @@ Public Class MenuTests
             If Not p.HasExited Then p.Kill()
         End Try
     End Sub
+
+    <Fact>
+    Sub Obiettivi_mostra_gli_obiettivi_li_fa_vedere_in_anteprima_e_torna_al_menu()
+        Sta(Sub()
+                Dim fm = Avvia()
+                Premi(ct(62))
+                Assert.Equal(-2, n_intervento)
+                Assert.Contains("OBIETTIVI DELLE LEZIONI", fm.rtb.Text)
+                Assert.Contains("60 - Misure di lunghezza", fm.rtb.Text)
+                Assert.DoesNotContain("f.i.n.e", fm.rtb.Text)
+                ' The preview prints rtb's text on one page; the dialog is closed after a while.
+                Dim testo = ""
+                AddHandler fm.PrintDocument1.PrintPage, Sub(o, e) testo = fm.rtb.Text
+                Dim chiudi As New Windows.Forms.Timer With {.Interval = 1500}
+                AddHandler chiudi.Tick, Sub() fm.PrintPreviewDialog1.Close()
+                chiudi.Start()
+                fm.anteprima.PerformClick()
+                chiudi.Stop()
+                Assert.Contains("OBIETTIVI DELLE LEZIONI", testo)
+                Assert.True(fm.stampa.Visible)
+                fm.rit.PerformClick()
+                Assert.Equal(-1, n_intervento)
+                Assert.True(ct(60).Visible)
+                fm.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Esiti_colora_i_voti_per_fascia_e_torna_al_menu()
+        Dim voti = Enumerable.Repeat("", 60).ToArray()
+        Dim fasce = {"96", "95", "86", "85", "66", "65", "31", "30"}
+        fasce.CopyTo(voti, 0)
+        File.WriteAllLines("voti.txt", voti)
+        Sta(Sub()
+                Dim fm = Avvia()
+                Premi(ct(63))
+                Assert.Equal(-3, n_intervento)
+                Assert.Equal({Color.Yellow, Color.Orange, Color.Orange, Color.GreenYellow, Color.GreenYellow, Color.DarkCyan, Color.DarkCyan, Color.Red, Color.White},
+                             Enumerable.Range(1, 9).Select(Function(i) lt(i).BackColor).ToArray())
+                Assert.Equal("95", lt(2).Text)
+                Assert.Equal("", lt(9).Text)
+                ' A left press shows the lesson's goal, a right one its number, until release.
+                Premi(lt(2))
+                Assert.True(lt(61).Visible)
+                Assert.Equal(contenuto(2), lt(61).Text)
+                Rilascia(lt(2))
+                Assert.False(lt(61).Visible)
+                Premi(lt(3), MouseButtons.Right)
+                Assert.Equal("3", lt(3).Text)
+                Rilascia(lt(3), MouseButtons.Right)
+                Assert.Equal("86", lt(3).Text)
+                Premi(ct(1))
+                Assert.Equal(-1, n_intervento)
+                fm.Close()
+            End Sub)
+        File.Delete("voti.txt")
+    End Sub
 End Class

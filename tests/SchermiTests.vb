@@ -111,7 +111,15 @@ Public Class SchermiTests
                 Dim larg = pt(1).Width
                 Rilascia(pt(1))
                 Assert.Equal(CInt(larg * 1.35), pt(1).Width)
-                Assert.True(fm.anteprima.Visible)
+                ' The preview draws the page: PrintDocument1 prints pt(1)'s picture at -7.
+                Dim pagine = 0
+                AddHandler fm.PrintDocument1.PrintPage, Sub(o, e) If n_intervento = -7 Then pagine += 1
+                Dim chiudi As New Windows.Forms.Timer With {.Interval = 1500}
+                AddHandler chiudi.Tick, Sub() fm.PrintPreviewDialog1.Close()
+                chiudi.Start()
+                fm.anteprima.PerformClick()
+                chiudi.Stop()
+                Assert.Equal(1, pagine)
                 fm.rit.PerformClick()
                 Assert.Equal(0, n_intervento)
                 fm.Close()

@@ -159,14 +159,18 @@ Module gen
     End Sub
 
     ''' <summary>
-    ''' The Ritorno button: the screen's own inizio leaves it (a lesson and the worksheets set
-    ''' n_intervento to 0), and the screen chosen then opens.
+    ''' The Ritorno button: a lesson and the worksheets leave through their own inizio, which
+    ''' sets n_intervento to 0 (the screen before the lesson); the other screens go back to the
+    ''' menu. The screen chosen then opens.
     ''' </summary>
     Public Sub chiudi()
-        Dim nome = If(n_intervento = -7, "int_schede", "int" & Format(n_intervento, "00"))
-        Dim modulo = GetType(gen).Assembly.GetTypes().FirstOrDefault(Function(t) t.Name = nome)
-        If modulo Is Nothing OrElse modulo.GetMethod("inizio") Is Nothing Then Exit Sub
-        modulo.GetMethod("inizio").Invoke(Nothing, Nothing)
+        If n_intervento > 0 Or n_intervento = -7 Then
+            Dim nome = If(n_intervento = -7, "int_schede", "int" & Format(n_intervento, "00"))
+            GetType(gen).Assembly.GetTypes().First(Function(t) t.Name = nome).GetMethod("inizio").Invoke(Nothing, Nothing)
+        Else
+            scarica_tutto()
+            n_intervento = -1
+        End If
         comincia()
     End Sub
 

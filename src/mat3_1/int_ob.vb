@@ -145,6 +145,14 @@ Module int_ob
         f.rit.Visible = True
         f.rit.Enabled = True
 
+        ' The goals can be printed, or seen first as they will print.
+        f.stampa.Bounds = New Rectangle(720 * rs, 501 * rsh, 80 * rs, 28 * rsh)
+        f.anteprima.Bounds = New Rectangle(720 * rs, 536 * rsh, 80 * rs, 28 * rsh)
+        f.stampa.Font = f.rit.Font
+        f.anteprima.Font = f.rit.Font
+        f.stampa.Visible = True
+        f.anteprima.Visible = True
+
     End Sub
     Public Sub ritorno_int()
         ritorno()
