@@ -29,12 +29,11 @@ Module int_codice
         Dim n = memorizza(, , , , , , , , True)
         Dim ev = memorizza(, , , , , , , , , , , , , True)
 
-        ' Digits go into the box; Backspace takes one off; Enter confirms like the first button.
+        ' Digits go into the box; Backspace takes one off.
         If t1 = "t" And ev = "keypress" Then
             Dim k = memorizza(, , , , , , , , , , , , , , , , , True)
             If k >= 48 And k <= 57 And Len(tt(1).Text) < 9 Then tt(1).Text = tt(1).Text & ChrW(k)
             If k = 8 And Len(tt(1).Text) > 0 Then tt(1).Text = Left(tt(1).Text, Len(tt(1).Text) - 1)
-            If k = 13 Then conferma()
         End If
 
         If t1 = "c" And ev = "mousedown" Then
@@ -74,7 +73,7 @@ Module int_codice
         f.WindowState = FormWindowState.Maximized
 
         Dim fo = {New Font("arial", 16 * rsh, FontStyle.Bold)}
-        p_l_trasp({60, 40, 40}, {700}, {"L'esercitazione " & salva_int & " richiede il codice di attivazione.", "Numero di identificazione: " & n_identificativo_vero, ""}, {50}, {60, 150, 330}, fo, {2}, {0}, {Color.Transparent}, {Color.Black})
+        p_l_trasp({60, 40, 40}, {700}, {"L'esercitazione " & salva_int & " richiede il codice di attivazione.", "Numero di identificazione: " & n_identificativo_vero, ""}, {50, 50, 50}, {60, 150, 330}, fo, {2}, {0}, {Color.Transparent}, {Color.Black})
 
         p_t({40}, {200}, {""}, {300}, {250}, {Color.White}, {Color.Black}, fo)
         tt(1).Focus()

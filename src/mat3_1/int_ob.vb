@@ -148,8 +148,8 @@ Module int_ob
         ' The goals can be printed, or seen first as they will print.
         f.stampa.Bounds = New Rectangle(720 * rs, 501 * rsh, 80 * rs, 28 * rsh)
         f.anteprima.Bounds = New Rectangle(720 * rs, 536 * rsh, 80 * rs, 28 * rsh)
-        f.stampa.Font = f.rit.Font
-        f.anteprima.Font = f.rit.Font
+        f.stampa.Font = New Font("arial", 9 * rsh, FontStyle.Bold)
+        f.anteprima.Font = f.stampa.Font
         f.stampa.Visible = True
         f.anteprima.Visible = True
 
