@@ -81,7 +81,7 @@ Module attiva_scrivi
                                 c_im.SelectedText = ""
                                 n_pun = 0
                             End If
-                            c_im.SelectionStart = x_car
+                            c_im.Select(x_car, 0) ' Mono keeps the deleted length on SelectionStart
                             c_im.SelectedText = c_im.SelectedText + d_succ
                         End If
                         ' Mid returns an empty string past the end of d, so any key after the full
@@ -570,7 +570,7 @@ Module attiva_scrivi
                                         variabili_public.tt(n_pos(n_caratteri)).SelectedText = ""
                                         conta_pos(n_caratteri) = 0
                                     End If
-                                    variabili_public.tt(n_pos(n_caratteri)).SelectionStart = x
+                                    variabili_public.tt(n_pos(n_caratteri)).Select(x, 0) ' Mono keeps the deleted length on SelectionStart
                                     variabili_public.tt(n_pos(n_caratteri)).SelectedText = variabili_public.tt(n_pos(n_caratteri)).SelectedText + d_succ
                                 End If
                                 ' A space, whether expected or typed, never raises an error here;

@@ -24,6 +24,7 @@ Module prep_rtbox
         pos_sx = f.rtbm.Find(t1) + Len(t1) + 2
         pos_fin = f.rtbm.Find(t2)
 
+        f.rtbm.SelectionLength = 0 ' Mono keeps the last length on SelectionStart
         f.rtbm.SelectionStart = pos_sx
         ' The end marker must come after the start, else the length is negative.
         f.rtbm.SelectionLength = pos_fin - pos_sx

@@ -277,7 +277,7 @@ Module vecchie
 
                         End If
 
-                        Contr.SelectionStart = primo
+                        Contr.Select(primo, 0) ' Mono keeps the deleted length on SelectionStart
                         Contr.SelectedText = Contr.SelectedText + dato_pass
 
                     End If
