@@ -52,8 +52,10 @@ Module attiva
                 If memorizza(, , , , , , , , , , , True) <> "ok" Or memorizza(, , , , , , , , , , , , , True) <> "keydown" Then Exit Sub
                 ' The digits of the number pad count as those of the top row.
                 If cod >= Keys.NumPad0 And cod <= Keys.NumPad9 Then cod -= Keys.NumPad0 - Keys.D0
-                If cod < Keys.D0 Or cod > Keys.D9 Then Exit Sub
-                If ChrW(cod) <> cif(k) Then
+                ' The minus key writes the dash that stands for a leading zero.
+                Dim car = If(cod = Keys.OemMinus Or cod = Keys.Subtract, "-", ChrW(cod))
+                If car <> "-" And (cod < Keys.D0 Or cod > Keys.D9) Then Exit Sub
+                If car <> cif(k) Then
                     errore()
                     Exit Sub
                 End If

@@ -101,6 +101,8 @@ Module gen
                 If ctl IsNot Nothing Then ctl.Visible = False
             Next
         Next
+        ' p_sh counts the lines in use by their tag, so the next board draws from lin_t(1).
+        For i = 1 To 10 : lin_t(i).Tag = Nothing : Next
         f.rtb.Visible = False
         f.p.Visible = False
     End Sub
