@@ -242,7 +242,6 @@ Module int15
                     att_scrivi_tab_t4_3({"Fiat", "Renault", "Alfa Romeo", "5", "8", "3", "1", "4", "7", "2", "3"}, {10, 13, 16, 8, 11, 14, 17, 9, 12, 15, 18}, True) '5 tabella di scrittura 
                 End If
             ElseIf sotto_es > 1 Then
-                att_scrivi_tab_t4_3({"Fiat", "Renault", "Alfa Romeo", "5", "8", "3", "1", "4", "7", "2", "3"}, {10, 13, 16, 8, 11, 14, 17, 9, 12, 15, 18}, True) '5 tabella di scrittura
                 att_scrivi_tab_t4_3({"Fiat", "Renault", "Alfa Romeo", "5", "8", "3", "1", "4", "7", "2", "3"}, {10, 13, 16, 8, 11, 14, 17, 9, 12, 15, 18}, True) '5 tabella di scrittura 
             End If
         End If
