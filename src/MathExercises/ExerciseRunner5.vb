@@ -67,7 +67,7 @@ Module int14
                             ' The label must be completed with the same result the blocks reached
                             ' in step 1, here 62.
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("62", 1, False)
+                            att_scrivi_etich_t_3b(62, 1, False)
 
                         End If
 
@@ -76,7 +76,7 @@ Module int14
                     ' both together.
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("62", 1, False)
+                        att_scrivi_etich_t_3b(62, 1, False)
 
                 End Select
         End Select
@@ -131,14 +131,14 @@ Module int14
                         If stato = "inizio" Then
 
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("151", 1, False)
+                            att_scrivi_etich_t_3b(151, 1, False)
 
                         End If
 
 
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("151", 1, False)
+                        att_scrivi_etich_t_3b(151, 1, False)
 
                 End Select
         End Select
@@ -194,14 +194,14 @@ Module int14
                         If stato = "inizio" Then
 
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("225", 1, False)
+                            att_scrivi_etich_t_3b(225, 1, False)
 
                         End If
 
 
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("225", 1, False)
+                        att_scrivi_etich_t_3b(225, 1, False)
 
                 End Select
         End Select
@@ -257,14 +257,14 @@ Module int14
                         If stato = "inizio" Then
 
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("233", 1, False)
+                            att_scrivi_etich_t_3b(233, 1, False)
 
                         End If
 
 
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("233", 1, False)
+                        att_scrivi_etich_t_3b(233, 1, False)
 
                 End Select
         End Select
@@ -319,14 +319,14 @@ Module int14
                         If stato = "inizio" Then
 
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("424", 1, False)
+                            att_scrivi_etich_t_3b(424, 1, False)
 
                         End If
 
 
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("424", 1, False)
+                        att_scrivi_etich_t_3b(424, 1, False)
 
                 End Select
         End Select
@@ -382,14 +382,14 @@ Module int14
                         If stato = "inizio" Then
 
                             p_cons3("Completa il cartellino mettendo il risultato.", spieg_scrivi_etich_t_3b, 3)
-                            att_scrivi_etich_t_3b("733", 1, False)
+                            att_scrivi_etich_t_3b(733, 1, False)
 
                         End If
 
 
                     Case Is > 1
 
-                        att_scrivi_etich_t_3b("733", 1, False)
+                        att_scrivi_etich_t_3b(733, 1, False)
 
                 End Select
         End Select

@@ -149,8 +149,8 @@ Module attiva_scrivi
     End Sub
     Public Sub att_scrivi_etich_t_3b(dato, ByVal ind, ByVal scroll)
         ' Wraps the single value and index in one-element arrays so att_scrivi_tab_t_3 handles one
-        ' field on tt.
-        att_scrivi_tab_t_3(New Object() {dato}, New Object() {ind}, variabili_public.tt, scroll)
+        ' field on tt. A number goes as its text, whose length is the count of its digits.
+        att_scrivi_tab_t_3(New Object() {CStr(dato)}, New Object() {ind}, variabili_public.tt, scroll)
     End Sub
     ''' <summary>
     ''' Accepts any entry of dati as the answer for t2_t(n). The whole text is checked only when OK
