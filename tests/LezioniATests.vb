@@ -3,12 +3,6 @@
 ''' exercise asks again for an input already tried, it is passed with the hint or skipped.
 ''' </summary>
 Public Class LezioniATests
-    Private Shared Sub Scrivi(c As Control, s As String)
-        For Each ch In s
-            Evento(c, "OnKeyPress", New KeyPressEventArgs(ch))
-        Next
-    End Sub
-
     ' The hint (-5 while exercises remain) and the skip (-20).
     Private Shared Sub Aiuto(fm As f)
         Evento(fm.esatto, "OnClick", EventArgs.Empty)

@@ -2,59 +2,14 @@
 ''' Job 10 for lessons 18, 19, 20, 22, 26, 27 and 28, from the first card to the grade.
 ''' </summary>
 Public Class LezioniBTests
-    Shared Sub Scrivi(c As Control, testo As String)
-        For Each ch In testo
-            Evento(c, "OnKeyPress", New KeyPressEventArgs(ch))
-        Next
-    End Sub
-
-    ' Digits typed on the grid of p_operaz: keydown on f.ok, which holds the focus.
-    Shared Sub Tasti(fm As f, cifre As String)
-        For Each ch In cifre
-            Evento(fm.ok, "OnKeyDown", New KeyEventArgs(Keys.D0 + Val(ch)))
-        Next
-    End Sub
-
-    ' Lessons 18 and 28, six drills of the times table against the clock: drill 1 from the
-    ' keyboard with one wrong digit (-5), drill 2 on the on-screen digits, drills 3 to 6 passed
-    ' with the hint (-5, free on the last).
-    Shared Sub Tabellina(n As Integer, r1 As String(), r2 As String())
-        File.Delete("voti.txt")
-        Sta(Sub()
-                Dim fm = ApriLezione(n)
-                Scrivi(tt(1), "0")
-                Assert.Equal("Sbagliato", fm.esatto.Text)
-                Assert.Equal("95", fm.punti.Text)
-                For i = 0 To 9
-                    Scrivi(tt(i + 1), r1(i))
-                Next
-                Assert.Equal("Procedi", fm.inizio.Text)
-                fm.inizio.PerformClick()
-                For Each ch In String.Concat(r2)
-                    Premi(ct(Val(ch) + 1))
-                Next
-                Assert.EndsWith("=" & r2(9), tt(10).Text)
-                fm.inizio.PerformClick()
-                For es = 3 To 6
-                    Assert.Equal("Ora prova in " & (80 - 5 * es) & " secondi.", fm.porta_cons.Text)
-                    Evento(fm.esatto, "OnClick", EventArgs.Empty)
-                Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
-            End Sub)
-        Assert.Equal("80", File.ReadAllLines("voti.txt")(n - 1))
-    End Sub
-
     <Fact>
     Sub Lezione_18_dall_inizio_al_voto()
-        Tabellina(18, {"24", "12", "30", "54", "48", "36", "42", "18", "6", "60"}, {"48", "24", "30", "6", "18", "36", "12", "60", "42", "54"})
+        Tabellina(18)
     End Sub
 
     <Fact>
     Sub Lezione_28_dall_inizio_al_voto()
-        Tabellina(28, {"28", "14", "35", "63", "56", "42", "49", "21", "7", "70"}, {"56", "28", "35", "7", "21", "42", "14", "70", "49", "63"})
+        Tabellina(28)
     End Sub
 
     <Fact>

@@ -2,37 +2,6 @@
 ''' Job 10 for lessons 48, 50, 53, 54, 55 and 58, from the first card to the grade.
 ''' </summary>
 Public Class LezioniDTests
-    Sub Tasto(c As Control, ch As Char)
-        Evento(c, "OnKeyPress", New KeyPressEventArgs(ch))
-    End Sub
-
-    ' The times table of lessons 48 and 58: the products typed in the yellow boxes tt(1..10),
-    ' exercise 2 on the on-screen digits ct(1..10) ("0".."9"); one wrong digit first.
-    Sub Tabellina(n As Integer)
-        File.Delete("voti.txt")
-        Sta(Sub()
-                Dim fm = ApriLezione(n)
-                Tasto(tt(1), "0"c)
-                Assert.Equal("Sbagliato", fm.esatto.Text)
-                Assert.Equal("95", fm.punti.Text)
-                For es = 1 To 6
-                    Assert.Equal(es, esercx)
-                    For k = 1 To 10
-                        Dim x = tt(k).Text.Split("x"c, "="c)
-                        For Each ch In CStr(x(0) * x(1))
-                            If es = 2 Then Premi(ct(AscW(ch) - 47)) Else Tasto(tt(k), ch)
-                        Next
-                    Next
-                    If es < 6 Then fm.inizio.PerformClick()
-                Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
-            End Sub)
-        Assert.Equal("95", File.ReadAllLines("voti.txt")(n - 1))
-    End Sub
-
     <Fact>
     Sub Lezione_48_dall_inizio_al_voto()
         Tabellina(48)
@@ -49,12 +18,12 @@ Public Class LezioniDTests
         Sta(Sub()
                 Dim fm = ApriLezione(50)
                 ' Exercises 1 and 3: the numbers typed in the sentences tt(1..3), each closed by ok.
-                Tasto(tt(1), "2"c)
+                Scrivi(tt(1), "2"c)
                 Assert.Equal("Sbagliato", fm.esatto.Text)
                 Assert.Equal("99", fm.punti.Text)
                 For es = 1 To 3 Step 2
                     For k = 1 To 3
-                        For Each ch In CStr(10 ^ k) : Tasto(tt(k), ch) : Next
+                        For Each ch In CStr(10 ^ k) : Scrivi(tt(k), ch) : Next
                         fm.ok.PerformClick()
                         Assert.Equal(Color.GreenYellow, tt(k).BackColor)
                         Assert.Contains(" " & 10 ^ k & " ", tt(k).Text)
@@ -96,7 +65,7 @@ Public Class LezioniDTests
                                 Case "o" : fm.ok.PerformClick()
                                 Case "c" : Rilascia(ct(Val(Mid(w, 2))))
                                 Case "k" : For Each ch In Mid(w, 2) : Evento(fm.ok, "OnKeyDown", New KeyEventArgs(Keys.D0 + Val(ch))) : Next
-                                Case "t" : For i = 1 To Len(w) - 1 : Tasto(t5_t(i), w(i)) : fm.ok.PerformClick() : Next
+                                Case "t" : For i = 1 To Len(w) - 1 : Scrivi(t5_t(i), w(i)) : fm.ok.PerformClick() : Next
                             End Select
                         Next
                         Assert.Equal(es & If(ne < eserc(es), "Continua", If(es < 14, "Procedi", "Fine")), es & fm.inizio.Text)

@@ -3,12 +3,6 @@
 ''' and the worksheets int_schede.
 ''' </summary>
 Public Class SchermiTests
-    Sub Scrivi(testo As String)
-        For Each ch In testo
-            Evento(tt(1), "OnKeyPress", New KeyPressEventArgs(ch))
-        Next
-    End Sub
-
     Function CodiceGiusto() As Integer
         Return trova_codice(Right(New FileInfo(cartella_sistema()).CreationTime, 2) + 10)
     End Function
@@ -47,7 +41,7 @@ Public Class SchermiTests
                 Assert.True(lt(2).Visible)
                 Premi(ct(1))
                 Assert.Equal("Il codice non è esatto.", lt(3).Text)
-                Scrivi(CStr(CodiceGiusto() + 1))
+                Scrivi(tt(1), CStr(CodiceGiusto() + 1))
                 Premi(ct(1))
                 Assert.Equal(-5, n_intervento)
                 Assert.False(File.Exists("codice.dll"))
@@ -57,7 +51,7 @@ Public Class SchermiTests
                 Assert.Contains("ATTIVARE LE LEZIONI", fm.rtb.Text)
                 Rilascia(ct(2))
                 Assert.Equal(-5, n_intervento)
-                Scrivi(CStr(CodiceGiusto()))
+                Scrivi(tt(1), CStr(CodiceGiusto()))
                 Premi(ct(1))
                 Assert.Equal(0, n_intervento)
                 Assert.Equal(15, salva_int)

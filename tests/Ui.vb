@@ -84,4 +84,49 @@ Public Module Lezione
         Premi(c)
         Rilascia(c)
     End Sub
+
+    ''' <summary>
+    ''' Types testo into c, one key press a character.
+    ''' </summary>
+    Sub Scrivi(c As Control, testo As String)
+        For Each ch In testo
+            Evento(c, "OnKeyPress", New KeyPressEventArgs(ch))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Digits typed on the grid of p_operaz: keydown on f.ok, which holds the focus.
+    ''' </summary>
+    Sub Tasti(fm As f, cifre As String)
+        For Each ch In cifre
+            Evento(fm.ok, "OnKeyDown", New KeyEventArgs(Keys.D0 + Val(ch)))
+        Next
+    End Sub
+
+    ' The times tables against the clock (lessons 18, 28, 48, 58): the products typed in the yellow boxes tt(1..10),
+    ' exercise 2 on the on-screen digits ct(1..10) ("0".."9"); one wrong digit first.
+    Sub Tabellina(n As Integer)
+        File.Delete("voti.txt")
+        Sta(Sub()
+                Dim fm = ApriLezione(n)
+                Scrivi(tt(1), "0"c)
+                Assert.Equal("Sbagliato", fm.esatto.Text)
+                Assert.Equal("95", fm.punti.Text)
+                For es = 1 To 6
+                    Assert.Equal(es, esercx)
+                    For k = 1 To 10
+                        Dim x = tt(k).Text.Split("x"c, "="c)
+                        For Each ch In CStr(x(0) * x(1))
+                            If es = 2 Then Premi(ct(AscW(ch) - 47)) Else Scrivi(tt(k), ch)
+                        Next
+                    Next
+                    If es < 6 Then fm.inizio.PerformClick()
+                Next
+                Assert.Equal("Fine", fm.inizio.Text)
+                fm.rit.PerformClick()
+                Assert.Equal(0, n_intervento)
+                fm.Close()
+            End Sub)
+        Assert.Equal("95", File.ReadAllLines("voti.txt")(n - 1))
+    End Sub
 End Module
