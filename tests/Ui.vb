@@ -95,11 +95,12 @@ Public Module Lezione
     End Sub
 
     ''' <summary>
-    ''' Digits typed on the grid of p_operaz: keydown on f.ok, which holds the focus.
+    ''' Digits and signs typed on the grid of p_operaz: keydown on f.ok, which holds the focus.
     ''' </summary>
-    Sub Tasti(fm As f, cifre As String)
-        For Each ch In cifre
-            Evento(fm.ok, "OnKeyDown", New KeyEventArgs(Keys.D0 + Val(ch)))
+    Sub Tasti(fm As f, s As String)
+        For Each ch In s
+            Dim k = If(ch = "-"c, Keys.OemMinus, If(ch = "+"c, Keys.Add, If(ch = "="c, Keys.Oemplus, Keys.D0 + Val(ch))))
+            Evento(fm.ok, "OnKeyDown", New KeyEventArgs(k))
         Next
     End Sub
 

@@ -289,7 +289,8 @@ Module int41
 
                                 x_cart = {3, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                ' A 22-point digit is taller than the 30-pixel cell, and Mono then draws none.
+                                visibile = 20
                                 x_occh = 5
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -516,7 +517,7 @@ Module int41
 
                                 x_cart = {3, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                visibile = 20
                                 x_occh = 5
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -738,7 +739,7 @@ Module int41
 
                                 x_cart = {4, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                visibile = 20
                                 x_occh = 6
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -887,7 +888,7 @@ Module int41
                                 y_cart = {d}
                                 s_u = New Integer(0) {}
                                 diametr = 1
-                                n = 5
+                                n = 6
                                 n1 = 5
                                 Call att_operaz(a, b, c, x_cart, y_cart, s_u, n, n1, diametr)
 
@@ -1016,7 +1017,7 @@ Module int41
 
                                 x_cart = {4, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                visibile = 20
                                 x_occh = 6
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -1165,7 +1166,7 @@ Module int41
                                 y_cart = {d}
                                 s_u = New Integer(0) {}
                                 diametr = 1
-                                n = 5
+                                n = 6
                                 n1 = 5
                                 Call att_operaz(a, b, c, x_cart, y_cart, s_u, n, n1, diametr)
 
@@ -1277,7 +1278,7 @@ Module int41
 
                                 x_cart = {3, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                visibile = 20
                                 x_occh = 5
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -1457,7 +1458,7 @@ Module int41
 
                                 x_cart = {4, 0.65}
                                 diametr = 1
-                                visibile = 22
+                                visibile = 20
                                 x_occh = 6
                                 y_occh = 5
                                 Call p_operaz(350, 200, 30, 30, x_occh, y_occh, n, n1, n2, n3, n4, x_cart, visibile, diametr)
@@ -1764,7 +1765,7 @@ Module int41
                                 n2 = {4, 1, 4, 4}
                                 a = {1}
                                 b = {d}
-                                c = New Integer(0) {}
+                                c = {3}
                                 diametr = 1
                                 x_occh = 6
                                 y_occh = 5

@@ -54,7 +54,11 @@ Module attiva
                 If cod >= Keys.NumPad0 And cod <= Keys.NumPad9 Then cod -= Keys.NumPad0 - Keys.D0
                 ' The minus key writes the dash that stands for a leading zero.
                 Dim car = If(cod = Keys.OemMinus Or cod = Keys.Subtract, "-", ChrW(cod))
-                If car <> "-" And (cod < Keys.D0 Or cod > Keys.D9) Then Exit Sub
+                ' The signs of the operation: "+" of the pad or of its key; "=" is Shift+0 (Italian
+                ' keyboard) or the key of "+" where "=" is due.
+                If cod = Keys.Oemplus Or cod = Keys.Add Then car = "+"
+                If (cod = Keys.Oemplus And cif(k) = "=") Or (cod = Keys.D0 And Control.ModifierKeys = Keys.Shift) Then car = "="
+                If InStr("-+=", car) = 0 And (cod < Keys.D0 Or cod > Keys.D9) Then Exit Sub
                 If car <> cif(k) Then
                     errore()
                     Exit Sub
