@@ -112,6 +112,7 @@ Module gen
     ''' timers stopped and the background cleared.
     ''' </summary>
     Public Sub scarica_tutto()
+        scarica_es()
         For Each c As Control In f.Controls
             c.Visible = False
         Next
