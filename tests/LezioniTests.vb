@@ -109,4 +109,22 @@ Public Class LezioniTests
             End Sub)
         Assert.Equal("76", File.ReadAllLines("voti.txt")(43))
     End Sub
+
+    <Fact>
+    Sub Saltare_l_ultimo_esercizio_chiude_la_lezione_senza_penalita()
+        File.Delete("voti.txt")
+        Sta(Sub()
+                Dim fm = ApriLezione(60)
+                For es = 1 To 3
+                    Evento(fm.conta_es, "OnClick", EventArgs.Empty)
+                    Assert.Equal(es + 1, esercx)
+                Next
+                Assert.Equal("0", fm.conta_es.Text)
+                Evento(fm.conta_es, "OnClick", EventArgs.Empty)
+                Assert.Equal("Fine", fm.inizio.Text)
+                Assert.Equal("40", fm.punti.Text)
+                fm.Close()
+            End Sub)
+        Assert.Equal("40", File.ReadAllLines("voti.txt")(59))
+    End Sub
 End Class

@@ -62,7 +62,7 @@ Public Class MenuTests
         ' Chiudi is clicked on the screen.
         Dim p = Process.Start(New ProcessStartInfo("mono", "App.exe") With {.UseShellExecute = False})
         Try
-            Dim w = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name ^rtb$") With {.UseShellExecute = False})
+            Dim w = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name ^rtb$") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Assert.True(w.WaitForExit(30000))
             Thread.Sleep(2000)
             Dim sx = Screen.PrimaryScreen.Bounds.Width / 800, sy = Screen.PrimaryScreen.Bounds.Height / 600
