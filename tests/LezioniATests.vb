@@ -49,10 +49,7 @@ Public Class LezioniATests
                 Assert.Equal("Continua", fm.inizio.Text)
                 fm.inizio.PerformClick()
                 For k = 2 To 4 : Aiuto(fm) : Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("94", Voto(5))
     End Sub

@@ -49,10 +49,7 @@ Public Class LezioniBTests
                     Next
                 Next
                 Assert.Equal("Il liquido verde è alto 4 centimetri.", tt(5).Text)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("95", File.ReadAllLines("voti.txt")(18))
     End Sub
@@ -90,10 +87,7 @@ Public Class LezioniBTests
                     Premi(ct(1))
                     fm.inizio.PerformClick()
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("97", File.ReadAllLines("voti.txt")(19))
     End Sub
@@ -125,10 +119,7 @@ Public Class LezioniBTests
                 ' Exercise 5 (the numbers in words, typed as in exercise 4) skipped: free on the last.
                 Assert.Equal("122=", tt(2).Text)
                 Evento(fm.conta_es, "OnClick", EventArgs.Empty)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("97", File.ReadAllLines("voti.txt")(21))
     End Sub
@@ -176,10 +167,7 @@ Public Class LezioniBTests
                     fm.inizio.PerformClick()
                 Next
                 Assert.Equal(" La scrivania di Mara è lunga 80 cm.", tt(1).Text)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("97", File.ReadAllLines("voti.txt")(25))
     End Sub
@@ -213,10 +201,7 @@ Public Class LezioniBTests
                     fm.inizio.PerformClick()
                 Next
                 Assert.Equal(" Alla fine gli rimangono 43 Euro.", tt(2).Text)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("97", File.ReadAllLines("voti.txt")(26))
     End Sub

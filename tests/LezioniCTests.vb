@@ -55,10 +55,7 @@ Public Class LezioniCTests
                 ' Exercise 6 passed with the hint, free on the last exercise.
                 Assert.Equal(6, esercx)
                 Evento(fm.esatto, "OnClick", EventArgs.Empty)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("71", File.ReadAllLines("voti.txt")(28))
     End Sub
@@ -102,10 +99,7 @@ Public Class LezioniCTests
                 Assert.Equal(12, esercx)
                 Evento(fm.esatto, "OnClick", EventArgs.Empty)
                 Evento(fm.esatto, "OnClick", EventArgs.Empty)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("44", File.ReadAllLines("voti.txt")(29))
     End Sub
@@ -138,10 +132,7 @@ Public Class LezioniCTests
                 Assert.Equal(3, esercx)
                 Evento(fm.esatto, "OnClick", EventArgs.Empty)
                 Evento(fm.esatto, "OnClick", EventArgs.Empty)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("88", File.ReadAllLines("voti.txt")(32))
     End Sub
@@ -183,10 +174,7 @@ Public Class LezioniCTests
                     If e = 0 Then fm.inizio.PerformClick()
                 Next
                 Assert.Equal(" Se ne vuole avere tante come Luca, Mario deve procurarsi ancora 33 figurine.", tt(1).Text)
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("96", File.ReadAllLines("voti.txt")(35))
     End Sub
@@ -223,10 +211,7 @@ Public Class LezioniCTests
                     Evento(fm.esatto, "OnClick", EventArgs.Empty)
                     Evento(fm.esatto, "OnClick", EventArgs.Empty)
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("76", File.ReadAllLines("voti.txt")(39))
     End Sub
@@ -265,10 +250,7 @@ Public Class LezioniCTests
                         fm.inizio.PerformClick()
                     Next
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("99", File.ReadAllLines("voti.txt")(40))
     End Sub
@@ -298,10 +280,7 @@ Public Class LezioniCTests
                     For Each k In r : Clic(ct(k)) : Next
                     fm.inizio.PerformClick()
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("97", File.ReadAllLines("voti.txt")(44))
     End Sub

@@ -33,10 +33,7 @@ Public Class LezioniDTests
                     ' Exercise 2 skipped (-20), exercise 4 passed with the hint, free on the last.
                     Evento(If(es = 1, fm.conta_es, fm.esatto), "OnClick", EventArgs.Empty)
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("79", File.ReadAllLines("voti.txt")(49))
     End Sub
@@ -127,10 +124,7 @@ Public Class LezioniDTests
                     Next
                     fm.inizio.PerformClick()
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("98", File.ReadAllLines("voti.txt")(54))
     End Sub

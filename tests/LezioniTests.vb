@@ -33,10 +33,7 @@ Public Class LezioniTests
                 For Each n In {3, 5, 7, 12, 14, 18}
                     Clic(ct(n))
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Dim voti = File.ReadAllLines("voti.txt")
         Assert.Equal(60, voti.Length)

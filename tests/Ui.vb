@@ -123,11 +123,18 @@ Public Module Lezione
                     Next
                     If es < 6 Then fm.inizio.PerformClick()
                 Next
-                Assert.Equal("Fine", fm.inizio.Text)
-                fm.rit.PerformClick()
-                Assert.Equal(0, n_intervento)
-                fm.Close()
+                Lascia(fm)
             End Sub)
         Assert.Equal("95", File.ReadAllLines("voti.txt")(n - 1))
+    End Sub
+
+    ''' <summary>
+    ''' The lesson is at Fine; Ritorno leaves it for int00.
+    ''' </summary>
+    Sub Lascia(fm As f)
+        Assert.Equal("Fine", fm.inizio.Text)
+        fm.rit.PerformClick()
+        Assert.Equal(0, n_intervento)
+        fm.Close()
     End Sub
 End Module
