@@ -34,7 +34,10 @@ Public Class LezioniATests
                 Scrivi(tt(1), "x")
                 Assert.Equal("Sbagliato", fm.esatto.Text)
                 Assert.Equal("97", fm.punti.Text)
+                ' The blocks keep their size from card to card.
+                Dim blocco = pt(1).Size
                 For Each parola In {"piccoli", "rossi", "sottili", "quadrati"}
+                    Assert.Equal(blocco, pt(1).Size)
                     Riempi(fm, tt, {1}, {parola})
                 Next
                 ' Exercise 2: ok with no block in the subset (-3), then the small blocks dragged in;
@@ -52,6 +55,23 @@ Public Class LezioniATests
                 Lascia(fm)
             End Sub)
         Assert.Equal("94", Voto(5))
+    End Sub
+
+    <Fact>
+    Sub Dopo_Invio_su_una_risposta_incompleta_i_tasti_vanno_nella_casella()
+        Sta(Sub()
+                Dim fm = ApriLezione(5)
+                Scrivi(tt(1), "piccol")
+                Tasto(fm, vbCr)
+                Assert.Equal("Sbagliato", fm.esatto.Text)
+                Assert.Equal("97", fm.punti.Text)
+                Tasto(fm, "i"c)
+                Assert.Equal("97", fm.punti.Text)
+                Assert.Same(tt(1), fm.ActiveControl)
+                Tasto(fm, vbCr)
+                Assert.Equal("Continua", fm.inizio.Text)
+                fm.Close()
+            End Sub)
     End Sub
 
     <Fact>
@@ -91,10 +111,10 @@ Public Class LezioniATests
         File.Delete("voti.txt")
         Sta(Sub()
                 Dim fm = ApriLezione(10)
-                ' Exercise 1: the desk is 7 pencils long; one wrong choice (-2).
-                Premi(ct(2))
+                ' Exercise 1: the desk is 7 pencils long; one wrong click (-2, once).
+                Clic(ct(2))
                 Assert.Equal("98", fm.punti.Text)
-                Premi(ct(1))
+                Clic(ct(1))
                 fm.inizio.PerformClick()
                 ' Exercise 2: the red pencil moved after the blue one, ok before the number (-2),
                 ' then 5 in the label.
@@ -160,10 +180,12 @@ Public Class LezioniATests
                 Premi(ct(2))
                 fm.inizio.PerformClick()
                 ' Exercise 2 skipped (-20); exercise 3: the sums by the hint (-5), then the right
-                ' statements.
+                ' statements: one of them clicked three times counts once.
                 Salta(fm)
                 Aiuto(fm)
-                For Each n In {3, 4, 5} : Clic(ct(n)) : Next
+                For k = 1 To 3 : Clic(ct(3)) : Next
+                Assert.Equal("", fm.inizio.Text)
+                For Each n In {4, 5} : Clic(ct(n)) : Next
                 Assert.Equal("Procedi", fm.inizio.Text)
                 fm.inizio.PerformClick()
                 ' Exercises 4 and 5 skipped (-20 each), 6 skipped to the end.

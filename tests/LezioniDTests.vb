@@ -83,7 +83,7 @@ Public Class LezioniDTests
                 Dim fm = ApriLezione(54)
                 ' Each exercise: the column subtraction shown (Continua), then its digits typed
                 ' on the keyboard in the order asked, exchanges included; "-" for a leading zero.
-                Dim cifre = {"892711", "795433", "896423", "489362", "389462", "48925-", "8622", "7514", "5712", "6863", "2361", "685-"}
+                Dim cifre = {"892711", "795433", "896423", "489362", "389462", "48925-", "8622", "7514", "5712", "6863", "2361", "685"}
                 For es = 1 To 12
                     Assert.Equal(es, esercx)
                     fm.inizio.PerformClick()
@@ -98,8 +98,12 @@ Public Class LezioniDTests
                     Next
                     If es < 12 Then fm.inizio.PerformClick()
                 Next
+                ' The last dash left to the hint, free on the last exercise: the cursor goes too.
+                Assert.True(fm.curs.Visible)
+                Evento(fm.esatto, "OnClick", EventArgs.Empty)
                 Assert.Equal("Fine", fm.inizio.Text)
-                Assert.Equal("-586", op_t(23).Text & op_t(24).Text & op_t(25).Text & op_t(26).Text)
+                Assert.False(fm.curs.Visible)
+                Assert.Equal("586", op_t(24).Text & op_t(25).Text & op_t(26).Text)
                 fm.rit.PerformClick()
                 Assert.Equal(0, n_intervento)
                 fm.Close()

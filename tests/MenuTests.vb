@@ -2,6 +2,14 @@
 ''' Jobs 1 to 4: the start on the menu int_1, Spiegazioni, a lesson's goal, Chiudi.
 ''' </summary>
 Public Class MenuTests
+    ' The print jobs that CUPS knows of, finished or not.
+    Private Shared Function Lavori_stampati() As Integer
+        Dim lp = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim n = lp.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        lp.WaitForExit()
+        Return n
+    End Function
+
     <Fact>
     Sub Avvio_apre_il_menu_massimizzato_con_60_lezioni_e_4_comandi()
         Sta(Sub()
@@ -92,7 +100,17 @@ Public Class MenuTests
                 fm.anteprima.PerformClick()
                 chiudi.Stop()
                 Assert.Contains("OBIETTIVI DELLE LEZIONI", testo)
-                Assert.True(fm.stampa.Visible)
+                ' stampa after the preview, OK in its dialog: the page goes to the printer.
+                Dim lavori = Lavori_stampati()
+                Dim alla_stampante = False
+                AddHandler fm.PrintDocument1.PrintPage, Sub(o, e) alla_stampante = Not fm.PrintDocument1.PrintController.IsPreview
+                Dim ok As New Windows.Forms.Timer With {.Interval = 1000}
+                AddHandler ok.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).AcceptButton.PerformClick()
+                ok.Start()
+                fm.stampa.PerformClick()
+                ok.Stop()
+                Assert.True(alla_stampante)
+                Assert.Equal(lavori + 1, Lavori_stampati())
                 fm.rit.PerformClick()
                 Assert.Equal(-1, n_intervento)
                 Assert.True(ct(60).Visible)

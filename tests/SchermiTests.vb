@@ -116,8 +116,15 @@ Public Class SchermiTests
                 fm.anteprima.PerformClick()
                 chiudi.Stop()
                 Assert.Equal(1, pagine)
+                ' Left on page 2, then lesson 5's worksheet: it opens on its own page 1 of 1.
+                Rilascia(ct(2))
                 fm.rit.PerformClick()
                 Assert.Equal(0, n_intervento)
+                Premi(ct(2))
+                Premi(ct(5))
+                Premi(ct(3))
+                Assert.Equal({"1", "1"}, {lt(1).Text, lt(2).Text})
+                Assert.Same(sch_ar_picturebox(11).Image, pt(1).Image)
                 fm.Close()
             End Sub)
     End Sub

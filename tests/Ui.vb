@@ -44,6 +44,20 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' A key as the keyboard gives it to the control that has the focus: Enter through the key
+    ''' processing that runs up to the form, any other key as KeyDown and KeyPress.
+    ''' </summary>
+    Sub Tasto(fm As f, ch As Char)
+        Dim c = fm.ActiveControl
+        If ch = vbCr Then
+            c.PreProcessMessage(Message.Create(c.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+        Else
+            Evento(c, "OnKeyDown", New KeyEventArgs(AscW(Char.ToUpper(ch))))
+            Evento(c, "OnKeyPress", New KeyPressEventArgs(ch))
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Lets the timers tick until cond holds or ms pass.
     ''' </summary>
     Function Attendi(cond As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean

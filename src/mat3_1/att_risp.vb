@@ -122,7 +122,7 @@ Module att_risp
     End Sub
     Sub att_risposte_c(g, scroll)
         'att_risposte
-        Static c0, n, c3
+        Static c0, n, c3, presi
 
         Select Case sotto_es
 
@@ -132,6 +132,7 @@ Module att_risp
                 c0 = g
                 c3 = scroll
                 n = 0
+                presi = New HashSet(Of Integer)
                 '--------------------------------
                 f.inizio.Text = ""
                 f.inizio.Enabled = False
@@ -169,16 +170,16 @@ Module att_risp
                         If mem_ges = True Then
                             esatto()
                             ct(arr_t).BackColor = Color.GreenYellow
-                            n += 1
+                            If presi.Add(arr_t) Then n += 1
                         End If
                         If mem_ges <> True Then
                             'qui non può essere errore.
                             errore()
                             ct(che_id).BackColor = Color.Red
                         End If
-                        ' n counts every correct click, not distinct targets. With c0 holding
-                        ' three ids (UBound 2), the scroll instruction runs on the third correct
-                        ' click.
+                        ' n counts the right buttons, each once however often it is clicked. With
+                        ' c0 holding three ids (UBound 2), the scroll instruction runs once the
+                        ' third of them is clicked.
                         If n = UBound(c0) + 1 Then
                             'qui lancio l'istruzione scroll
                             prep.p_inizio(3, c3)

@@ -95,6 +95,16 @@ Public Class f
         ritorno()
     End Sub
 
+    ''' <summary>
+    ''' Enter presses the AcceptButton and leaves the focus in the box, as on Windows; Mono's own
+    ''' makes the button the active control first, and the next keys would go to ok.
+    ''' </summary>
+    Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+        If keyData <> Keys.Enter Or AcceptButton Is Nothing Or TypeOf ActiveControl Is IButtonControl Then Return MyBase.ProcessDialogKey(keyData)
+        AcceptButton.PerformClick()
+        Return True
+    End Function
+
     Private Sub temporizz_Tick(sender As Object, e As EventArgs) Handles temporizz.Tick
         ' Each tick moves the label right by a thirtieth of its width, so a 300-pixel label moves
         ' 10 pixels per tick. Once Left reaches -30 * rs the timer stops and the label snaps to 0.
@@ -206,7 +216,11 @@ Public Class f
     End Sub
 
     Private Sub anteprima_Click(sender As Object, e As EventArgs) Handles anteprima.Click
+        ' Mono leaves the preview's controller on the document, and stampa would print into a
+        ' preview again: the document gets its own back.
+        Dim controllo = PrintDocument1.PrintController
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = controllo
     End Sub
 End Class
 End Namespace

@@ -129,6 +129,8 @@ Module gen
     ''' is over and nothing moves.
     ''' </summary>
     Public Sub fine()
+        ' The cursor of the column operations stays with the card it is left on.
+        f.curs.Visible = False
         If f.inizio.Text = "Fine" Then Exit Sub
         If f.inizio.Text = "Procedi" Then
             esercx = esercx + 1

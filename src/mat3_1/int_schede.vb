@@ -195,6 +195,7 @@ Module int_schede
 
         ' This steps Cont1 forward once and shows that page, so from Cont1 = 0 it shows the first
         ' page.
+        Cont1 = 0
         pag_succ(True)
 
     End Sub

@@ -23,10 +23,13 @@ Public Class mag_imm2
         PictureBox91, PictureBox92, PictureBox93, PictureBox94, PictureBox95, PictureBox96,
         PictureBox97, PictureBox98,
         PictureBox99, PictureBox100 As New PictureBox With {.Image = blank()}
-    ''' <summary>A new 1 by 1 white picture: the blank placeholder of every store box.</summary>
+    ''' <summary>
+    ''' A new white picture of 100 by 50, the size of a new PictureBox and of Resources/blank.png:
+    ''' the blank placeholder of every store box.
+    ''' </summary>
     Friend Shared Function blank() As Image
-        Dim b As New Bitmap(1, 1)
-        b.SetPixel(0, 0, Color.White)
+        Dim b As New Bitmap(100, 50)
+        Graphics.FromImage(b).Clear(Color.White)
         Return b
     End Function
 End Class

@@ -414,9 +414,9 @@ Module prep_imm
             Next
         End If
 
-        ' AutoSize, together with the image assigned below, makes Width and Height take the
-        ' image's own size, which is read back next. Changing this mode or reading before the
-        ' image is set would size from the old control.
+        ' AutoSize, together with the image assigned below, gives the image's own size, which is
+        ' read back next as PreferredSize: Mono resizes a hidden box only once it is shown, so its
+        ' Width and Height would still be those of the slot's last use.
         For c = a To b
             pt(c).SizeMode = PictureBoxSizeMode.AutoSize
         Next
@@ -436,10 +436,10 @@ Module prep_imm
         Dim widthPulsante(UBound(x)) As Object
         Dim heightPulsante(UBound(x)) As Object
         For c = 0 To UBound(x)
-            widthPulsante(c) = pt(a + c).Width
+            widthPulsante(c) = pt(a + c).PreferredSize.Width
         Next
         For c = 0 To UBound(x)
-            heightPulsante(c) = pt(a + c).Height
+            heightPulsante(c) = pt(a + c).PreferredSize.Height
         Next
 
         ' The same coeff value scales width and height alike; rs and rsh are applied separately
@@ -567,10 +567,10 @@ Module prep_imm
         Dim widthPulsante(UBound(x)) As Object
         Dim heightPulsante(UBound(x)) As Object
         For c = 0 To UBound(x)
-            widthPulsante(c) = pt(a + c).Width
+            widthPulsante(c) = pt(a + c).PreferredSize.Width
         Next
         For c = 0 To UBound(x)
-            heightPulsante(c) = pt(a + c).Height
+            heightPulsante(c) = pt(a + c).PreferredSize.Height
         Next
 
         If UBound(coeff) = UBound(x) Then
@@ -698,10 +698,10 @@ Module prep_imm
         Dim widthPulsante(UBound(x)) As Object
         Dim heightPulsante(UBound(x)) As Object
         For c = 0 To UBound(x)
-            widthPulsante(c) = pt(a + c).Width
+            widthPulsante(c) = pt(a + c).PreferredSize.Width
         Next
         For c = 0 To UBound(x)
-            heightPulsante(c) = pt(a + c).Height
+            heightPulsante(c) = pt(a + c).PreferredSize.Height
         Next
 
         If UBound(coeff) = UBound(x) Then

@@ -85,7 +85,9 @@ Public Sub v_mouse_up_c(ByVal g, ByVal es)
 
 
     End If
-    If co = "c" And num1 <> g And f.inizio.Enabled = False Then
+    ' Under Mono the button disabled below still gets the release of the same click: a disabled
+    ' button counts no more, as on Windows, where it gets no events.
+    If co = "c" And num1 <> g And f.inizio.Enabled = False And ct(num1).Enabled Then
         Beep()
         f.esatto.Text = "Sbagliato"
         f.esatto.Visible = True
