@@ -24,8 +24,8 @@ Public Class mag_imm2
         PictureBox97, PictureBox98,
         PictureBox99, PictureBox100 As New PictureBox With {.Image = blank()}
     ''' <summary>
-    ''' A new white picture of 100 by 50, the size of a new PictureBox and of Resources/blank.png:
-    ''' the blank placeholder of every store box.
+    ''' A new white picture of 100 by 50, the size of a new PictureBox and of
+    ''' Resources/blank.png: the blank placeholder of every store box.
     ''' </summary>
     Friend Shared Function blank() As Image
         Dim b As New Bitmap(100, 50)
