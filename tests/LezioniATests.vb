@@ -114,6 +114,12 @@ Public Class LezioniATests
                 ' Exercise 1: the desk is 7 pencils long; one wrong click (-2, once).
                 Clic(ct(2))
                 Assert.Equal("98", fm.punti.Text)
+                ' A click on the card's background, and one more on the red button, which Mono
+                ' also gives to the form: nothing changes.
+                Clic(fm)
+                Clic(ct(2))
+                Assert.Equal("98", fm.punti.Text)
+                Assert.Equal(1, esercx)
                 Clic(ct(1))
                 fm.inizio.PerformClick()
                 ' Exercise 2: the red pencil moved after the blue one, ok before the number (-2),

@@ -165,7 +165,8 @@ Public Class LezioniCTests
                     t2_t(1).Text = o2(e)
                     fm.ok.PerformClick()
                     fm.inizio.PerformClick()
-                    If e = 0 Then Tasti(fm, "-") : Assert.Equal("96", fm.punti.Text)
+                    ' A wrong dash as the US keyboard gives it, key code then character (-1, once).
+                    If e = 0 Then Evento(fm.ok, "OnKeyDown", New KeyEventArgs(Keys.OemMinus)) : Evento(fm.ok, "OnKeyPress", New KeyPressEventArgs("-"c)) : Assert.Equal("96", fm.punti.Text)
                     Tasti(fm, col(e))
                     fm.inizio.PerformClick()
                     Scrivi(tt(1), r2(e))

@@ -91,11 +91,12 @@ Public Class MenuTests
                 Assert.Contains("OBIETTIVI DELLE LEZIONI", fm.rtb.Text)
                 Assert.Contains("60 - Misure di lunghezza", fm.rtb.Text)
                 Assert.DoesNotContain("f.i.n.e", fm.rtb.Text)
-                ' The preview prints rtb's text on one page; the dialog is closed after a while.
+                ' The preview prints rtb's text on one page; the dialog, and any box over it, is
+                ' closed after a while.
                 Dim testo = ""
                 AddHandler fm.PrintDocument1.PrintPage, Sub(o, e) testo = fm.rtb.Text
                 Dim chiudi As New Windows.Forms.Timer With {.Interval = 1500}
-                AddHandler chiudi.Tick, Sub() fm.PrintPreviewDialog1.Close()
+                AddHandler chiudi.Tick, Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.Visible).Close()
                 chiudi.Start()
                 fm.anteprima.PerformClick()
                 chiudi.Stop()
@@ -110,6 +111,12 @@ Public Class MenuTests
                 fm.stampa.PerformClick()
                 ok.Stop()
                 Assert.True(alla_stampante)
+                Assert.Equal(lavori + 1, Lavori_stampati())
+                ' anteprima after the stampa: the page goes to the preview again, not to the printer.
+                chiudi.Start()
+                fm.anteprima.PerformClick()
+                chiudi.Stop()
+                Assert.False(alla_stampante)
                 Assert.Equal(lavori + 1, Lavori_stampati())
                 fm.rit.PerformClick()
                 Assert.Equal(-1, n_intervento)

@@ -109,12 +109,15 @@ Public Module Lezione
     End Sub
 
     ''' <summary>
-    ''' Digits and signs typed on the grid of p_operaz: keydown on f.ok, which holds the focus.
+    ''' Digits and signs typed on the grid of p_operaz, on f.ok, which holds the focus, as Mono gives
+    ''' them on the Italian keyboard: keydown with the code of the key's place on a US keyboard,
+    ''' then the character. "=" is typed with the key of "+", which gives it where it is due.
     ''' </summary>
     Sub Tasti(fm As f, s As String)
         For Each ch In s
-            Dim k = If(ch = "-"c, Keys.OemMinus, If(ch = "+"c, Keys.Add, If(ch = "="c, Keys.Oemplus, Keys.D0 + Val(ch))))
+            Dim k = If(ch = "-"c, Keys.OemQuestion, If(ch = "+"c Or ch = "="c, Keys.OemCloseBrackets, Keys.D0 + Val(ch)))
             Evento(fm.ok, "OnKeyDown", New KeyEventArgs(k))
+            Evento(fm.ok, "OnKeyPress", New KeyPressEventArgs(If(ch = "="c, "+"c, ch)))
         Next
     End Sub
 

@@ -49,7 +49,14 @@ Module attiva
                 sotto_es = 2
             Case 2
                 Dim cod As Integer = memorizza(, , , , , , , , , , , , , , , True)
-                If memorizza(, , , , , , , , , , , True) <> "ok" Or memorizza(, , , , , , , , , , , , , True) <> "keydown" Then Exit Sub
+                ' Under Mono the key code is that of the key's place on a US keyboard, which tells
+                ' nothing of the Italian "-" and "+": the character typed after it (ok_car) does.
+                Static detto As Boolean
+                If memorizza(, , , , , , , , , , , True) = "ok_car" And Not detto Then
+                    cod = Choose(InStr("-+", ChrW(memorizza(l_car:=True))) + 1, 0, Keys.OemMinus, Keys.Oemplus)
+                ElseIf memorizza(, , , , , , , , , , , True) <> "ok" Or memorizza(, , , , , , , , , , , , , True) <> "keydown" Then
+                    Exit Sub
+                End If
                 ' The digits of the number pad count as those of the top row.
                 If cod >= Keys.NumPad0 And cod <= Keys.NumPad9 Then cod -= Keys.NumPad0 - Keys.D0
                 ' The minus key writes the dash that stands for a leading zero.
@@ -58,7 +65,8 @@ Module attiva
                 ' keyboard) or the key of "+" where "=" is due.
                 If cod = Keys.Oemplus Or cod = Keys.Add Then car = "+"
                 If (cod = Keys.Oemplus And cif(k) = "=") Or (cod = Keys.D0 And Control.ModifierKeys = Keys.Shift) Then car = "="
-                If InStr("-+=", car) = 0 And (cod < Keys.D0 Or cod > Keys.D9) Then Exit Sub
+                detto = InStr("-+=", car) > 0 Or (cod >= Keys.D0 And cod <= Keys.D9)
+                If Not detto Then Exit Sub
                 If car <> cif(k) Then
                     errore()
                     Exit Sub

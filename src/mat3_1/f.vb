@@ -195,6 +195,13 @@ Public Class f
         ritorno()
     End Sub
 
+    Private Sub ok_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ok.KeyPress
+        ' The typed character, for the column operations, under its own source: no check takes it
+        ' for a press of ok.
+        memorizza(True, , "ok_car", , , , , , , , , , "keypress", , , , AscW(e.KeyChar))
+        ritorno()
+    End Sub
+
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Any other n_intervento prints an empty page.
         If n_intervento = -7 Then e.Graphics.DrawImage(pt(1).Image, 0, 0)
@@ -217,8 +224,10 @@ Public Class f
 
     Private Sub anteprima_Click(sender As Object, e As EventArgs) Handles anteprima.Click
         ' Mono leaves the preview's controller on the document, and stampa would print into a
-        ' preview again: the document gets its own back.
+        ' preview again: the document gets its own back. After a stampa that one is the print
+        ' dialog's, which Mono's preview keeps and prints through: the preview gets a plain one.
         Dim controllo = PrintDocument1.PrintController
+        PrintDocument1.PrintController = New StandardPrintController
         PrintPreviewDialog1.ShowDialog()
         PrintDocument1.PrintController = controllo
     End Sub

@@ -86,8 +86,9 @@ Public Sub v_mouse_up_c(ByVal g, ByVal es)
 
     End If
     ' Under Mono the button disabled below still gets the release of the same click: a disabled
-    ' button counts no more, as on Windows, where it gets no events.
-    If co = "c" And num1 <> g And f.inizio.Enabled = False And ct(num1).Enabled Then
+    ' button counts no more, as on Windows, where it gets no events. AndAlso: a click on the form
+    ' has no button to read.
+    If co = "c" AndAlso f.inizio.Enabled = False AndAlso num1 <> g AndAlso ct(num1).Enabled Then
         Beep()
         f.esatto.Text = "Sbagliato"
         f.esatto.Visible = True
