@@ -139,7 +139,7 @@ Module int15
                     Dim tx21 = New Font("arial", 20 * rsh, FontStyle.Bold)
                     Dim tx22 = New Font("arial", 20 * rsh, FontStyle.Bold)
 
-                    Dim tf1 = {tx1, tx2, tx3, tx4, tx5, tx6, tx7, tx8, tx9, tx10, tx11, tx12}
+                    Dim tf1 = {tx1, tx2, tx3, tx4, tx5, tx6, tx7, tx8, tx9, tx10, tx11, tx12, tx13, tx14, tx15, tx16, tx17, tx18, tx19, tx20, tx21, tx22}
                     ' 11 rows of 2 cells give 22 cells: a header pair, then class and pupil count.
                     ' 1^A, 1^B and 2^A are given, but their counts (cells 4, 6 and 8) are left
                     ' blank.
