@@ -141,7 +141,7 @@ Module int10
                     Dim progr_im(0) As Integer
                     p_im2(New Integer() {50, 50, 110}, New Integer() {520, 295, 295}, New Integer() {120, 127, 127}, New Double() {0.9, 1.22, 1.22}, progr_im)
                     pt(2).BringToFront() : pt(3).BringToFront()
-                    p_t({35}, {550}, {"La scrivania è lunga .. regoli arancioni."}, {1}, {530}, {Color.Yellow}, {Color.Black}, {New Font("Arial", 18 * rsh, FontStyle.Bold)})
+                    p_t({35}, {550}, {"La scrivania è larga .. regoli arancioni."}, {1}, {530}, {Color.Yellow}, {Color.Black}, {New Font("Arial", 18 * rsh, FontStyle.Bold)})
                     att_scrivi_etich_mezzo_t_att_sposta_im("7", tt(1), " regoli arancioni.", 2, {2, 3}, False)
                 End If
             ElseIf sotto_es > 1 Then
