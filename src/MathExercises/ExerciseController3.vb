@@ -896,14 +896,14 @@ Module int41
                     Case Is > 1
                         d = "Scrivi il risultato"
                         a = {"2"}
-                        b = {24}
+                        b = {2}
                         c = {1}
 
                         x_cart = New Integer(0) {}
                         y_cart = {d}
                         s_u = New Integer(0) {}
                         diametr = 1
-                        n = 5
+                        n = 6
                         n1 = 5
                         Call att_operaz(a, b, c, x_cart, y_cart, s_u, n, n1, diametr)
 
@@ -1174,14 +1174,14 @@ Module int41
                     Case Is > 1
                         d = "Scrivi il risultato"
                         a = {"0"}
-                        b = {24}
+                        b = {2}
                         c = {1}
 
                         x_cart = New Integer(0) {}
                         y_cart = {d}
                         s_u = New Integer(0) {}
                         diametr = 1
-                        n = 5
+                        n = 6
                         n1 = 5
                         Call att_operaz(a, b, c, x_cart, y_cart, s_u, n, n1, diametr)
 
@@ -1502,7 +1502,7 @@ Module int41
                         y_cart = {d}
                         s_u = New Integer(0) {}
                         diametr = 1
-                        n = 5
+                        n = 6
                         n1 = 5
                         Call att_operaz(a, b, c, x_cart, y_cart, s_u, n, n1, diametr)
 
