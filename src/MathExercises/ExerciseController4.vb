@@ -449,7 +449,7 @@ Module int53
                             att_abaco_mod_ok2(qu1, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                         End If
                     Case Is > 1
-                        att_abaco_mod_ok2(num, 3, 0, True) 'controlla errore e chiede conferma al click del mouse
+                        att_abaco_mod_ok2(num, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                 End Select
         End Select
     End Sub
@@ -1132,7 +1132,7 @@ Module int53
                         Dim doc = {"4"}
                         Dim dod = {5}
                         Dim doe = {4}
-                        Dim dof = {1, 0}
+                        Dim dof(0) As Integer
                         Dim dog = {dob}
                         Dim doh(0) As Integer
                         Dim rnd As Integer
@@ -1282,7 +1282,7 @@ Module int53
                             att_abaco_mod_ok2(num, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                         End If
                     Case Is > 1
-                        att_abaco_mod_ok2(num, 3, 0, True) 'controlla errore e chiede conferma al click del mouse
+                        att_abaco_mod_ok2(num, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                 End Select
 
             Case 9
@@ -1461,7 +1461,7 @@ Module int53
                         Dim doc = {"4"}
                         Dim dod = {5}
                         Dim doe = {4}
-                        Dim dof = {1, 0}
+                        Dim dof(0) As Integer
                         Dim dog = {dob}
                         Dim doh(0) As Integer
                         Dim rnd As Integer
@@ -1611,7 +1611,7 @@ Module int53
                             att_abaco_mod_ok2(num, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                         End If
                     Case Is > 1
-                        att_abaco_mod_ok2(num, 3, 0, True) 'controlla errore e chiede conferma al click del mouse
+                        att_abaco_mod_ok2(num, 4, 0, True) 'controlla errore e chiede conferma al click del mouse
                 End Select
 
             Case 9
