@@ -91,7 +91,7 @@ Module int29
                             att_ass_l2({2, 3, 1})
                         End If
                     Case > 1
-                        att_ass_l2({2, 5, 3, 4, 6, 1})
+                        att_ass_l2({2, 3, 1})
                 End Select
         End Select
     End Sub
