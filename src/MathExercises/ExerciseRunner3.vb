@@ -162,7 +162,7 @@ Module int09
                             att_risposta_c(1, False)
                         End If
                     Case > 1
-                        att_risposta_c(2, False)
+                        att_risposta_c(1, False)
                 End Select
         End Select
     End Sub
