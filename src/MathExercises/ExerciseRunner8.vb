@@ -217,7 +217,7 @@ Module int26
                                 att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 6, 1)
                         End Select
                     Case Is > 1
-                        att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 5, 1)
+                        att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 6, 1)
                 End Select
             Case Is = 4
                 Select Case sotto_es
@@ -284,7 +284,7 @@ Module int26
                                 att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 6, 1)
                         End Select
                     Case Is > 1
-                        att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 5, 1)
+                        att_operaz({"4", "5"}, {3, 2}, {5, 5}, {0}, New Object() {"Scrivi il risultato"}, {0}, 5, 6, 1)
                 End Select
             Case Is = 4
                 Select Case sotto_es
