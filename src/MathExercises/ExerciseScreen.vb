@@ -592,7 +592,7 @@ Module int27
 
                         'inserisci le cifre nella griglia
                         attiva.att_operaz({"6", "6"}, {3, 2},
-                                          {4, 4}, {0}, {"Scrivi il risultato"}, {0}, 5, 5, 1)
+                                          {4, 4}, {0}, {"Scrivi il risultato"}, {0}, 6, 5, 1)
 
                 End Select
 
