@@ -125,7 +125,7 @@ Module int50
                                 ' dm and 100 mm. Cards 6 to 8 give 1 cm, 10 mm and 20 mm.
                                 Dim testo() As String = {"2", "10", "1", "100", "100", "1", "10", "20"}
                                 Dim segni() As Integer = {1, 2, 3, 4, 5, 6, 7, 8}
-                                Dim unita() As String = {" centimetri.", " centimetri.", " decimetri.", " millimetri.", " centimetri.", " centimetri.", " millimetri.", " millimetri."}
+                                Dim unita() As String = {" centimetri.", " centimetri.", " decimetro.", " millimetri.", " centimetri.", " centimetro.", " millimetri.", " millimetri."}
                                 Dim caratteri() As Integer = New Integer(7) {2, 2, 2, 2, 2, 2, 2, 2}
                                 att_scrivi_tab_mezzo_t_6(testo, segni, tt, unita, caratteri, True)
                         End Select
@@ -133,7 +133,7 @@ Module int50
                         ' Must mirror the answer arrays in the "inizio" branch entry for entry.
                         Dim testo() As String = {"2", "10", "1", "100", "100", "1", "10", "20"}
                         Dim segni() As Integer = {1, 2, 3, 4, 5, 6, 7, 8}
-                        Dim unita() As String = {" centimetri.", " centimetri.", " decimetri.", " millimetri.", " centimetri.", " centimetri.", " millimetri.", " millimetri."}
+                        Dim unita() As String = {" centimetri.", " centimetri.", " decimetro.", " millimetri.", " centimetri.", " centimetro.", " millimetri.", " millimetri."}
                         Dim caratteri() As Integer = New Integer(7) {2, 2, 2, 2, 2, 2, 2, 2}
                         att_scrivi_tab_mezzo_t_6(testo, segni, tt, unita, caratteri, True)
                 End Select
