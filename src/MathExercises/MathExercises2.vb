@@ -35,9 +35,8 @@ Module int30
                 End If
             Else
                 If sotto_es > 1 Then
-                    ' Same answers as the setup step, counted within each question's pair: first,
-                    ' second, first.
-                    att_risposte_c({1, 2, 1}, False)
+                    ' Same answers as the setup step, as indexes into the six choices.
+                    att_risposte_c({1, 4, 5}, True)
                 End If
             End If
         End If
@@ -196,11 +195,11 @@ Module int30
                     p_t_7({35}, {200}, calc_posx(150, 68, 8, 1), calc_posy(100, 42, 8, 1), {"3 m = .. dm", "6 m = .. dm", "12 m = .. dm", "18 m = .. dm", "1 m = .. cm", "3 m = .. cm", "7 m = .. cm", "8 m = .. cm"}, 18, {Color.Yellow})
                     ' Answers follow the p_t_7 labels in order: metres to decimetres multiply by
                     ' 10 (3 m gives 30), and metres to centimetres by 100 (7 m gives 700).
-                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "100", "300", "700", "800"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " dm", " dm", " dm", " dm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
+                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "100", "300", "700", "800"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " cm", " cm", " cm", " cm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
                 End If
             Else
                 If sotto_es > 1 Then
-                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "100", "300", "700", "800"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " dm", " dm", " dm", " dm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
+                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "100", "300", "700", "800"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " cm", " cm", " cm", " cm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
                 End If
             End If
         ElseIf ne = 2 Then
@@ -214,7 +213,7 @@ Module int30
                 End If
             Else
                 If sotto_es > 1 Then
-                    att_risposte_c({5, 2, 6}, False)
+                    att_risposte_c({1}, False)
                 End If
             End If
         ElseIf ne = 3 Then
@@ -246,11 +245,11 @@ Module int30
                     p_t_7({35}, {200}, calc_posx(150, 68, 8, 1), calc_posy(100, 42, 8, 1), {"3 dm = .. cm", "6 dm = .. cm", "12 dm = .. cm", "18 dm = .. cm", "25 dm = .. cm", "36 dm = .. cm", "40 dm = .. cm", "65 dm = .. cm"}, 18, {Color.Yellow})
                     ' Decimetres to centimetres multiply by 10: 25 dm gives 250, and 65 dm gives
                     ' 650.
-                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "250", "360", "400", "650"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " dm", " dm", " dm", " dm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
+                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "250", "360", "400", "650"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" cm", " cm", " cm", " cm", " cm", " cm", " cm", " cm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
                 End If
             Else
                 If sotto_es > 1 Then
-                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "250", "360", "400", "650"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" dm", " dm", " dm", " dm", " dm", " dm", " dm", " dm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
+                    attiva_scrivi.att_scrivi_tab_mezzo_t_6({"30", "60", "120", "180", "250", "360", "400", "650"}, {1, 2, 3, 4, 5, 6, 7, 8}, tt, {" cm", " cm", " cm", " cm", " cm", " cm", " cm", " cm"}, {2, 2, 2, 2, 2, 2, 2, 2}, True)
                 End If
             End If
         ElseIf ne = 2 Then
@@ -263,7 +262,7 @@ Module int30
                 End If
             Else
                 If sotto_es > 1 Then
-                    att_risposte_c({5, 2, 6}, False)
+                    att_risposte_c({1}, False)
                 End If
             End If
         End If
