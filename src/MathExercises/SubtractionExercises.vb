@@ -229,7 +229,7 @@ Module int54
                             att_operaz_2(New String() {"4", "8", "9", "2", "5", "-"}, New Integer() {5, 4, 3, 2, 3, 2}, New Integer() {4, 4, 1, 1, 4, 4}, New Integer() {2, 3}, New Object() {""}, New Integer() {0}, 7, 5, 1)
                         End If
                     Case > 1
-                        att_operaz_2(New String() {"4", "8", "9", "2", "5", "-"}, New Integer() {5, 4, 3, 2, 3, 2}, New Integer() {4, 4, 1, 1, 4, 4}, New Integer() {2, 3}, New Object() {""}, New Integer() {5}, 7, 5, 1)
+                        att_operaz_2(New String() {"4", "8", "9", "2", "5", "-"}, New Integer() {5, 4, 3, 2, 3, 2}, New Integer() {4, 4, 1, 1, 4, 4}, New Integer() {2, 3}, New Object() {""}, New Integer() {0}, 7, 5, 1)
                 End Select
         End Select
     End Sub
@@ -432,7 +432,7 @@ Module int54
                             att_operaz_2(New String() {"6", "8", "5", "-"}, New Integer() {5, 4, 3, 2}, New Integer() {4, 4, 4, 4}, New Integer() {0}, New Object() {"Metti un trattino '-' al posto dello zero"}, New Integer() {3}, 7, 5, 1)
                         End If
                     Case > 1
-                        att_operaz_2(New String() {"6", "8", "5", "-"}, New Integer() {5, 4, 3, 2}, New Integer() {4, 4, 4, 4}, New Integer() {0}, New Object() {"Ricorda che lo zero è diventato 9 dopo il cambio"}, New Integer() {3}, 7, 5, 1)
+                        att_operaz_2(New String() {"6", "8", "5", "-"}, New Integer() {5, 4, 3, 2}, New Integer() {4, 4, 4, 4}, New Integer() {0}, New Object() {"Metti un trattino '-' al posto dello zero"}, New Integer() {3}, 7, 5, 1)
                 End Select
         End Select
     End Sub
