@@ -24,6 +24,8 @@ Module attiva_disegno
                     ' CInt rounds halves to even. With x = 10 and rsh = 1.25 the point is 12.5,
                     ' which becomes 12.
                     gfxPath.DrawLine(myPen, CInt(x * rsh), CInt(y * rsh), CInt(x1 * rsh), CInt(y1 * rsh))
+                    myPen.Dispose()
+                    gfxPath.Dispose()
                     att_linea = "esatto"
                 End If
             End If
@@ -84,7 +86,10 @@ Module attiva_disegno
                             colore_punti = colore_linea
                             Dim myPen As Pen = New Pen(colore_punti, spessore)
                             gfxPath.DrawLine(myPen, CLICCX(n_clic - 1), CLICCY(n_clic - 1), CLICCX(n_clic), CLICCY(n_clic))
+                            myPen.Dispose()
                         End If
+                        myBrush.Dispose()
+                        gfxPath.Dispose()
 
                         n_clic = n_clic + 1
                     End If
@@ -102,6 +107,8 @@ Module attiva_disegno
                                 ' The rectangle must match the one used when the dot was drawn, or
                                 ' part of the dot stays on screen.
                                 gfxPath3.FillEllipse(myBrush3, CLICCX(n_clic - 1), CLICCY(n_clic - 1), spessore * 2, spessore * 2)
+                                myBrush3.Dispose()
+                                gfxPath3.Dispose()
                             End If
 
                             ' This must stay before the n_clic > 1 test below. Swapped, a count of
@@ -123,6 +130,9 @@ Module attiva_disegno
 
                                 Dim myBrush As New SolidBrush(pannello.BackColor)
                                 gfxPath.FillEllipse(myBrush, CLICCX(n_clic), CLICCY(n_clic), spessore * 2, spessore * 2)
+                                myBrush.Dispose()
+                                myPen.Dispose()
+                                gfxPath.Dispose()
 
                                 CLICCX(n_clic) = Nothing
                                 CLICCY(n_clic) = Nothing
@@ -166,7 +176,7 @@ Module attiva_disegno
             CONTAA = 0
             mem_ultimo = -1
             rispo = mem_ultimo
-            rr = xall
+            rr = New Object(UBound(xall)) {}
             For a = 0 To UBound(rr)
                 rr(a) = -1
             Next
@@ -182,7 +192,7 @@ Module attiva_disegno
             y = memorizza(, , , , , , , , , , True, , , , , , , , )
             If op = "p" Then
                 If tipo = "mousedown" Then
-                    Dim risultati = rr
+                    Dim risultati(UBound(xall))
                     For a = 0 To UBound(risultati)
                         risultati(a) = val_p_int_ang2(xall(a) * rs, yall(a) * rs, alfall(a), alfall2(a), x, y, angall(a) * rs)
                     Next
@@ -222,12 +232,13 @@ Module attiva_disegno
     '--------------------------------------------------------------------------------------------------
 
     Public Sub att_risposte_ang(centrox, centroy, raggio, lung_ang, iniz, amp, color_a, color_b, spess, scroll)
-        ' A Static array is sized only once, from the centrox of the first call. A later exercise
-        ' with more angles than that would index past its end.
+        ' A Static array is first sized from the centrox of the first call, then resized from
+        ' centrox at the start of each exercise.
         Static ANNULLATO(UBound(centrox))
         Static cm, xall, yall, rallb, angall, alfall, ampall2, collall, collall2, spessall, sc, CONTAA, mem_ultimo, rispo
         Dim tipo_esercizio = sotto_es
         If tipo_esercizio = 1 Then
+            ReDim ANNULLATO(UBound(centrox))
             For a = 0 To UBound(ANNULLATO)
                 ANNULLATO(a) = -1
             Next
