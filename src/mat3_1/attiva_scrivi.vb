@@ -6,7 +6,7 @@ Module attiva_scrivi
     Public Sub att_scrivi_etich_mezzo_t_5(dato, ByVal indice, dato_succ, n_punt, scroll)
         ' Wraps the single values in one-element arrays so att_scrivi_tab_mezzo_t_6 handles one
         ' field as a table of one.
-        att_scrivi_tab_mezzo_t_6(New Object() {dato}, New Object() {indice}, variabili_public.tt, New Object() {dato_succ}, New Object() {n_punt}, True)
+        att_scrivi_tab_mezzo_t_6(New Object() {dato}, New Object() {indice}, variabili_public.tt, New Object() {dato_succ}, New Object() {n_punt}, scroll)
     End Sub
     ''' <summary>
     ''' Step machine for one text field with trailing text and placeholders, plus images that can be
@@ -437,7 +437,7 @@ Module attiva_scrivi
                                 End If
                                 If UCase(d_succ) <> UCase(ChrW(dato_su)) Then gen.errore()
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If d_succ = ChrW(dato_su) Then
+                                    If UCase(d_succ) = UCase(ChrW(dato_su)) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
