@@ -301,7 +301,7 @@ ritorno()
 End Sub
 
 Private Sub puls21_t_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-memorizza(True, Nothing, "t", 21, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "keypress",Nothing,Nothing,Nothing,Asc(e.KeyChar), Nothing, Nothing)
+memorizza(True, Nothing, "t", 21, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "keypress",Nothing,Nothing,Nothing,AscW(e.KeyChar), Nothing, Nothing)
 e.KeyChar = ""
 ritorno()
 End Sub
