@@ -109,7 +109,7 @@ Module int44
 
                             ' Cards 2 to 8 use only the digits 2, 1 and 0, placed in different
                             ' positions.
-                            Dim num = Choose(ne, 27, 20, 200, 210, 2000, 2100, 2010, 2001)
+                            num = Choose(ne, 27, 20, 200, 210, 2000, 2100, 2010, 2001)
                             ' The abacus is created only for card 1. Later cards redraw their
                             ' number on the existing abacus through pt.
                             If ne = 1 Then prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, num)
