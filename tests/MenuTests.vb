@@ -151,6 +151,11 @@ Public Class MenuTests
                 Assert.Equal("86", lt(3).Text)
                 Premi(ct(1))
                 Assert.Equal(-1, n_intervento)
+                ' A file shorter than the 60 lessons shows what it holds.
+                File.WriteAllLines("voti.txt", {"96"})
+                Premi(ct(63))
+                Assert.Equal(Color.Yellow, lt(1).BackColor)
+                Assert.Equal("", lt(2).Text)
                 fm.Close()
             End Sub)
         File.Delete("voti.txt")

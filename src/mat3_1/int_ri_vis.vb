@@ -230,10 +230,10 @@ Module int_ri_vis
         If Exists(percorso2) Then
             ' File line k goes to pagella2(k-1) and to label lt(k), for k from 1 to 60.
             Dim voto2 As String() = ReadAllLines(percorso2)
-            For a = 0 To 59
+            For a = 0 To Math.Min(59, voto2.Length - 1)
                 pagella2(a) = (voto2(a))
             Next
-            For a = 0 To 59
+            For a = 0 To Math.Min(59, voto2.Length - 1)
                 lt(a + 1).text = voto2(a)
             Next
         End If
