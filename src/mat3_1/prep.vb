@@ -19,7 +19,7 @@ Module prep
         x_p = {180, 70, 70}
         y_p = {100, 150, 170}
         dati = {"Tatiera a video", "Cronometro", "0.0"}
-        g = {New Font("arial", 8 * rsh, FontStyle.Bold), "arial", 10 * rs, FontStyle.Bold, "arial", 24 * rs, FontStyle.Bold}
+        g = {New Font("arial", 8 * rsh, FontStyle.Bold), New Font("arial", 10 * rs, FontStyle.Bold), New Font("arial", 24 * rs, FontStyle.Bold)}
         bordo = {2}
         colf = {1}
         car = {Color.DarkGray, Color.DarkGray, Color.White}
@@ -221,13 +221,12 @@ Module prep
 
             'controlla se il file "voti.txt" esiste se esiste lo legge subito  nella 'pagella2()'
             If System.IO.File.Exists(fileName) Then
-                ' The file must hold at least 60 lines, or indexing lines(a) fails. Labels lt(1)
-                ' to lt(60) mirror the 60 stored grades.
+                ' Labels lt(1) to lt(60) mirror the stored grades, at most 60.
                 Dim lines() As String = System.IO.File.ReadAllLines(fileName)
-                For a = 0 To 59
+                For a = 0 To Math.Min(59, lines.Length - 1)
                     pagella2(a) = lines(a)
                 Next
-                For a = 0 To 59
+                For a = 0 To Math.Min(59, lines.Length - 1)
 
                     lt(a + 1).text = lines(a)
 
