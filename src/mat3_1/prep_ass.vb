@@ -132,8 +132,8 @@ Module prep_ass
         'disegno immagine
         bordo_rif = New Integer(0) {}
         dx = calc_posx(x + (dist_or), dist_vert, UBound(imm) + 1, 1)
-        ' The pictures start one band height (alt) below y.
-        dy = calc_posy(y + l_ris(0), dist_vert, UBound(imm) + 1, 1)
+        ' The pictures start at y, level with the reference rows.
+        dy = calc_posy(y, dist_vert, UBound(imm) + 1, 1)
 
         Call p_im2(dx, dy, imm, {coeff}, bordo_rif)
 
