@@ -52,11 +52,11 @@ Module prep_blocch_abaco
             parte_utile(b) = num_letto
             num_letto = 0
         Next
-        Dim risultato As Integer
+        Dim risultato As Decimal
         risultato = 0
         For a = 0 To UBound(parte_utile)
             ' Rod a has weight 10^(aste_int-1-a), so the last integer rod is units. With
-            ' aste_int=3 and counts 1,2,3 the result is 123. The sum is stored in an Integer.
+            ' aste_int=3 and counts 1,2,3 the result is 123. The sum is stored in a Decimal.
             risultato = risultato + parte_utile(a) * 10 ^ (UBound(parte_utile) - aste_d - a)
         Next
         Return risultato
