@@ -24,6 +24,8 @@ Module prep_disegno
         For cont = 0 To UBound(x)
             g.FillEllipse(color_b, CInt(x(cont) * rsh), CInt(y(cont) * rsh), spess, spess)
         Next
+        color_b.Dispose()
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' Draws an angle sector at every vertex. x and y need at least two elements, because x(1) is
@@ -69,6 +71,8 @@ Module prep_disegno
         Dim xf As Single = CInt(x * rsh)
         Dim yf As Single = CInt(y * rsh)
         g.DrawString(testo, ft, Brushes_c, xf, yf)
+        ft.Dispose()
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' Centre and radius are used as given, with no rs or rsh scaling. Angles are in degrees,
@@ -83,6 +87,8 @@ Module prep_disegno
         Dim ia As Single = iniz_ang
         Dim ea As Single = amp
         g.FillPie(b, cx - r, cy - r, r * 2, r * 2, ia, ea)
+        b.Dispose()
+        g.Dispose()
     End Sub
     Public Sub p_sett_circ2(ByVal x1, ByVal x2, ByVal x3, ByVal y1, ByVal y2, ByVal y3, ByVal raggio, ByVal spess, ByVal color_a, ByVal color_b)
         Dim iniz_ang, amp_ang, fin_ang
@@ -103,7 +109,7 @@ Module prep_disegno
         Dim color As Color
         color = New Color
         color = color_b
-        Dim penna = New Pen(Color.Black, spess)
+        Dim penna = New Pen(color, spess)
         For cont = 0 To UBound(x) - 1
             a = Math.Ceiling(x(cont) * rs)
             b = Math.Ceiling(y(cont) * rs)
@@ -118,6 +124,8 @@ Module prep_disegno
         c = Math.Ceiling(x(0) * rs)
         d = Math.Ceiling(y(0) * rs)
         g.DrawLine(penna, a, b, c, d)
+        penna.Dispose()
+        g.Dispose()
     End Sub
     Public Sub p_linea_spezz(ByVal x, ByVal y, ByVal colore, ByVal spess)
         Dim a, b, c, d As Integer
@@ -134,6 +142,8 @@ Module prep_disegno
             d = Math.Ceiling(y(cont + 1) * rs)
             g.DrawLine(penna, a, b, c, d)
         Next
+        penna.Dispose()
+        g.Dispose()
     End Sub
 
     Public Function val_p_int_ang(ByVal x1, ByVal x2, ByVal x3, ByVal y1, ByVal y2, ByVal y3, ByVal x, ByVal y)
@@ -241,6 +251,7 @@ Module prep_disegno
         Dim iniz_ang1 = iniz_ang
         Dim amp_ang1 = iniz_ang + amp
         If ang < 0 Then ang = ang + 360
+        If ang < iniz_ang1 Then ang = ang + 360
         ua = iniz_ang1
         ub = amp_ang1
         Dim control_punto As Single
@@ -329,6 +340,10 @@ Module prep_disegno
         ea = ampiezza
         ' Redrawing the arc in the back colour leaves only the two arms of the outline visible.
         g.DrawArc(penna1, cent_x - r, cent_y - r, r * 2, r * 2, ia, ea)
+        penna1.Dispose()
+        penna.Dispose()
+        new_color.Dispose()
+        g.Dispose()
     End Function
 End Module
 End Namespace
