@@ -56,9 +56,8 @@ Module prep_ins
             For a = 0 To UBound(x, 1)
                 x0(a) = x(a) + dx(0)
             Next
-        End If
-        ' One offset per point. With a one-point x, both branches run and give the same result.
-        If UBound(dx, 1) = UBound(x, 1) Then
+            ' One offset per point. With a one-point x, only the single-offset branch runs.
+        ElseIf UBound(dx, 1) = UBound(x, 1) Then
             For a = 0 To UBound(x, 1)
                 x0(a) = x(a) + dx(a)
             Next
@@ -67,8 +66,7 @@ Module prep_ins
             For a = 0 To UBound(x, 1)
                 y0(a) = y(a) + dy(0)
             Next
-        End If
-        If UBound(dy, 1) = UBound(x, 1) Then
+        ElseIf UBound(dy, 1) = UBound(x, 1) Then
             For a = 0 To UBound(x, 1)
                 y0(a) = y(a) + dy(a)
             Next
