@@ -47,6 +47,7 @@ Module vecchie
             n_giusti = 0
             ultimo = -1
             indice = -1
+            ReDim memPoint(UBound(x1))
 
             ' memPoint is Static, so it is reset here at every new exercise. Otherwise sectors
             ' from an earlier run would stay counted.
