@@ -409,11 +409,10 @@ Module carica_ct
         ' ma keeps 0 for any mouse button other than left or right, for example middle or the
         ' extra side buttons. The event is still recorded, just with ma = 0.
         Dim ma As Integer = 0
-        ' 1048576 is MouseButtons.Left and 2097152 is MouseButtons.Right, so ma becomes 1 for left
-        ' and 2 for right. e.Button names the single button that changed, so at most one of these
-        ' two tests matches.
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        ' ma becomes 1 for left and 2 for right. e.Button names the single button that changed,
+        ' so at most one of these two tests matches.
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         ' The position passed is the button's own Left and Top inside f, not the pointer position.
         ' The pointer position is e.X and e.Y, relative to the button, and goes unused. Example:
         ' with ct(1) at Left 40, Top 100, a right press passes ma 2, number 1, then 40 and 100,
@@ -429,57 +428,57 @@ Module carica_ct
     ''' </summary>
     Private Sub puls2(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 2, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls3(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 3, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls4(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 4, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls5(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 5, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls6(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 6, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls7(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 7, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls8(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 8, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls9(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 9, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
@@ -489,351 +488,351 @@ Module carica_ct
     ''' </summary>
     Private Sub puls10(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 10, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls11(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 11, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls12(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 12, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls13(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 13, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls14(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 14, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls15(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 15, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls16(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 16, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls17(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 17, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls18(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 18, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls19(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 19, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls20(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 20, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls21(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 21, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls22(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 22, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls23(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 23, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls24(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 24, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls25(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 25, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls26(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 26, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls27(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 27, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls28(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 28, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls29(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 29, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls30(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 30, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls31(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 31, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls32(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 32, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls33(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 33, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls34(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 34, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls35(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 35, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls36(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 36, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls37(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 37, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls38(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 38, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls39(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 39, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls40(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 40, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls41(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 41, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls42(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 42, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls43(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 43, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls44(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 44, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls45(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 45, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls46(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 46, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls47(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 47, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls48(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 48, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls49(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 49, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls50(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 50, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls51(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 51, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls52(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 52, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls53(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 53, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls54(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 54, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls55(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 55, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls56(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 56, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls57(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 57, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls58(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 58, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls59(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 59, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
@@ -842,8 +841,8 @@ Module carica_ct
     ''' </summary>
     Private Sub puls60(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 60, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
@@ -853,22 +852,22 @@ Module carica_ct
     ''' </summary>
     Private Sub puls61(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 61, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls62(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 62, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
     Private Sub puls63(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 63, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
@@ -877,8 +876,8 @@ Module carica_ct
     ''' </summary>
     Private Sub puls64(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 64, sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
@@ -889,10 +888,10 @@ Module carica_ct
     ''' </summary>
     Private Sub puls1_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
+        If e.Button = MouseButtons.Left Then ma = 1
         ' On release, e.Button is the button just let go, so ma tells which button ended the click
         ' by the same 1 and 2 rule.
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Right Then ma = 2
         ' The same number and position as the press are passed; only "mouseup" tells the two
         ' records apart. A full click on ct(1) to ct(60) passes two records in order, "mousedown"
         ' then "mouseup", each followed by its own ritorno call.
@@ -902,407 +901,407 @@ Module carica_ct
     End Sub
     Private Sub puls2_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 2, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls3_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 3, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls4_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 4, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls5_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 5, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls6_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 6, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls7_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 7, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls8_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 8, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls9_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 9, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls10_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 10, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls11_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 11, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls12_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 12, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls13_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 13, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls14_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 14, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls15_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 15, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls16_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 16, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls17_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 17, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls18_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 18, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls19_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 19, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls20_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 20, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls21_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 21, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls22_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 22, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls23_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 23, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls24_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 24, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls25_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 25, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls26_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 26, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls27_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 27, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls28_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 28, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls29_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 29, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls30_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 30, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls31_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 31, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls32_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 32, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls33_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 33, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls34_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 34, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls35_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 35, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls36_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 36, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls37_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 37, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls38_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 38, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls39_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 39, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls40_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 40, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls41_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 41, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls42_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 42, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls43_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 43, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls44_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 44, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls45_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 45, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls46_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 46, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls47_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 47, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls48_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 48, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls49_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 49, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls50_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 50, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls51_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 51, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls52_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 52, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls53_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 53, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls54_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 54, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls55_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 55, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls56_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 56, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls57_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 57, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls58_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 58, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
     Private Sub puls59_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 59, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
@@ -1311,8 +1310,8 @@ Module carica_ct
     ''' </summary>
     Private Sub puls60_up(sender As Object, e As MouseEventArgs)
         Dim ma As Integer = 0
-        If e.Button = 1048576 Then ma = 1
-        If e.Button = 2097152 Then ma = 2
+        If e.Button = MouseButtons.Left Then ma = 1
+        If e.Button = MouseButtons.Right Then ma = 2
         memorizza(True, ma, "c", 60, sender.left, sender.top, , , , , , , "mouseup")
         ritorno()
     End Sub
