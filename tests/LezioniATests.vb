@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10 for lessons 5, 9, 10, 11, 13, 14 and 15, from the first card to the grade. Where an
+''' Lessons 5, 9, 10, 11, 13, 14 and 15, from the first card to the grade. Where an
 ''' exercise asks again for an input already tried, it is passed with the hint or skipped.
 ''' </summary>
 Public Class LezioniATests

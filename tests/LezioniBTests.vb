@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10 for lessons 18, 19, 20, 22, 26, 27 and 28, from the first card to the grade.
+''' Lessons 18, 19, 20, 22, 26, 27 and 28, from the first card to the grade.
 ''' </summary>
 Public Class LezioniBTests
     <Fact>

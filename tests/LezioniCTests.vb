@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10 for lessons 29, 30, 33, 36, 40, 41 and 45, from the first card to the grade.
+''' Lessons 29, 30, 33, 36, 40, 41 and 45, from the first card to the grade.
 ''' </summary>
 Public Class LezioniCTests
     ' Takes n off the abacus of three rods with right clicks on the labels of its rods.

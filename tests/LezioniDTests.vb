@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10 for lessons 48, 50, 53, 54, 55 and 58, from the first card to the grade.
+''' Lessons 48, 50, 53, 54, 55 and 58, from the first card to the grade.
 ''' </summary>
 Public Class LezioniDTests
     <Fact>

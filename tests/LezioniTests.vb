@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10 for the lessons of mat3_1: int60 and int44, from the first card to the grade.
+''' The lessons of mat3_1, int60 and int44, from the first card to the grade.
 ''' </summary>
 Public Class LezioniTests
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 4: the start on the menu int_1, Spiegazioni, a lesson's goal, Chiudi.
+''' The start on the menu int_1, Spiegazioni, a lesson's goal, Chiudi.
 ''' </summary>
 Public Class MenuTests
     ' The print jobs that CUPS knows of, finished or not.

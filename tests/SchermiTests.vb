@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 7 to 9: int00 between the menu and a lesson, the licence screen int_codice with int_istr,
+''' int00 between the menu and a lesson, the licence screen int_codice with int_istr,
 ''' and the worksheets int_schede.
 ''' </summary>
 Public Class SchermiTests
