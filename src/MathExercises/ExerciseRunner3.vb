@@ -131,7 +131,7 @@ Module int09
                             Dim a, b As String
                             a = "Luca e Fabio vogliono sapere quale delle loro due bottiglie può contenere più acqua. "
                             b = "Luca con il contenuto della sua bottiglia riempie 10 bicchieri e Fabio ne riempie 14."
-                            p_cons8(a & b & Chr(13) & "Leggi le affermazioni scritte nei pulsanti in fondo e indica quella esatta.", 120, 12, 12, 5, True, "", 1)
+                            p_cons8(a & b & vbCr & "Leggi le affermazioni scritte nei pulsanti in fondo e indica quella esatta.", 120, 12, 12, 5, True, "", 1)
                             ' The scale is 0.85, applied to image 108 placed at 10, 400.
                             p_im2(New Integer() {10}, New Integer() {400}, New Integer() {108}, {0.85}, New Integer() {0})
                             p_risposta_c_6(5, 430, 550, 70, 12, {"Con la bottiglia di Fabio si sono riempiti 14 bicchieri e con quella di Luca solo 10 perciò quella di Fabio contiene più acqua.", "Non si può sapere con esattezza quale bottiglia contiene più acqua perchè non hanno usato bicchieri della stessa grandezza."})
@@ -156,7 +156,7 @@ Module int09
                             Dim a, b As String
                             a = "Ora Fabio e Luca hanno misurato il contenuto delle loro bottiglie (la capacità) usando bicchieri della stessa grandezza. "
                             b = "Quale delle due bottiglie ha maggior capacità?"
-                            p_cons8(a & Chr(13) & b, 80, 12, 12, 5, True, "", 1)
+                            p_cons8(a & vbCr & b, 80, 12, 12, 5, True, "", 1)
                             p_im2(New Integer() {10}, New Integer() {400}, New Integer() {109}, {0.85}, New Integer() {0})
                             p_risposta_c_6(5, 430, 550, 70, 12, {"Quella di Luca.", "Quella di Fabio."})
                             att_risposta_c(1, False)
@@ -207,7 +207,7 @@ Module int09
                             a = "Osserva queste due bilance: per equilibrare il peso del libro ci vogliono 5 cilindri di ferro mentre per equilibrare il pacco ce ne vogliono 3."
                             b = "Rispondi: pesa di più il libro o il pacco?"
                             'presentazione
-                            p_cons8(a & Chr(13) & b, 100, 12, 12, 5, True, "", 1)
+                            p_cons8(a & vbCr & b, 100, 12, 12, 5, True, "", 1)
                             'm
                             p_im2(New Integer() {10, 280}, New Integer() {300, 300}, New Integer() {112, 113}, {0.85}, New Integer() {0})
                             p_risposta_c_6(200, 330, 200, 40, 12, {"Il libro.", "Il pacco."})

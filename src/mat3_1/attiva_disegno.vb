@@ -12,7 +12,7 @@ Module attiva_disegno
         'chiamata da ripeti in coordinate.att
         If attivato = "p" Then
             If tipo = "keydown" Then
-                If ev = 32 Then '32= lo eseguo spazio
+                If ev = Keys.Space Then 'lo eseguo spazio
                     Dim colore_punti As Color = New Color                                       'colore dei punti
                     colore_punti = colo
                     ' Focus moves to the panel so later key presses reach it.
@@ -99,7 +99,7 @@ Module attiva_disegno
                     If tipo = "keydown" Then
                         ' The key code comes from the same memorizza slot that att_linea reads as
                         ' ev.
-                        If YY = 32 Then '32 = tasto spazio
+                        If YY = Keys.Space Then 'tasto spazio
                             If n_clic = 1 Then
                                 Dim gfxPath3
                                 gfxPath3 = pannello.CreateGraphics()

@@ -213,7 +213,7 @@ Module prep_sh
         End If
         ' No border is drawn, and the chosen image is stretched to fill each box.
         For c = a To b
-            variabili_public.s1_t(c).BorderStyle = 0
+            variabili_public.s1_t(c).BorderStyle = BorderStyle.None
         Next
         For c = a To b
             variabili_public.s1_t(c).SizeMode = PictureBoxSizeMode.StretchImage
