@@ -100,7 +100,7 @@ Module int05
         End If
 
       Case Is > 1
-        att_scrivi_etich_mezzo_t(CStr(Choose(ne, "piccoli", "rossi", "sottili", "quadrati")), tt(1), ".", 7, False)
+        att_scrivi_etich_mezzo_t(Choose(ne, "piccoli", "rossi", "sottili", "quadrati"), tt(1), ".", 7, False)
 
     End Select
 

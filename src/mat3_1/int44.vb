@@ -7,7 +7,7 @@ Module int44
                 Select Case sotto_es
                     Case 1
                         Dim _ok = gen.memorizza(key:=True)
-                        Dim _nuo = gen.memorizza(azzera:=True)
+                        gen.memorizza(azzera:=True)
                         ' The screen is built only when memorizza(key:=True) returns "inizio".
                         ' Otherwise this sub-step does nothing.
                         If _ok = "inizio" Then
@@ -60,7 +60,7 @@ Module int44
                         ' Read and cleared only in the first sub-step, as in exercise 1: the later
                         ' sub-steps read the pupil's input from the record.
                         Dim _ok = gen.memorizza(key:=True)
-                        Dim _nuo = gen.memorizza(azzera:=True)
+                        gen.memorizza(azzera:=True)
                         If _ok = "inizio" Then
                             gen.scarica_es()
 
@@ -214,7 +214,7 @@ Module int44
                         ' Read and cleared only in the first sub-step, as in exercise 1: the later
                         ' sub-steps read the pupil's input from the record.
                         Dim _ok = gen.memorizza(key:=True)
-                        Dim _nuo = gen.memorizza(azzera:=True)
+                        gen.memorizza(azzera:=True)
                         If _ok = "inizio" Then
                             Dim _righe As String = "Rappresenta sull'abaco il numero scritto nell'etichetta bianca e poi premi 'Invio'."
                             Dim _Righe2 = prep_testo.spieg_abaco

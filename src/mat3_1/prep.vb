@@ -52,7 +52,6 @@ Module prep
         x_p = calc_posx(x, 0, UBound(dati) + 1, 1)
         y_p = calc_posy(y, alt(0), UBound(dati) + 1, 1)
         car1 = {Color.DarkGray}
-        dati = dati
 
         p_c(alt, table, dati, x_p, y_p, car1, fo)
 

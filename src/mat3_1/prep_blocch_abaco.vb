@@ -101,9 +101,7 @@ Module prep_blocch_abaco
         Dim h = {alt_ventaglio}
         Dim calc_x = gen.calc_posx(x_zero_testi, dist_or, num_x, num_y)
         Dim calc_y = gen.calc_posy(y_zero_testi, dist_or, num_x, num_y)
-        Dim num_stamp = colo_n_test
-        Dim stampa_lettera = testi
-        prep_la.p_l(h, largh, stampa_lettera, calc_x, calc_y, num_stamp, font_testo, w_testo, w_line, c_testo)
+        prep_la.p_l(h, largh, testi, calc_x, calc_y, colo_n_test, font_testo, w_testo, w_line, c_testo)
 
         For a = 1 To UBound(calc_x) + 1
             lt(a).BringToFront()
@@ -134,8 +132,7 @@ Module prep_blocch_abaco
         h = {alt_aste}
         calc_x = gen.calc_posx(x_zero_testi, dist_or, num_x, num_y)
         calc_y = gen.calc_posy(y_zero_testi, dist_or, num_x, num_y)
-        num_stamp = colo_p
-        prep_imm.p_p1_t(h, largh, calc_x, calc_y, w_back, w_line, num_stamp)
+        prep_imm.p_p1_t(h, largh, calc_x, calc_y, w_back, w_line, colo_p)
 
         Dim abaco_int = Int(alt / 10)
         Dim s_loss = Int(alt / 10)
@@ -232,9 +229,7 @@ Module prep_blocch_abaco
         calc_x = {x_orig}
         ' Placed level with the tops of the rods.
         calc_y = {y_orig + 15 - alt_aste}
-        num_stamp = {Color.Yellow}
-        stampa_lettera = {num}
-        prep_la.p_l(h, largh, stampa_lettera, calc_x, calc_y, num_stamp, font_testo, w_testo, w_line, c_testo)
+        prep_la.p_l(h, largh, {num}, calc_x, calc_y, {Color.Yellow}, font_testo, w_testo, w_line, c_testo)
     End Sub
     ''' <summary>
     ''' Lays out nine blocks of each kind with their three coloured panels and disables all blocks.

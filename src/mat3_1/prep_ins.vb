@@ -43,12 +43,11 @@ Module prep_ins
 
     End Sub
     Sub p_blocc_log(ByVal dx, ByVal dy, ByVal x, ByVal y, ByVal grand, ByVal imm)
-        Dim spess, x0, y0, grandez
+        Dim spess, x0, y0
         ' x0 and y0 refer to the same arrays as x and y, so the shifted positions are also written
         ' into the caller's arrays.
         x0 = x
         y0 = y
-        grandez = imm
 
         ' A single offset shifts every point, e.g. x {10, 20} with dx {5} gives {15, 25}. An
         ' offset array of any other length leaves that axis unshifted.
@@ -73,7 +72,7 @@ Module prep_ins
         End If
         spess = New Integer(0) {}
 
-        p_im2(x0, y0, grandez, grand, spess)
+        p_im2(x0, y0, imm, grand, spess)
 
     End Sub
     Sub p_nome_ins(ByVal x1, ByVal y1, ByVal x2, ByVal y2, ByVal color)

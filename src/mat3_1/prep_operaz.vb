@@ -22,13 +22,13 @@ Module prep_operaz
             tut(pos(a) - 1) = cifr(a)
         Next
 
-        Dim ch(0) 'testi
+        Dim larg_c(0)
 
-        ch(0) = larg 'testo
+        larg_c(0) = larg
 
-        Dim [char](0) 'caratteri
+        Dim alt_c(0)
 
-        [char](0) = alt 'testo
+        alt_c(0) = alt
 
         Dim px
         Dim py
@@ -36,8 +36,6 @@ Module prep_operaz
         px = calc_posx(x, larg - 1, rig, col)
         py = calc_posy(y, alt - 1, rig, col)
 
-
-        Dim stri = tut
 
         Dim f(0) As Font
         f(0) = New Font("arial", car * rsh, FontStyle.Bold) 'font dei caratteri
@@ -47,7 +45,7 @@ Module prep_operaz
         Dim c2(0) As Color 'colore di sfondo
         c1(0) = Color.Black
         c2(0) = Color.Transparent
-        p_op([char], ch, stri, px, py, f, p, v, c1, c2)
+        p_op(alt_c, larg_c, tut, px, py, f, p, v, c1, c2)
 
         'LINEE
 
