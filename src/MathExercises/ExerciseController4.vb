@@ -165,14 +165,14 @@ Module int53
                             p_l1_11(tip, tav, don, pos2, pos34, fon, bet, bef, col1, col2)
 
                             'che fare dopo
-                            Dim doa = "0"
-                            Dim dob = "9"
-                            Dim doc = "0"
-                            Dim dod = "9"
-                            Dim doe = "3"
-                            Dim dof = "4"
-                            Dim dog = "Il cambio"
-                            Dim doh = "Il doppio cambio"
+                            Dim risp1 = "0"
+                            Dim risp2 = "9"
+                            Dim risp3 = "0"
+                            Dim risp4 = "9"
+                            Dim risp5 = "3"
+                            Dim risp6 = "4"
+                            Dim risp7 = "Il cambio"
+                            Dim risp8 = "Il doppio cambio"
                             tav = {150} 'alt_tav della domanda
                             tip = {30}
                             pos2 = calc_posx(255, 150, 4, 2) 'calcola posizione assex postit
@@ -180,7 +180,7 @@ Module int53
                             ' Answer options come in pairs, one pair per question, in the order d1
                             ' to d4: units 0 or 9, tens 0 or 9, hundreds 3 or 4, then the kind of
                             ' exchange.
-                            don = {doa, dob, doc, dod, doe, dof, dog, doh}
+                            don = {risp1, risp2, risp3, risp4, risp5, risp6, risp7, risp8}
                             Dim al1 = 12
                             p_c_6(tip, tav, pos2, pos34, al1, don)
                             ' The indices count from 1 into don: 2 = "9" units, 4 = "9" tens, 5 =
@@ -249,21 +249,21 @@ Module int53
                             p_l1_11(tip, tav, don, pos2, pos34, fon, bet, bef, col1, col2)
 
                             'che fare dopo
-                            Dim doa = "9"
-                            Dim dob = "7"
-                            Dim doc = "9"
-                            Dim dod = "7"
-                            Dim doe = "3"
-                            Dim dof = "2"
-                            Dim dog = "Il cambio"
-                            Dim doh = "Il doppio cambio"
+                            Dim risp1 = "9"
+                            Dim risp2 = "7"
+                            Dim risp3 = "9"
+                            Dim risp4 = "7"
+                            Dim risp5 = "3"
+                            Dim risp6 = "2"
+                            Dim risp7 = "Il cambio"
+                            Dim risp8 = "Il doppio cambio"
                             tav = {150} 'alt_tav della domanda
                             tip = {30}
                             pos2 = calc_posx(255, 150, 4, 2) 'calcola posizione assex postit
                             pos34 = calc_posy(180, 120, 4, 2) 'calcola posizione assey postit
                             ' Pairs per question: units 9 or 7, tens 9 or 7, hundreds 3 or 2, then
                             ' the kind of exchange.
-                            don = {doa, dob, doc, dod, doe, dof, dog, doh}
+                            don = {risp1, risp2, risp3, risp4, risp5, risp6, risp7, risp8}
                             Dim al1 = 12
                             p_c_6(tip, tav, pos2, pos34, al1, don)
                             ' 2 = "7" units, 3 = "9" tens, 6 = "2" hundreds, 8 = "Il doppio
@@ -312,18 +312,18 @@ Module int53
                             p_t5_10(wid, tav, don, pos2, pos34, col1, col2, fon)
 
                             'che fare dopo
-                            Dim doa() = {"7", "9", "2"}
-                            Dim dob = {1, 2, 3}
-                            ' doa holds the expected text for each box in question order, and dob
-                            ' the matching box numbers. There is one entry per question d1 to d3.
-                            att_scrivi_tab_t5_3(doa, dob, True)
+                            Dim dati() = {"7", "9", "2"}
+                            Dim indici = {1, 2, 3}
+                            ' dati holds the expected text for each box in question order, and
+                            ' indici the matching box numbers. There is one entry per question d1 to d3.
+                            att_scrivi_tab_t5_3(dati, indici, True)
                         End If
                     Case Is > 1
                         ' Same expected answers as the first sub-step. A change to the abacus
                         ' number must be repeated here.
-                        Dim doa() = {"7", "9", "2"}
-                        Dim dob = {1, 2, 3}
-                        att_scrivi_tab_t5_3(doa, dob, True)
+                        Dim dati() = {"7", "9", "2"}
+                        Dim indici = {1, 2, 3}
+                        att_scrivi_tab_t5_3(dati, indici, True)
                 End Select
         End Select
     End Sub
@@ -363,16 +363,16 @@ Module int53
                             p_t5_10(wid, tav, don, pos2, pos34, col1, col2, fon)
 
                             'che fare dopo
-                            Dim doa() = {"5", "9", "4"}
-                            Dim dob = {1, 2, 3}
+                            Dim dati() = {"5", "9", "4"}
+                            Dim indici = {1, 2, 3}
                             ' The expected answers 5, 9, 4 are the units, tens and hundreds of
                             ' 495.
-                            att_scrivi_tab_t5_3(doa, dob, True)
+                            att_scrivi_tab_t5_3(dati, indici, True)
                         End If
                     Case Is > 1
-                        Dim doa() = {"5", "9", "4"}
-                        Dim dob = {1, 2, 3}
-                        att_scrivi_tab_t5_3(doa, dob, True)
+                        Dim dati() = {"5", "9", "4"}
+                        Dim indici = {1, 2, 3}
+                        att_scrivi_tab_t5_3(dati, indici, True)
                 End Select
         End Select
     End Sub
@@ -487,12 +487,12 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {4.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 20
                             ' 6 columns by 5 rows. Every att_operaz_2 call of this exercise passes
-                            ' the same nrix and nriy.
-                            nrix = 6 : nriy = 5
-                            p_operaz(350, 200, 30, 30, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            ' the same col and rig.
+                            col = 6 : rig = 5
+                            p_operaz(350, 200, 30, 30, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             ' lin_t(2) and lin_t(3) are placed by hand against the grid p_operaz
                             ' draws from (350, 200) with 30-unit cells. Their Left values 413 and
@@ -535,39 +535,37 @@ Module int53
                             p_cons8(t1, 100, 14, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
-                            ' Units: 12 - 4 = 8. Going by the other steps, dod is the column and
-                            ' doe the row on the grid drawn at ne 1. Column 4 holds the units and
-                            ' row 4 is the result line under the subtrahend.
-                            Dim doc = {"8"}
-                            Dim dod = {4}
-                            Dim doe = {4}
-                            ' dof is {1, 0} on the step that subtracts with the exchange, {1} on
+                            Dim testo = "Scrivi il risultato"
+                            ' Units: 12 - 4 = 8. On the grid drawn at ne 1, column 4 holds the units
+                            ' and row 4 is the result line under the subtrahend.
+                            Dim cifre = {"8"}
+                            Dim colonne = {4}
+                            Dim righe = {4}
+                            ' cambi is {1, 0} on the step that subtracts with the exchange, {1} on
                             ' the step that writes the exchanged tens, and a single 0 elsewhere.
-                            Dim dof = {1, 0}
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            ' This local rnd hides VB's Rnd function for the rest of the block. It
-                            ' is passed as 1, like dg in the one-call exercises.
-                            Dim rnd As Integer
+                            Dim cambi = {1, 0}
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            ' aiuto is passed as 1, as in the one-call exercises.
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"8"}
-                        Dim dod = {4}
-                        Dim doe = {4}
-                        Dim dof = {1, 0}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"8"}
+                        Dim colonne = {4}
+                        Dim righe = {4}
+                        Dim cambi = {1, 0}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 4
@@ -577,34 +575,34 @@ Module int53
                             Dim t1 = "3. Ora indica quante decine sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' After the double exchange the tens are 9. Row 1 is the line above
                             ' the minuend, where exchanged digits are written.
-                            Dim doc = {"9"}
-                            Dim dod = {3}
-                            Dim doe = {1}
-                            Dim dof = {1}
-                            Dim dog = {dob}
+                            Dim cifre = {"9"}
+                            Dim colonne = {3}
+                            Dim righe = {1}
+                            Dim cambi = {1}
+                            Dim testi = {testo}
 
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"9"}
-                        Dim dod = {3}
-                        Dim doe = {1}
-                        Dim dof = {1}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"9"}
+                        Dim colonne = {3}
+                        Dim righe = {1}
+                        Dim cambi = {1}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 5
@@ -614,35 +612,35 @@ Module int53
                             Dim t1 = "4. Ora indica quante centinaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' After the exchange the hundreds drop from 4 to 3, written in column
                             ' 2 on the same upper row.
-                            Dim doc = {"3"}
-                            Dim dod = {2}
-                            Dim doe = {1}
-                            ' Dim dof(0) As Integer makes a one-element array holding 0, not an
-                            ' empty array. The same holds for every doh(0) in this module.
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"3"}
+                            Dim colonne = {2}
+                            Dim righe = {1}
+                            ' Dim cambi(0) As Integer makes a one-element array holding 0, not an
+                            ' empty array. The same holds for every quando(0) in this module.
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"3"}
-                        Dim dod = {2}
-                        Dim doe = {1}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"3"}
+                        Dim colonne = {2}
+                        Dim righe = {1}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 6
@@ -670,32 +668,32 @@ Module int53
                             Dim t1 = "6. Ora esegui con i numeri 9 meno 3 e scrivi il risultato nella casella dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Tens: 9 - 3 = 6, in column 3 on the result row.
-                            Dim doc = {"6"}
-                            Dim dod = {3}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"6"}
+                            Dim colonne = {3}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"6"}
-                        Dim dod = {3}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"6"}
+                        Dim colonne = {3}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 8
@@ -724,32 +722,32 @@ Module int53
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             ' lin_t(2) is made visible only at this hundreds step.
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds: 3 - 1 = 2 in column 2, completing 268.
-                            Dim doc = {"2"}
-                            Dim dod = {2}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"2"}
+                            Dim colonne = {2}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"2"}
-                        Dim dod = {2}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"2"}
+                        Dim colonne = {2}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 10
@@ -799,10 +797,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {4.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 20
-                            nrix = 6 : nriy = 5
-                            p_operaz(350, 200, 30, 30, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 6 : rig = 5
+                            p_operaz(350, 200, 30, 30, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             lin_t(2).Top = 245 * rsh
                             lin_t(2).Left = 413 * rs
@@ -839,33 +837,33 @@ Module int53
                             p_cons8(t1, 100, 14, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Units: 14 - 6 = 8.
-                            Dim doc = {"8"}
-                            Dim dod = {4}
-                            Dim doe = {4}
-                            Dim dof = {1, 0}
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"8"}
+                            Dim colonne = {4}
+                            Dim righe = {4}
+                            Dim cambi = {1, 0}
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"8"}
-                        Dim dod = {4}
-                        Dim doe = {4}
-                        Dim dof = {1, 0}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"8"}
+                        Dim colonne = {4}
+                        Dim righe = {4}
+                        Dim cambi = {1, 0}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 4
@@ -875,33 +873,33 @@ Module int53
                             Dim t1 = "3. Ora indica quante decine sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Tens after the exchange: 0 becomes 9.
-                            Dim doc = {"9"}
-                            Dim dod = {3}
-                            Dim doe = {1}
-                            Dim dof = {1}
-                            Dim dog = {dob}
+                            Dim cifre = {"9"}
+                            Dim colonne = {3}
+                            Dim righe = {1}
+                            Dim cambi = {1}
+                            Dim testi = {testo}
 
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"9"}
-                        Dim dod = {3}
-                        Dim doe = {1}
-                        Dim dof = {1}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"9"}
+                        Dim colonne = {3}
+                        Dim righe = {1}
+                        Dim cambi = {1}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 5
@@ -911,32 +909,32 @@ Module int53
                             Dim t1 = "4. Ora indica quante centinaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds after the exchange: 5 becomes 4.
-                            Dim doc = {"4"}
-                            Dim dod = {2}
-                            Dim doe = {1}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {2}
+                            Dim righe = {1}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {2}
-                        Dim doe = {1}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {2}
+                        Dim righe = {1}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 6
@@ -964,32 +962,32 @@ Module int53
                             Dim t1 = "6. Ora esegui con i numeri 9 meno 4 e scrivi il risultato nella casella dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Tens: 9 - 4 = 5.
-                            Dim doc = {"5"}
-                            Dim dod = {3}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"5"}
+                            Dim colonne = {3}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"5"}
-                        Dim dod = {3}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"5"}
+                        Dim colonne = {3}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 8
@@ -1000,32 +998,32 @@ Module int53
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds: 4 - 0 = 4, completing 458.
-                            Dim doc = {"4"}
-                            Dim dod = {2}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {2}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 6 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 6 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {2}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 6 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {2}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 6 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 9
@@ -1073,10 +1071,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {5.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 20
-                            nrix = 7 : nriy = 5
-                            p_operaz(350, 200, 30, 30, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 7 : rig = 5
+                            p_operaz(350, 200, 30, 30, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             lin_t(2).Top = 245 * rsh
                             lin_t(2).Left = 413 * rs
@@ -1112,33 +1110,33 @@ Module int53
                             p_cons8(t1, 100, 14, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Units: 6 - 2 = 4, in column 5.
-                            Dim doc = {"4"}
-                            Dim dod = {5}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {5}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {5}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {5}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 4
@@ -1168,33 +1166,33 @@ Module int53
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Tens: 14 - 6 = 8, in column 4.
-                            Dim doc = {"8"}
-                            Dim dod = {4}
-                            Dim doe = {4}
-                            Dim dof = {1, 0}
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"8"}
+                            Dim colonne = {4}
+                            Dim righe = {4}
+                            Dim cambi = {1, 0}
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"8"}
-                        Dim dod = {4}
-                        Dim doe = {4}
-                        Dim dof = {1, 0}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"8"}
+                        Dim colonne = {4}
+                        Dim righe = {4}
+                        Dim cambi = {1, 0}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 6
@@ -1205,34 +1203,34 @@ Module int53
                             Dim t1 = "5. Ora indica quante centinaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds after the exchange: 0 becomes 9, on the upper row in column
                             ' 3.
-                            Dim doc = {"9"}
-                            Dim dod = {3}
-                            Dim doe = {1}
-                            Dim dof = {1}
-                            Dim dog = {dob}
+                            Dim cifre = {"9"}
+                            Dim colonne = {3}
+                            Dim righe = {1}
+                            Dim cambi = {1}
+                            Dim testi = {testo}
 
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"9"}
-                        Dim dod = {3}
-                        Dim doe = {1}
-                        Dim dof = {1}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"9"}
+                        Dim colonne = {3}
+                        Dim righe = {1}
+                        Dim cambi = {1}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 7
@@ -1242,32 +1240,32 @@ Module int53
                             Dim t1 = "6. Ora indica quante migliaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Thousands after the exchange: 3 becomes 2, in column 2.
-                            Dim doc = {"2"}
-                            Dim dod = {2}
-                            Dim doe = {1}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"2"}
+                            Dim colonne = {2}
+                            Dim righe = {1}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"2"}
-                        Dim dod = {2}
-                        Dim doe = {1}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"2"}
+                        Dim colonne = {2}
+                        Dim righe = {1}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 8
@@ -1293,32 +1291,32 @@ Module int53
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds: 9 - 4 = 5.
-                            Dim doc = {"5"}
-                            Dim dod = {3}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"5"}
+                            Dim colonne = {3}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"5"}
-                        Dim dod = {3}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"5"}
+                        Dim colonne = {3}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 10
@@ -1329,32 +1327,32 @@ Module int53
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Thousands: 2 - 0 = 2, completing 2584.
-                            Dim doc = {"2"}
-                            Dim dod = {2}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"2"}
+                            Dim colonne = {2}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"2"}
-                        Dim dod = {2}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"2"}
+                        Dim colonne = {2}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 11
@@ -1402,10 +1400,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {5.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 20
-                            nrix = 7 : nriy = 5
-                            p_operaz(350, 200, 30, 30, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 7 : rig = 5
+                            p_operaz(350, 200, 30, 30, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             lin_t(2).Top = 245 * rsh
                             lin_t(2).Left = 413 * rs
@@ -1441,33 +1439,33 @@ Module int53
                             p_cons8(t1, 100, 14, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Units: 7 - 3 = 4, in column 5.
-                            Dim doc = {"4"}
-                            Dim dod = {5}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {5}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {5}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {5}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 4
@@ -1497,33 +1495,33 @@ Module int53
                             p_cons8(t1, 100, 14, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Tens: 13 - 4 = 9.
-                            Dim doc = {"9"}
-                            Dim dod = {4}
-                            Dim doe = {4}
-                            Dim dof = {1, 0}
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"9"}
+                            Dim colonne = {4}
+                            Dim righe = {4}
+                            Dim cambi = {1, 0}
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
 
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"9"}
-                        Dim dod = {4}
-                        Dim doe = {4}
-                        Dim dof = {1, 0}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"9"}
+                        Dim colonne = {4}
+                        Dim righe = {4}
+                        Dim cambi = {1, 0}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 6
@@ -1534,33 +1532,33 @@ Module int53
                             Dim t1 = "5. Ora indica quante centinaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds after the exchange: 0 becomes 9.
-                            Dim doc = {"9"}
-                            Dim dod = {3}
-                            Dim doe = {1}
-                            Dim dof = {1}
-                            Dim dog = {dob}
+                            Dim cifre = {"9"}
+                            Dim colonne = {3}
+                            Dim righe = {1}
+                            Dim cambi = {1}
+                            Dim testi = {testo}
 
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"9"}
-                        Dim dod = {3}
-                        Dim doe = {1}
-                        Dim dof = {1}
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"9"}
+                        Dim colonne = {3}
+                        Dim righe = {1}
+                        Dim cambi = {1}
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 7
@@ -1570,32 +1568,32 @@ Module int53
                             Dim t1 = "6. Ora indica quante migliaia sono rimaste dopo il doppio cambio e scrivi questo dato dove vedi il cursore."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Thousands after the exchange: 5 becomes 4.
-                            Dim doc = {"4"}
-                            Dim dod = {2}
-                            Dim doe = {1}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {2}
+                            Dim righe = {1}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {2}
-                        Dim doe = {1}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {2}
+                        Dim righe = {1}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
 
@@ -1622,32 +1620,32 @@ Module int53
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Hundreds: 9 - 5 = 4.
-                            Dim doc = {"4"}
-                            Dim dod = {3}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"4"}
+                            Dim colonne = {3}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"4"}
-                        Dim dod = {3}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"4"}
+                        Dim colonne = {3}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 10
@@ -1673,32 +1671,32 @@ Module int53
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
                             lin_t(2).Visible = True
-                            Dim dob = "Scrivi il risultato"
+                            Dim testo = "Scrivi il risultato"
                             ' Thousands: 4 - 2 = 2, completing 2494.
-                            Dim doc = {"2"}
-                            Dim dod = {2}
-                            Dim doe = {4}
-                            Dim dof(0) As Integer
-                            Dim dog = {dob}
-                            Dim doh(0) As Integer
-                            Dim rnd As Integer
+                            Dim cifre = {"2"}
+                            Dim colonne = {2}
+                            Dim righe = {4}
+                            Dim cambi(0) As Integer
+                            Dim testi = {testo}
+                            Dim quando(0) As Integer
+                            Dim aiuto As Integer
 
-                            Dim nrix As Integer, nriy As Integer
-                            rnd = 1 : nrix = 7 : nriy = 5
-                            att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                            Dim col As Integer, rig As Integer
+                            aiuto = 1 : col = 7 : rig = 5
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim dob = "Scrivi il risultato"
-                        Dim doc = {"2"}
-                        Dim dod = {2}
-                        Dim doe = {4}
-                        Dim dof(0) As Integer
-                        Dim dog = {dob}
-                        Dim doh(0) As Integer
-                        Dim rnd As Integer
-                        Dim nrix As Integer, nriy As Integer
-                        rnd = 1 : nrix = 7 : nriy = 5
-                        att_operaz_2(doc, dod, doe, dof, dog, doh, nrix, nriy, rnd)
+                        Dim testo = "Scrivi il risultato"
+                        Dim cifre = {"2"}
+                        Dim colonne = {2}
+                        Dim righe = {4}
+                        Dim cambi(0) As Integer
+                        Dim testi = {testo}
+                        Dim quando(0) As Integer
+                        Dim aiuto As Integer
+                        Dim col As Integer, rig As Integer
+                        aiuto = 1 : col = 7 : rig = 5
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
 
             Case 12
@@ -1742,12 +1740,12 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {4.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 20
-                            nrix = 6 : nriy = 5
+                            col = 6 : rig = 5
                             ' With no abacus, the grid starts at x = 150 with 40-unit cells. The
                             ' lin_t Left values below, 233 and 193, differ by 40 to match.
-                            p_operaz(150, 200, 40, 40, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            p_operaz(150, 200, 40, 40, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             lin_t(2).Top = 258 * rsh
                             lin_t(2).Left = 233 * rs
@@ -1764,45 +1762,45 @@ Module int53
                     Case 1
                         If arg01 = "inizio" Then
                             ' The panel text asks for the first answer, 8. The later answers are
-                            ' prompted by doe.
+                            ' prompted by testi.
                             Dim t1 = "Esegui 3 meno 5 facendo il doppio cambio; praticamente calcoli 13 meno 5 e poi scrivi il risultato che è 8."
                             Dim fo1 = ""
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim doa = {"8", "9", "3", "7", "3"}
+                            Dim cifre = {"8", "9", "3", "7", "3"}
                             ' Answers in order: units 13 - 5 = 8, then tens 9 and hundreds 3 after
                             ' the exchange, then tens 9 - 2 = 7 and hundreds 3 - 0 = 3, giving
-                            ' 378. dob is each answer's column, and doc its row: 1 for exchanged
-                            ' digits, 4 for the result.
-                            Dim dob = {4, 3, 2, 3, 2}
-                            Dim doc = {4, 1, 1, 4, 4}
-                            ' dod lists, counting from 0, the positions in doa of the answers that
-                            ' doc puts on row 1. Here those are entries 1 and 2, the exchanged 9
-                            ' and 3. Keep dod in step with doc whenever answers are added or
+                            ' 378. colonne is each answer's column, and righe its row: 1 for
+                            ' exchanged digits, 4 for the result.
+                            Dim colonne = {4, 3, 2, 3, 2}
+                            Dim righe = {4, 1, 1, 4, 4}
+                            ' cambi lists, counting from 0, the positions in cifre of the answers
+                            ' that righe puts on row 1. Here those are entries 1 and 2, the exchanged 9
+                            ' and 3. Keep cambi in step with righe whenever answers are added or
                             ' reordered.
-                            Dim dod = {1, 2}
+                            Dim cambi = {1, 2}
                             ' There is one prompt for every answer after the first, because the
-                            ' first is asked by t1 on the panel: 4 prompts for 5 answers. df
-                            ' numbers the prompts and has the same length as doe.
-                            Dim doe = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 0."}
-                            Dim df = {1, 2, 3, 4}
-                            Dim dg As Integer = 1
-                            Dim nrix As Integer, nriy As Integer
-                            nrix = 6 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                            att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                            ' first is asked by t1 on the panel: 4 prompts for 5 answers. quando
+                            ' numbers the prompts and has the same length as testi.
+                            Dim testi = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 0."}
+                            Dim quando = {1, 2, 3, 4}
+                            Dim aiuto As Integer = 1
+                            Dim col As Integer, rig As Integer
+                            col = 6 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim doa = {"8", "9", "3", "7", "3"}
-                        Dim dob = {4, 3, 2, 3, 2}
-                        Dim doc = {4, 1, 1, 4, 4}
-                        Dim dod = {1, 2}
-                        Dim doe = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 0."}
-                        Dim df = {1, 2, 3, 4}
-                        Dim dg As Integer = 1
-                        Dim nrix As Integer, nriy As Integer
-                        nrix = 6 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                        att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                        Dim cifre = {"8", "9", "3", "7", "3"}
+                        Dim colonne = {4, 3, 2, 3, 2}
+                        Dim righe = {4, 1, 1, 4, 4}
+                        Dim cambi = {1, 2}
+                        Dim testi = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 0."}
+                        Dim quando = {1, 2, 3, 4}
+                        Dim aiuto As Integer = 1
+                        Dim col As Integer, rig As Integer
+                        col = 6 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
         End Select
     End Sub
@@ -1833,10 +1831,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {5.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 22
-                            nrix = 7 : nriy = 5
-                            p_operaz(150, 200, 40, 40, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 7 : rig = 5
+                            p_operaz(150, 200, 40, 40, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
 
                             lin_t(2).Top = 258 * rsh
                             lin_t(2).Left = 273 * rs
@@ -1857,33 +1855,33 @@ Module int53
                             p_cons8(t1, 100, 16, 12, 9, True, fo1, 1)
 
                             'che fare dopo
-                            Dim doa = {"8", "9", "3", "7", "1", "3"}
+                            Dim cifre = {"8", "9", "3", "7", "1", "3"}
                             ' Six answers: units 13 - 5 = 8, then tens 9 and hundreds 3 after the
                             ' exchange, then tens 9 - 2 = 7, hundreds 3 - 2 = 1 and thousands 3 -
                             ' 0 = 3, giving 3178.
-                            Dim dob = {5, 4, 3, 4, 3, 2}
-                            Dim doc = {4, 1, 1, 4, 4, 4}
+                            Dim colonne = {5, 4, 3, 4, 3, 2}
+                            Dim righe = {4, 1, 1, 4, 4, 4}
                             ' Entries 1 and 2 from 0, the exchanged 9 and 3, are the row-1
-                            ' answers, as in doc.
-                            Dim dod = {1, 2}
-                            Dim doe = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 2.", "Esegui 3 meno 0."}
-                            Dim df = {1, 2, 3, 4, 5}
-                            Dim dg As Integer = 1
-                            Dim nrix As Integer, nriy As Integer
-                            nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                            att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                            ' answers, as in righe.
+                            Dim cambi = {1, 2}
+                            Dim testi = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 2.", "Esegui 3 meno 0."}
+                            Dim quando = {1, 2, 3, 4, 5}
+                            Dim aiuto As Integer = 1
+                            Dim col As Integer, rig As Integer
+                            col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
-                        Dim doa = {"8", "9", "3", "7", "1", "3"}
-                        Dim dob = {5, 4, 3, 4, 3, 2}
-                        Dim doc = {4, 1, 1, 4, 4, 4}
-                        Dim dod = {1, 2}
-                        Dim doe = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 2.", "Esegui 3 meno 0."}
-                        Dim df = {1, 2, 3, 4, 5}
-                        Dim dg As Integer = 1
-                        Dim nrix As Integer, nriy As Integer
-                        nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                        att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                        Dim cifre = {"8", "9", "3", "7", "1", "3"}
+                        Dim colonne = {5, 4, 3, 4, 3, 2}
+                        Dim righe = {4, 1, 1, 4, 4, 4}
+                        Dim cambi = {1, 2}
+                        Dim testi = {"Scrivi quante sono diventate le decine dopo il doppio cambio.", "Scrivi quante sono diventate le centinaia dopo il doppio cambio.", "Esegui 9 meno 2.", "Esegui 3 meno 2.", "Esegui 3 meno 0."}
+                        Dim quando = {1, 2, 3, 4, 5}
+                        Dim aiuto As Integer = 1
+                        Dim col As Integer, rig As Integer
+                        col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
         End Select
     End Sub
@@ -1914,10 +1912,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {5.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 24
-                            nrix = 7 : nriy = 5
-                            p_operaz(150, 200, 40, 40, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 7 : rig = 5
+                            p_operaz(150, 200, 40, 40, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
                             lin_t(1).BringToFront()
 
                             lin_t(2).Top = 258 * rsh
@@ -1946,21 +1944,21 @@ Module int53
                             Dim t5 = "Esegui 9 meno 2."
                             Dim t6 = "Esegui 3 meno 1."
                             'che fare dopo
-                            Dim doa = {"2", "8", "9", "3", "7", "2"}
+                            Dim cifre = {"2", "8", "9", "3", "7", "2"}
                             ' Answers: 2, then tens 10 - 2 = 8, then hundreds 9 and thousands 3
                             ' after the exchange, then 9 - 2 = 7 and 3 - 1 = 2, giving 2782.
-                            Dim dob = {5, 4, 3, 2, 3, 2}
-                            Dim doc = {4, 4, 1, 1, 4, 4}
+                            Dim colonne = {5, 4, 3, 2, 3, 2}
+                            Dim righe = {4, 4, 1, 1, 4, 4}
                             ' The row-1 answers are entries 2 and 3 from 0. That is one place
                             ' later than in exercises 11 and 12, because the units answer comes
                             ' first.
-                            Dim dod = {2, 3}
-                            Dim doe = {t2, t3, t4, t5, t6}
-                            Dim df = {1, 2, 3, 4, 5}
-                            Dim dg As Integer = 1
-                            Dim nrix As Integer, nriy As Integer
-                            nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                            att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                            Dim cambi = {2, 3}
+                            Dim testi = {t2, t3, t4, t5, t6}
+                            Dim quando = {1, 2, 3, 4, 5}
+                            Dim aiuto As Integer = 1
+                            Dim col As Integer, rig As Integer
+                            col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
                         Dim t2 = "Esegui 0 meno 2 facendo il doppio cambio; praticamente calcoli 10 meno 2 e poi scrivi" &
@@ -1969,16 +1967,16 @@ Module int53
                         Dim t4 = "Scrivi quante sono diventate le migliaia dopo il doppio cambio."
                         Dim t5 = "Esegui 9 meno 2."
                         Dim t6 = "Esegui 3 meno 1."
-                        Dim doa = {"2", "8", "9", "3", "7", "2"}
-                        Dim dob = {5, 4, 3, 2, 3, 2}
-                        Dim doc = {4, 4, 1, 1, 4, 4}
-                        Dim dod = {2, 3}
-                        Dim doe = {t2, t3, t4, t5, t6}
-                        Dim df = {1, 2, 3, 4, 5}
-                        Dim dg As Integer = 1
-                        Dim nrix As Integer, nriy As Integer
-                        nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                        att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                        Dim cifre = {"2", "8", "9", "3", "7", "2"}
+                        Dim colonne = {5, 4, 3, 2, 3, 2}
+                        Dim righe = {4, 4, 1, 1, 4, 4}
+                        Dim cambi = {2, 3}
+                        Dim testi = {t2, t3, t4, t5, t6}
+                        Dim quando = {1, 2, 3, 4, 5}
+                        Dim aiuto As Integer = 1
+                        Dim col As Integer, rig As Integer
+                        col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
         End Select
     End Sub
@@ -2009,10 +2007,10 @@ Module int53
                             Dim w4 = {4, 2, 2}
                             Dim h4 = {5.0, 0.7, 0.7}
                             Dim fl = 1
-                            Dim nrix As Integer, nriy As Integer
+                            Dim col As Integer, rig As Integer
                             Dim ndc = 24
-                            nrix = 7 : nriy = 5
-                            p_operaz(150, 200, 40, 40, nrix, nriy, t2, p2, t3, t4, w4, h4, ndc, fl)
+                            col = 7 : rig = 5
+                            p_operaz(150, 200, 40, 40, col, rig, t2, p2, t3, t4, w4, h4, ndc, fl)
                             lin_t(1).BringToFront()
 
 
@@ -2041,18 +2039,18 @@ Module int53
                             Dim t5 = "Esegui 9 meno 3."
                             Dim t6 = "Esegui 4 meno 2."
                             'che fare dopo
-                            Dim doa = {"3", "7", "9", "4", "6", "2"}
+                            Dim cifre = {"3", "7", "9", "4", "6", "2"}
                             ' Answers: 3, then tens 13 - 6 = 7, then hundreds 9 and thousands 4
                             ' after the exchange, then 9 - 3 = 6 and 4 - 2 = 2, giving 2673.
-                            Dim dob = {5, 4, 3, 2, 3, 2}
-                            Dim doc = {4, 4, 1, 1, 4, 4}
-                            Dim dod = {2, 3}
-                            Dim doe = {t2, t3, t4, t5, t6}
-                            Dim df = {1, 2, 3, 4, 5}
-                            Dim dg As Integer = 1
-                            Dim nrix As Integer, nriy As Integer
-                            nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                            att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                            Dim colonne = {5, 4, 3, 2, 3, 2}
+                            Dim righe = {4, 4, 1, 1, 4, 4}
+                            Dim cambi = {2, 3}
+                            Dim testi = {t2, t3, t4, t5, t6}
+                            Dim quando = {1, 2, 3, 4, 5}
+                            Dim aiuto As Integer = 1
+                            Dim col As Integer, rig As Integer
+                            col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                            att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                         End If
                     Case Is > 1
                         Dim t2 = "Esegui 3 meno 6 facendo il doppio cambio; praticamente calcoli 13 meno 6 e poi scrivi" &
@@ -2061,16 +2059,16 @@ Module int53
                         Dim t4 = "Scrivi quante sono diventate le migliaia dopo il doppio cambio."
                         Dim t5 = "Esegui 9 meno 3."
                         Dim t6 = "Esegui 4 meno 2."
-                        Dim doa = {"3", "7", "9", "4", "6", "2"}
-                        Dim dob = {5, 4, 3, 2, 3, 2}
-                        Dim doc = {4, 4, 1, 1, 4, 4}
-                        Dim dod = {2, 3}
-                        Dim doe = {t2, t3, t4, t5, t6}
-                        Dim df = {1, 2, 3, 4, 5}
-                        Dim dg As Integer = 1
-                        Dim nrix As Integer, nriy As Integer
-                        nrix = 7 : nriy = 5  '1=tot 2=uni 3=dec 4=cen
-                        att_operaz_2(doa, dob, doc, dod, doe, df, nrix, nriy, dg)
+                        Dim cifre = {"3", "7", "9", "4", "6", "2"}
+                        Dim colonne = {5, 4, 3, 2, 3, 2}
+                        Dim righe = {4, 4, 1, 1, 4, 4}
+                        Dim cambi = {2, 3}
+                        Dim testi = {t2, t3, t4, t5, t6}
+                        Dim quando = {1, 2, 3, 4, 5}
+                        Dim aiuto As Integer = 1
+                        Dim col As Integer, rig As Integer
+                        col = 7 : rig = 5  '1=tot 2=uni 3=dec 4=cen
+                        att_operaz_2(cifre, colonne, righe, cambi, testi, quando, col, rig, aiuto)
                 End Select
         End Select
     End Sub
