@@ -27,16 +27,16 @@ Module int44
                             prep_blocch_abaco.p_abaco(500 + 40, 320 + 30, 10, 450, 4, 0, modo)
 
                             Dim f() As Font = {New Font("arial", 14 * rsh, FontStyle.Bold)}
-                            Dim alt() As Integer = {180}
-                            Dim larg() As Integer = {45}
+                            Dim larg() As Integer = {180}
+                            Dim alt() As Integer = {45}
 
                             Dim x1 As Object = gen.calc_posx(pos:=1, larg:=180, largi:=1, sp:=3)
                             ' 598 minus the button height of 45 gives 553 as the vertical
                             ' argument.
-                            Dim y1 = gen.calc_posy(598 - larg(0), 50, 1, 3)
+                            Dim y1 = gen.calc_posy(598 - alt(0), 50, 1, 3)
                             Dim c() As Color = {Color.DarkGray}
                             Dim tit() As String = {"Da dieci unità", "Da dieci decine", "Da dieci centinaia"}
-                            prep_cb.p_c(larg, alt, tit, x1, y1, c, f)
+                            prep_cb.p_c(alt, larg, tit, x1, y1, c, f)
 
                             ' The button titles are listed in the same order as the cards, so the
                             ' correct button index equals ne. Card 2 (centinaio) expects button 2,
@@ -126,13 +126,13 @@ Module int44
 
                             Dim c() As Color = {Color.Black}
                             Dim f() As Font = {New Font("arial", 18 * rsh, FontStyle.Bold)}
-                            Dim sx() As Integer = {80}
-                            Dim y() As Integer = {140}
-                            Dim h() As Integer = {200}
-                            Dim lg() As Integer = {550}
+                            Dim larg() As Integer = {80}
+                            Dim alt() As Integer = {140}
+                            Dim x() As Integer = {200}
+                            Dim y() As Integer = {550}
                             Dim fo() As Color = {Color.White}
                             Dim txt() As String = {""}
-                            prep_tx.p_t1_10(y, sx, txt, h, lg, fo, c, f)
+                            prep_tx.p_t1_10(alt, larg, txt, x, y, fo, c, f)
 
                             att_scrivi_etich_t_3(num, False, t1_t(1))
                         End If
@@ -183,14 +183,14 @@ Module int44
                             If ne = 8 Then t4 = {t1, t2, t3}
 
                             Dim f() As Font = {New Font("arial", 12 * rsh, FontStyle.Bold)}
-                            Dim alt() As Integer = {185}
-                            Dim larg() As Integer = {60}
+                            Dim larg() As Integer = {185}
+                            Dim alt() As Integer = {60}
 
                             Dim x1 As Object = gen.calc_posx(pos:=1, larg:=185, largi:=1, sp:=3)
                             Dim y1 = gen.calc_posy(535, 60, 1, 3)
 
                             Dim c() As Color = {Color.DarkGray}
-                            prep_cb.p_c(larg, alt, t4, x1, y1, c, f)
+                            prep_cb.p_c(alt, larg, t4, x1, y1, c, f)
 
                             ' The right answer is the position of t1 inside t4 for each card. For
                             ' example, card 1 {t1,t2,t3} gives 1, card 2 {t2,t3,t1} gives 3 and
@@ -235,17 +235,17 @@ Module int44
                                 lt(a).visible = False
                             Next
 
-                            Dim nri() As Integer = {2}
-                            Dim nrc() As Integer = {1}
+                            Dim align() As Integer = {2}
+                            Dim bordo() As Integer = {1}
                             Dim c() As Color = {Color.Black}
                             Dim fnt() As Font = {New Font("arial", 18 * rsh, FontStyle.Bold)}
-                            Dim sp() As Integer = {70}
-                            Dim yi() As Integer = {40}
-                            Dim h() As Integer = {200}
-                            Dim lg() As Integer = {530}
-                            Dim inte() As Color = {Color.White}
+                            Dim larg() As Integer = {70}
+                            Dim alt() As Integer = {40}
+                            Dim x() As Integer = {200}
+                            Dim y() As Integer = {530}
+                            Dim back_color() As Color = {Color.White}
                             Dim _num() As Integer = {num}
-                            prep_la.p_l(yi, sp, _num, h, lg, inte, fnt, nri, nrc, c)
+                            prep_la.p_l(alt, larg, _num, x, y, back_color, fnt, align, bordo, c)
 
                             lt(5).bringtofront()
                             attiva_blocch_abaco_carte.att_abaco_mod_ok(num, 4)
