@@ -3,16 +3,16 @@ Namespace mat3_1
 Module prep
 
     Public Sub p_calc_vel(dati, larg)
-        Dim g, x_p, y_p, alt, car, colf, table, col_sfondo, bordo
-        col_sfondo = {Color.Black}
+        Dim g, x_p, y_p, alt, back_color, bordo, table, fore_c, align
+        fore_c = {Color.Black}
         g = {New Font("Arial", 18 * rsh, FontStyle.Bold)}
         table = {larg}
         alt = {34}
         x_p = calc_posx(300, 68, 10, 1)
         y_p = calc_posy(100, 45, 10, 1)
-        car = {Color.Yellow}
+        back_color = {Color.Yellow}
         ' The parameter arrays are parallel, with one entry per drawn element.
-        p_t(alt, table, dati, x_p, y_p, car, col_sfondo, g)
+        p_t(alt, table, dati, x_p, y_p, back_color, fore_c, g)
 
         alt = {20, 20, 40}
         larg = {100, 100, 100}
@@ -20,21 +20,21 @@ Module prep
         y_p = {100, 150, 170}
         dati = {"Tatiera a video", "Cronometro", "0.0"}
         g = {New Font("arial", 8 * rsh, FontStyle.Bold), New Font("arial", 10 * rs, FontStyle.Bold), New Font("arial", 24 * rs, FontStyle.Bold)}
-        bordo = {2}
-        colf = {1}
-        car = {Color.DarkGray, Color.DarkGray, Color.White}
-        col_sfondo = {Color.Black}
-        p_l2(alt, larg, dati, x_p, y_p, g, bordo, colf, car, col_sfondo)
+        align = {2}
+        bordo = {1}
+        back_color = {Color.DarkGray, Color.DarkGray, Color.White}
+        fore_c = {Color.Black}
+        p_l2(alt, larg, dati, x_p, y_p, g, align, bordo, back_color, fore_c)
 
         g = {New Font("arial", 18 * rsh, FontStyle.Bold)}
         larg = {100}
         alt = {42}
         x_p = calc_posx(180, 42, 10, 1)
         y_p = calc_posy(120, 42, 10, 1)
-        car = {Color.DarkGray}
+        back_color = {Color.DarkGray}
         ' The ten digits form the on-screen number pad.
         dati = {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"}
-        p_c(alt, larg, dati, x_p, y_p, car, g)
+        p_c(alt, larg, dati, x_p, y_p, back_color, g)
 
     End Sub
 
