@@ -210,7 +210,7 @@ Module int_1
         f.Show()
         f.WindowState = FormWindowState.Maximized
 
-        Dim c(), larg(), allineam() As Object
+        Dim c(), alt(), larg() As Object
         Dim x, c_y As Object
         Dim n(59), lbl(59), cl As Object
         Dim c1, ch, c2, c3 As Object
@@ -219,8 +219,8 @@ Module int_1
         c2 = Color.LightCyan
         c3 = Color.GreenYellow
         c = {New Font("courier new", 16 * rsh, FontStyle.Bold)}
-        allineam = {70}
-        larg = {60}
+        larg = {70}
+        alt = {60}
         x = calc_posx(43, 70, 6, 10)
         c_y = calc_posy(179, 60, 6, 10)
         ' Every row of ten uses the same colour pattern: columns 1-4 and 8 orange, 5 yellow, 6-7
@@ -234,11 +234,11 @@ Module int_1
         For a = 0 To 59
             lbl(a) = a + 1
         Next
-        p_c(larg, allineam, lbl, x, c_y, n, c)
+        p_c(alt, larg, lbl, x, c_y, n, c)
 
         c = {New Font("arial", 12 * rsh, FontStyle.Bold)}
-        allineam = {233, 233, 234, 99}
-        larg = {50, 50, 50, 28}
+        larg = {233, 233, 234, 99}
+        alt = {50, 50, 50, 28}
         Dim contornoc As Object
         contornoc = New System.Drawing.Color() {Color.LightGray}
         Dim etichetta As Object
@@ -247,22 +247,22 @@ Module int_1
 
         posx = {43, (43 + 233), (43 + 233 + 233), (700)}
         posy = {85, 85, 85, 571}
-        p_c(larg, allineam, etichetta, posx, posy, contornoc, c)
+        p_c(alt, larg, etichetta, posx, posy, contornoc, c)
 
-        larg = {40, 45, 40, 50}
-        allineam = {700, 700, 700, 650}
+        alt = {40, 45, 40, 50}
+        larg = {700, 700, 700, 650}
         posx = {43, 43, 43, 43}
         posy = {15, 140, 55, 550}
         etichetta = New String() {"MATEMATICA 3^ ELEMENTARE (parte prima)", "Esercitazioni", "Premere  il pulsante 'Spiegazioni'per conoscere il funzionamento del programma", ""}
 
         c = {New Font("arial", 20 * rsh, FontStyle.Bold), New Font("arial", 16 * rsh, FontStyle.Bold), New Font("arial", 12 * rsh, FontStyle.Bold), New Font("arial", 10 * rsh, FontStyle.Bold)}
-        Dim bordi As Object = {2, 2, 2, 1}
-        Dim col_bordi As Object = {0, 0, 0, 0}
-        Dim col_tratteggi As Object
-        col_tratteggi = New Color() {Color.Transparent}
-        Dim col_c As Object
-        col_c = New Color() {Color.Red, Color.Black, Color.Black, Color.Black}
-        p_l_trasp(larg, allineam, etichetta, posx, posy, c, bordi, col_bordi, col_tratteggi, col_c)
+        Dim align As Object = {2, 2, 2, 1}
+        Dim bordo As Object = {0, 0, 0, 0}
+        Dim back_color As Object
+        back_color = New Color() {Color.Transparent}
+        Dim fore_c As Object
+        fore_c = New Color() {Color.Red, Color.Black, Color.Black, Color.Black}
+        p_l_trasp(alt, larg, etichetta, posx, posy, c, align, bordo, back_color, fore_c)
         lt(4).Visible = True
 
         f.rtb.Width = 700 * rs
