@@ -296,15 +296,15 @@ Module prep_disegno
         Return calc_ang_ass
     End Function
     Public Function calc_ang_ass_nuova(ByVal p1x, ByVal p2x, ByVal p1y, ByVal p2y)
-        Dim x1 As Double = p2x
-        Dim y1 As Double = p2y
-        Dim x2 As Double = p1x
-        Dim y2 As Double = p1y
+        Dim x2 As Double = p2x
+        Dim y2 As Double = p2y
+        Dim x1 As Double = p1x
+        Dim y1 As Double = p1y
         Dim deltay As Double
         Dim deltax As Double
         Dim angle As Double
-        deltax = x2 - x1
-        deltay = y2 - y1
+        deltax = x1 - x2
+        deltay = y1 - y2
         ' With screen y pointing down, Atan2 gives clockwise angles in [-180,180]. A point
         ' directly above p2 gives -90.
         angle = Math.Atan2(deltay, deltax) * (180 / Math.PI)
