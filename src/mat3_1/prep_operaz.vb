@@ -39,13 +39,13 @@ Module prep_operaz
 
         Dim f(0) As Font
         f(0) = New Font("arial", car * rsh, FontStyle.Bold) 'font dei caratteri
-        Dim p As Integer() = {2} 'proprietà da modificare
-        Dim v As Integer() = {1}
+        Dim align As Integer() = {2} 'allineamento del testo
+        Dim bordo As Integer() = {1}
         Dim c1(0) As Color 'colore del testo
         Dim c2(0) As Color 'colore di sfondo
         c1(0) = Color.Black
         c2(0) = Color.Transparent
-        p_op(alt_c, larg_c, tut, px, py, f, p, v, c1, c2)
+        p_op(alt_c, larg_c, tut, px, py, f, align, bordo, c1, c2)
 
         'LINEE
 
