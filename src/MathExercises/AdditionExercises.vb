@@ -11,11 +11,11 @@ Module int13
                 ' The screen is built only at the first sub-step, and only when memorizza returns
                 ' "inizio" for the flag in the 12th argument. Otherwise nothing is laid out or
                 ' attached at this sub-step.
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Metti il risultato alle operazioni della colonna di sinistra e poi riscrivi l'operazione nella colonna di destra" &
             " sostituendo ai primi due addendi il loro risultato, come nell'esempio."
                     Dim cons_agg As String = "Ogni volta che si digita un carattere sbagliato viene registrato un errore. Questo tipo di controllo" &
@@ -60,11 +60,11 @@ Module int13
             End If
         ElseIf ne = 2 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "I risultati della colonna di sinistra sono diversi da quelli della colonna di destra?"
                     Dim cons_agg As String = ""
                     prep_cons.p_cons8(cons, 120, 18, 12, 1, True, cons_agg, 3)
@@ -93,11 +93,11 @@ Module int13
     Private Sub esercizio02()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Metti il risultato alle operazioni della colonna di sinistra" &
                         " e poi riscrivi l'operazione nella colonna di destra" &
                         " sostituendo al secondo e al terzo addendo il loro risultato, come nell'esempio."
@@ -131,11 +131,11 @@ Module int13
             End If
         ElseIf ne = 2 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "I risultati della colonna di sinistra sono diversi da quelli della colonna di destra?"
                     Dim cons_agg As String = ""
                     prep_cons.p_cons8(cons, 120, 18, 12, 1, True, cons_agg, 3)
@@ -154,11 +154,11 @@ Module int13
             End If
         ElseIf ne = 3 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     ' Hides ct(1) through ct(80). This is the only step in the module that does so
                     ' before laying out its buttons.
                     For a = 1 To 80
@@ -194,11 +194,11 @@ Module int13
     Private Sub esercizio03()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Riscrivi l'operazione nella colonna di destra" &
             " sostituendo agli addendi dentro le parentesi il loro risultato, come nell'esempio."
                     Dim cons_agg As String = "Controllo immediato dell'errore."
@@ -230,11 +230,11 @@ Module int13
             End If
         ElseIf ne = 2 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Le parentesi indicano quali addendi sono stati ASSOCIATI cioè quali numeri devono essere sommati per primi." &
             " Tra le affermazioni scritte nei vari pulsanti quali sono quelle giuste?"
                     Dim cons_agg As String = ""
@@ -271,11 +271,11 @@ Module int13
     Private Sub esercizio04()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Queste due operazioni hanno gli stessi addendi ma sono stati associati in modo diverso." &
                     " Calcola mentalmente il risultato ed indica quale delle due associazioni è la più facile da risolvere."
                     Dim cons_agg As String = "Schiacciare il giusto pulsante."
@@ -315,11 +315,11 @@ Module int13
     Private Sub esercizio05()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "anche in queste due operazioni gli addendi sono associati in modo diverso." &
                     " qual è la più facile da risolvere."
                     Dim cons_agg As String = "schiacciare il giusto pulsante."
@@ -361,11 +361,11 @@ Module int13
     Private Sub esercizio06()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim suono_start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
+                Dim sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True,
                     Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                Dim start = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
+                Dim evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing,
                     Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                If suono_start = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As String = "Riscrivi nella colonna di destra le operazioni della colonna di sinistra" &
                     " associando (con una parentesi) gli addendi nel modo più conveniente, cioè più facile da risolvere (osserva l'esempio)."
                     Dim cons_agg As String = "Controllo immediato dell'errore."
