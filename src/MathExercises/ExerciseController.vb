@@ -7,13 +7,13 @@ Module int10
     Private Sub esercizio01()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                ' The screen is built only when the return point is "inizio"; any other value
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                ' The screen is built only when sorgente is "inizio"; any other value
                 ' leaves this pass drawing nothing.
-                If punto_di_ritorno = "inizio" Then
+                If sorgente = "inizio" Then
                     Dim cons As Object
                     cons = "Questa è la scrivania di Luca; per misurare la sua lunghezza ha usato delle matite colorate tutte della stessa lunghezza. " & vbCr & "Quanto è lunga la scrivania di Luca? Clicca sulla risposta giusta."
                     p_cons8(cons, 90, 12, 12, 5, True, "", 2)
@@ -38,11 +38,11 @@ Module int10
     Private Sub esercizio02()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     Dim cons As Object, cons2 As Object
                     cons = "Misura la larghezza della scrivania di Luca usando due sole matite colorate. Basta spostare la matita rossa dopo quella blu e continuare così fino ad arrivare alla fine del bordo."
                     cons2 = vbCr & "Infine completa la frase scritta nel cartellino inserendo il numero esatto e premi 'Invio'"
@@ -74,11 +74,11 @@ Module int10
     Private Sub esercizio03()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     Dim cons As Object, cons2 As Object
                     cons = "Misura la larghezza della scrivania di Luca e poi completa la frase scritta nel cartellino inserendo il numero esatto e poi premi 'Invio'."
                     cons2 = "trascinare le matite con il mouse contando il numero degli spostamenti"
@@ -101,11 +101,11 @@ Module int10
     Private Sub esercizio04()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     Dim cons As Object, cons2 As Object
                     cons = "Misura la lunghezza della scrivania di Luca con il regolo arancione poi completa la frase scritta nel cartellino."
                     cons2 = "trascinare i regoli con il mouse contando il numero degli spostamenti"
@@ -128,11 +128,11 @@ Module int10
     Private Sub esercizio05()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     Dim cons As Object, cons2 As Object
                     cons = "Misura la larghezza della scrivania di Luca con il regolo arancione,poi completa la frase scritta nel cartellino e premi 'Invio'."
                     cons2 = "trascinare i regoli con il mouse contando il numero degli spostamenti"
@@ -155,11 +155,11 @@ Module int10
     Private Sub esercizio06()
         If ne = 1 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     Dim cons As Object, cons2 As Object
                     cons = "Misura l'altezza della scrivania di Luca e poi completa la frase scritta nel cartellino."
                     cons2 = "trascinare i regoli con il mouse contando il numero degli spostamenti"
@@ -182,11 +182,11 @@ Module int10
     Private Sub esercizio07()
         If ne = 1 OrElse ne = 2 OrElse ne = 3 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     scarica_es()
                     Dim cons As Object, dim_font_cons As Object
                     If ne = 1 Then cons = "In questa tabella sono riportate le misure della scrivania di Luca, eseguite negli esercizi precedenti. " & vbCr & "Rispondi: l'oggetto misurato con i colori è lo stesso di quello misurato con i regoli?"
@@ -256,11 +256,11 @@ Module int10
     Private Sub esercizio08()
         If ne = 1 OrElse ne = 2 OrElse ne = 3 Then
             If sotto_es = 1 Then
-                Dim punto_di_ritorno As Object
-                punto_di_ritorno = memorizza(, , , , , , , , , , , True)
-                Dim punto_obbligato As Object
-                punto_obbligato = memorizza(, , , , , , , , , , , , , True)
-                If punto_di_ritorno = "inizio" Then
+                Dim sorgente As Object
+                sorgente = memorizza(, , , , , , , , , , , True)
+                Dim evento As Object
+                evento = memorizza(, , , , , , , , , , , , , True)
+                If sorgente = "inizio" Then
                     scarica_es()
                     Dim cons As Object, tp_cons1 As String, tp_cons2, tp_cons3 As String, dimfon As Object
                     tp_cons1 = "Luca si è costruito un listello lungo come un suo passo per misurare gli oggetti." & vbCr & "Valuta ad occhio quanti listelli è lunga l'automobile che vedi e scegli la giusta risposta."
@@ -270,16 +270,16 @@ Module int10
                     If ne = 1 Then dimfon = 12
                     If ne > 1 Then dimfon = 18
                     p_cons8(cons, 90, dimfon, 12, 9, True, "", 1)
-                    Dim prog_im, tp_im, tm_im, posizm, correzm
+                    Dim prog_im, x, y, imm, coeff
                     ' The third p_im2 argument is 100 plus this value, e.g. ne 2 gives 129.
                     prog_im = Choose(ne, 28, 29, 30)
                     ' Chosen per ne like the other arrays; all three choices must stay arrays,
                     ' since p_im2 takes arrays.
-                    tp_im = Choose(ne, {10}, {100}, {100})
-                    tm_im = Choose(ne, {450}, {450}, {450})
-                    correzm = {0.8}
-                    posizm = {100 + prog_im}
-                    p_im2(tp_im, tm_im, posizm, correzm, {0})
+                    x = Choose(ne, {10}, {100}, {100})
+                    y = Choose(ne, {450}, {450}, {450})
+                    coeff = {0.8}
+                    imm = {100 + prog_im}
+                    p_im2(x, y, imm, coeff, {0})
                     Dim resp() As String = {""}
                     If ne = 1 Then resp = {"10 passi", "15 passi", "20 passi"}
                     If ne = 2 Then resp = {"2 listelli", "4 listelli", "6 listelli"}
@@ -287,32 +287,32 @@ Module int10
                     p_c({30}, {120}, resp, calc_posx(80, 120, 1, 3), calc_posy(550, 50, 1, 3), {Color.DarkGray}, {New Font("arial", 12 * rsh, FontStyle.Bold)})
                     ' Expected choice per question: ne 1 is "10 passi", ne 2 is "4 listelli", ne 3
                     ' is "7 listelli". The later sub-step branch repeats this mapping.
-                    Dim ev1 As Integer = 0
+                    Dim ok As Integer = 0
                     If ne = 1 Then
-                        ev1 = 1
+                        ok = 1
                     End If
                     If ne = 2 Then
-                        ev1 = 2
+                        ok = 2
                     End If
                     If ne = 3 Then
-                        ev1 = 2
+                        ok = 2
                     End If
-                    att_risposta_c(ev1, False)
+                    att_risposta_c(ok, False)
                 End If
             ElseIf sotto_es > 1 Then
                 ' Must match the mapping used when the screen was built.
-                Dim ev As Integer = 0
+                Dim ok As Integer = 0
                 If ne = 1 Then
-                    ev = 1
+                    ok = 1
                 End If
                 If ne = 2 Then
-                    ev = 2
+                    ok = 2
                 End If
                 If ne = 3 Then
-                    ev = 2
+                    ok = 2
                 End If
 
-                att_risposta_c(ev, False)
+                att_risposta_c(ok, False)
             End If
         End If
     End Sub
