@@ -14,46 +14,46 @@ Module int55
                     Dim c0 = Color.Black
                     Dim c1 = Color.Blue
                     Dim c2 = Color.Yellow
-                    Dim char1 = vbLf & "TESTO N° 1"
-                    Dim char2 = "LA MAESTRA DICE: chi è andato a Roma E a Parigi alzi la mano."
-                    Dim char3 = "Luca è andato a Roma ma non a Parigi, dovrà alzare la mano?"
-                    Dim char4 = "Sara è andata a Parigi ma non a Roma, dovrà alzare la mano?"
-                    Dim char5 = "Paolo è andato a Roma  e anche a Parigi. Dovrà alzare la mano?"
-                    Dim char6 = vbLf & "TESTO N° 2"
-                    Dim char7 = "LA MAESTRA DICE: chi è andato  a Roma O a Parigi alzi la mano."
-                    Dim char8 = "Luca è andato a Roma  ma non a Parigi. Dovrà alzare la mano?"
-                    Dim char9 = "Sara è andata a Parigi  ma non a Roma. Dovrà alzare la mano?"
-                    Dim char10 = "Paolo è andato a Roma  e anche a Parigi. Dovrà alzare la mano?"
-                    Dim char_ne As Object = New Integer() {45}
-                    Dim C() As Integer = {450, 550, 500, 500, 500, 450, 550, 500, 500, 500}
-                    Dim char_c As Object = New Object() {char1, char2, char3, char4, char5, char6, char7, char8, char9, char10}
-                    Dim x, xx As Object
+                    Dim testo1 = vbLf & "TESTO N° 1"
+                    Dim testo2 = "LA MAESTRA DICE: chi è andato a Roma E a Parigi alzi la mano."
+                    Dim testo3 = "Luca è andato a Roma ma non a Parigi, dovrà alzare la mano?"
+                    Dim testo4 = "Sara è andata a Parigi ma non a Roma, dovrà alzare la mano?"
+                    Dim testo5 = "Paolo è andato a Roma  e anche a Parigi. Dovrà alzare la mano?"
+                    Dim testo6 = vbLf & "TESTO N° 2"
+                    Dim testo7 = "LA MAESTRA DICE: chi è andato  a Roma O a Parigi alzi la mano."
+                    Dim testo8 = "Luca è andato a Roma  ma non a Parigi. Dovrà alzare la mano?"
+                    Dim testo9 = "Sara è andata a Parigi  ma non a Roma. Dovrà alzare la mano?"
+                    Dim testo10 = "Paolo è andato a Roma  e anche a Parigi. Dovrà alzare la mano?"
+                    Dim alt As Object = New Integer() {45}
+                    Dim larg() As Integer = {450, 550, 500, 500, 500, 450, 550, 500, 500, 500}
+                    Dim dati As Object = New Object() {testo1, testo2, testo3, testo4, testo5, testo6, testo7, testo8, testo9, testo10}
+                    Dim x, y As Object
                     x = calc_posx(5, 200, 10, 1)
-                    xx = calc_posy(80, 50, 10, 1)
-                    Dim CARAT_a As Object = New Font() {New Font("arial", 14 * rsh, FontStyle.Bold)}
-                    ' t2 and cc follow the ten entries of char_c one to one. The 2s fall on the
+                    y = calc_posy(80, 50, 10, 1)
+                    Dim font As Object = New Font() {New Font("arial", 14 * rsh, FontStyle.Bold)}
+                    ' align and fore_c follow the ten entries of dati one to one. The 2s fall on the
                     ' two headings, entries 0 and 5.
-                    Dim t2() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
-                    Dim sa() As Integer = New Integer(0) {}
+                    Dim align() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
+                    Dim bordo() As Integer = New Integer(0) {}
                     ' Entries 1 and 6 are the teacher's sentences. They must stay c2 (yellow)
                     ' because the instruction text tells pupils the two texts are written in
                     ' yellow.
-                    Dim cc() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
-                    Dim mo() As Color = {Color.Transparent}
-                    p_l1_11(char_ne, C, char_c, x, xx, CARAT_a, t2, sa, cc, mo)
-                    C = {40}
-                    char_ne = {22}
+                    Dim fore_c() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
+                    Dim back_color() As Color = {Color.Transparent}
+                    p_l1_11(alt, larg, dati, x, y, font, align, bordo, fore_c, back_color)
+                    larg = {40}
+                    alt = {22}
                     x = calc_posx(100, 40, 6, 2)
-                    xx = calc_posy(205, 50, 6, 2)
+                    y = calc_posy(205, 50, 6, 2)
                     ' Entries 6 to 11 are the six boxes for TESTO N° 2. Moving them down 100 lines
                     ' them up with the second group of questions rather than the first.
                     For a = 6 To 11
-                        xx(a) = xx(a) + 100
+                        y(a) = y(a) + 100
                     Next
-                    char_c = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
-                    Dim num_col = 12
-                    p_c_6(char_ne, C, x, xx, num_col, char_c)
-                    ' The expected ticks, counting boxes from 1 along char_c: 2 and 4 (No) for
+                    dati = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
+                    Dim car = 12
+                    p_c_6(alt, larg, x, y, car, dati)
+                    ' The expected ticks, counting boxes from 1 along dati: 2 and 4 (No) for
                     ' Luca and Sara under "E", 5 (Sì) for Paolo, then 7, 9 and 11 (Sì) for all
                     ' three under "O".
                     att_risposte_c(New Integer() {2, 4, 5, 7, 9, 11}, True)
@@ -77,37 +77,37 @@ Module int55
                     Dim c0 = Color.Black
                     Dim c1 = Color.Blue
                     Dim c2 = Color.Yellow
-                    Dim char1 = vbLf & "TESTO N° 1"
-                    Dim char2 = "LA MAESTRA DICE: chi ha finito il primo E il secondo esercizio può fare un disegno."
-                    Dim char3 = "Luca ha finito il primo esercizio. Può fare un disegno?"
-                    Dim char4 = "Sara ha finito il secondo esercizio. Può fare un disegno?"
-                    Dim char5 = "Paolo ha finito il primo e anche il secondo esercizio. Può fare un disegno?"
-                    Dim char6 = vbLf & "TESTO N° 2"
-                    Dim char7 = "LA MAESTRA DICE: chi ha finito il primo O il secondo esercizio può fare un disegno."
-                    Dim char_ne As Object = New Integer() {45}
-                    Dim C() As Integer = {450, 550, 450, 450, 550, 450, 550, 450, 450, 550}
-                    ' The second text reuses char3 to char5 because its three questions are word
+                    Dim testo1 = vbLf & "TESTO N° 1"
+                    Dim testo2 = "LA MAESTRA DICE: chi ha finito il primo E il secondo esercizio può fare un disegno."
+                    Dim testo3 = "Luca ha finito il primo esercizio. Può fare un disegno?"
+                    Dim testo4 = "Sara ha finito il secondo esercizio. Può fare un disegno?"
+                    Dim testo5 = "Paolo ha finito il primo e anche il secondo esercizio. Può fare un disegno?"
+                    Dim testo6 = vbLf & "TESTO N° 2"
+                    Dim testo7 = "LA MAESTRA DICE: chi ha finito il primo O il secondo esercizio può fare un disegno."
+                    Dim alt As Object = New Integer() {45}
+                    Dim larg() As Integer = {450, 550, 450, 450, 550, 450, 550, 450, 450, 550}
+                    ' The second text reuses testo3 to testo5 because its three questions are word
                     ' for word those of the first text.
-                    Dim char_c As Object = New Object() {char1, char2, char3, char4, char5, char6, char7, char3, char4, char5}
-                    Dim x, xx As Object
+                    Dim dati As Object = New Object() {testo1, testo2, testo3, testo4, testo5, testo6, testo7, testo3, testo4, testo5}
+                    Dim x, y As Object
                     x = calc_posx(5, 200, 10, 1)
-                    xx = calc_posy(80, 50, 10, 1)
-                    Dim CARAT_a As Object = New Font() {New Font("arial", 14 * rsh, FontStyle.Bold)}
-                    Dim t2() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
-                    Dim sa() As Integer = New Integer(0) {}
-                    Dim cc() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
-                    Dim mo() As Color = {Color.Transparent}
-                    p_l1_11(char_ne, C, char_c, x, xx, CARAT_a, t2, sa, cc, mo)
-                    C = {40}
-                    char_ne = {22}
+                    y = calc_posy(80, 50, 10, 1)
+                    Dim font As Object = New Font() {New Font("arial", 14 * rsh, FontStyle.Bold)}
+                    Dim align() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
+                    Dim bordo() As Integer = New Integer(0) {}
+                    Dim fore_c() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
+                    Dim back_color() As Color = {Color.Transparent}
+                    p_l1_11(alt, larg, dati, x, y, font, align, bordo, fore_c, back_color)
+                    larg = {40}
+                    alt = {22}
                     x = calc_posx(180, 40, 6, 2)
-                    xx = calc_posy(205, 50, 6, 2)
+                    y = calc_posy(205, 50, 6, 2)
                     For a = 6 To 11
-                        xx(a) = xx(a) + 100
+                        y(a) = y(a) + 100
                     Next
-                    char_c = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
-                    Dim num_col = 12
-                    p_c_6(char_ne, C, x, xx, num_col, char_c)
+                    dati = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
+                    Dim car = 12
+                    p_c_6(alt, larg, x, y, car, dati)
                     ' This is the same key as in esercizio01, because the "E"/"O" answers follow
                     ' the same pattern here.
                     att_risposte_c(New Integer() {2, 4, 5, 7, 9, 11}, True)
@@ -129,39 +129,39 @@ Module int55
                     Dim c0 = Color.Black
                     Dim c1 = Color.Blue
                     Dim c2 = Color.Yellow
-                    Dim char1 = vbLf & "TESTO N° 1"
-                    Dim char2 = "La madre di Luca dice a suo figlio: per guardare la televisione dopo cena devi avere il permesso" _
+                    Dim testo1 = vbLf & "TESTO N° 1"
+                    Dim testo2 = "La madre di Luca dice a suo figlio: per guardare la televisione dopo cena devi avere il permesso" _
                     & " mio E del papà."
-                    Dim char3 = "Luca ha avuto dalla mamma il permesso di guardare la TV e non ha chiesto al papà. Può guardare la televisione?"
-                    Dim char4 = "Luca ha avuto dal papà il permesso di guardare la TV e non ha chiesto alla mamma. Può guardare la televisione?"
-                    Dim char5 = "Luca ha avuto dalla mamma e dal papà il permesso di guardare la TV. Può guardare la televisione?"
-                    Dim char6 = vbLf & "TESTO N° 2"
-                    Dim char7 = "La madre di Luca dice a suo figlio: per guardare la televisione dopo cena devi avere il permesso" _
+                    Dim testo3 = "Luca ha avuto dalla mamma il permesso di guardare la TV e non ha chiesto al papà. Può guardare la televisione?"
+                    Dim testo4 = "Luca ha avuto dal papà il permesso di guardare la TV e non ha chiesto alla mamma. Può guardare la televisione?"
+                    Dim testo5 = "Luca ha avuto dalla mamma e dal papà il permesso di guardare la TV. Può guardare la televisione?"
+                    Dim testo6 = vbLf & "TESTO N° 2"
+                    Dim testo7 = "La madre di Luca dice a suo figlio: per guardare la televisione dopo cena devi avere il permesso" _
                     & " mio O del papà."
-                    Dim char_ne As Object = New Integer() {40}
-                    Dim C() As Integer = {550}
-                    ' The second text reuses char3 to char5 because Luca's three situations are
+                    Dim alt As Object = New Integer() {40}
+                    Dim larg() As Integer = {550}
+                    ' The second text reuses testo3 to testo5 because Luca's three situations are
                     ' the same for both rules.
-                    Dim char_c As Object = New Object() {char1, char2, char3, char4, char5, char6, char7, char3, char4, char5}
-                    Dim x, xx As Object
+                    Dim dati As Object = New Object() {testo1, testo2, testo3, testo4, testo5, testo6, testo7, testo3, testo4, testo5}
+                    Dim x, y As Object
                     x = calc_posx(5, 200, 10, 1)
-                    xx = calc_posy(80, 50, 10, 1)
-                    Dim CARAT_a As Object = New Font() {New Font("arial", 12 * rsh, FontStyle.Bold)}
-                    Dim t2() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
-                    Dim sa() As Integer = New Integer(0) {}
-                    Dim cc() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
-                    Dim mo() As Color = {Color.Transparent}
-                    p_l1_11(char_ne, C, char_c, x, xx, CARAT_a, t2, sa, cc, mo)
-                    C = {40}
-                    char_ne = {22}
+                    y = calc_posy(80, 50, 10, 1)
+                    Dim font As Object = New Font() {New Font("arial", 12 * rsh, FontStyle.Bold)}
+                    Dim align() As Integer = {2, 1, 1, 1, 1, 2, 1, 1, 1, 1}
+                    Dim bordo() As Integer = New Integer(0) {}
+                    Dim fore_c() As Object = {c1, c2, c0, c0, c0, c1, c2, c0, c0, c0}
+                    Dim back_color() As Color = {Color.Transparent}
+                    p_l1_11(alt, larg, dati, x, y, font, align, bordo, fore_c, back_color)
+                    larg = {40}
+                    alt = {22}
                     x = calc_posx(400, 40, 6, 2)
-                    xx = calc_posy(200, 50, 6, 2)
+                    y = calc_posy(200, 50, 6, 2)
                     For a = 6 To 11
-                        xx(a) = xx(a) + 100
+                        y(a) = y(a) + 100
                     Next
-                    char_c = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
-                    Dim num_col = 12
-                    p_c_6(char_ne, C, x, xx, num_col, char_c)
+                    dati = {"Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No", "Sì", "No"}
+                    Dim car = 12
+                    p_c_6(alt, larg, x, y, car, dati)
                     ' This is the same key as in esercizio01, because the "E"/"O" answers follow
                     ' the same pattern here.
                     att_risposte_c(New Integer() {2, 4, 5, 7, 9, 11}, True)
