@@ -30,43 +30,43 @@ Module int19
 
                             p_rtb(280, 560, 0, 80, Color.GreenYellow, "probl_22", "f.i.n.e.25")
 
-                            Dim b(0) As Integer
-                            Dim laa(0) As Integer, la(0) As Integer
-                            laa(0) = 1
-                            la(0) = 450
-                            Dim pi(0) As Double
-                            pi(0) = 0.8
-                            Dim im(0) As Integer
-                            im(0) = 147
+                            Dim bordo(0) As Integer
+                            Dim x(0) As Integer, y(0) As Integer
+                            x(0) = 1
+                            y(0) = 450
+                            Dim coeff(0) As Double
+                            coeff(0) = 0.8
+                            Dim imm(0) As Integer
+                            imm(0) = 147
 
-                            p_im2(laa, la, im, pi, b)
+                            p_im2(x, y, imm, coeff, bordo)
 
                             Dim a1 As String = "L'unità di misura fondamentale delle lunghezze è il ..."
                             Dim a2 As String = "L'unità di misura dieci volte più piccola del metro è il ..."
                             Dim a3 As String = "L'unità di misura cento volte più piccola del metro è il ..."
 
-                            Dim ll(0) As Integer
-                            Dim tl(0) As Integer
-                            Dim c(0) As Color
-                            Dim ff(0) As Object
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
+                            Dim alt(0) As Integer
+                            Dim larg(0) As Integer
+                            Dim back_c(0) As Color
+                            Dim font(0) As Object
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
 
-                            ff(0) = New Font("Arial", 12 * rsh, FontStyle.Bold)
-                            tl(0) = 550
-                            ll(0) = 25
+                            font(0) = New Font("Arial", 12 * rsh, FontStyle.Bold)
+                            larg(0) = 550
+                            alt(0) = 25
                             ' The third argument to calc_posx and calc_posy is the number of cards
                             ' (3 here). It has to match the size of te passed to p_t, in every
                             ' exercise.
-                            laa = calc_posx(1, 68, 3, 1)
-                            la = calc_posy(470, 30, 3, 1)
-                            c(0) = Color.Yellow
+                            x = calc_posx(1, 68, 3, 1)
+                            y = calc_posy(470, 30, 3, 1)
+                            back_c(0) = Color.Yellow
                             Dim te(2) As Object
                             te(0) = a1
                             te(1) = a2
                             te(2) = a3
 
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
 
                             ' te is reused for the expected answers only after p_t has already
                             ' taken the card texts. Moving this line above p_t would put the
@@ -115,16 +115,16 @@ Module int19
                             Dim scr = "Osserva il disegno e completa le frasi dei cartellini inserendo una delle due parole scritte a fianco di ogni frase."
                             Dim t = spieg_scrivi_tab_mezzo_t_6
                             p_cons8(scr, 80, 16, 12, 8, True, t, 1)
-                            Dim b(0) As Integer
-                            Dim laa(0) As Integer, la(0) As Integer
-                            laa(0) = 1
-                            la(0) = 200
-                            Dim pi(0) As Double
-                            pi(0) = 0.8
-                            Dim im(0) As Integer
-                            im(0) = 147
+                            Dim bordo(0) As Integer
+                            Dim x(0) As Integer, y(0) As Integer
+                            x(0) = 1
+                            y(0) = 200
+                            Dim coeff(0) As Double
+                            coeff(0) = 0.8
+                            Dim imm(0) As Integer
+                            imm(0) = 147
 
-                            p_im2(laa, la, im, pi, b)
+                            p_im2(x, y, imm, coeff, bordo)
                             Dim a1 As String = "Per fare un metro ci vogliono ....... decimetri.(10 - 100)"
                             Dim a2 As String = "Per fare un decimetro ci vogliono ....... centimetri.(10 - 100)"
                             Dim a3 As String = "Per fare un metro ci vogliono ....... centimetri.(10 - 100)"
@@ -133,18 +133,18 @@ Module int19
                             Dim a5 As String = "la matita misura ....... di un decimetro.(meno - più)"
                             Dim a6 As String = "la gomma misura ....... di un decimetro.(meno - più)"
                             Dim a7 As String = "la gomma misura ....... di un centimetro.(meno - più)"
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
-                            Dim ff(0) As Object
-                            ff(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 550
-                            Dim ll(0) As Integer
-                            ll(0) = 30
-                            laa = calc_posx(1, 68, 7, 1)
-                            la = calc_posy(300, 40, 7, 1)
-                            Dim c(0) As Color
-                            c(0) = Color.Yellow
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
+                            Dim font(0) As Object
+                            font(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 550
+                            Dim alt(0) As Integer
+                            alt(0) = 30
+                            x = calc_posx(1, 68, 7, 1)
+                            y = calc_posy(300, 40, 7, 1)
+                            Dim back_c(0) As Color
+                            back_c(0) = Color.Yellow
                             Dim te(6) As Object
                             te(0) = a1
                             te(1) = a2
@@ -153,7 +153,7 @@ Module int19
                             te(4) = a5
                             te(5) = a6
                             te(6) = a7
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
 
                             ' These answers pair with a1 to a7 by position. For example, a3 asks
                             ' how many centimetres make a metre, so the answer at index 2 is
@@ -225,28 +225,28 @@ Module int19
                             Dim scr = "I 3 listelli graduati che vedi nell'immagine sono lunghi esattamente un metro e servono per aiutarti a confrontare le misure degli altri oggetti. Clicca solo i pulsanti che indicano il vero."
                             Dim t = ""
                             p_cons8(scr, 110, 16, 12, 9, True, t, 2)
-                            Dim b(0) As Integer
-                            Dim laa(0) As Integer, la(0) As Integer
-                            laa(0) = 1
-                            la(0) = 340
-                            Dim pi(0) As Double
-                            pi(0) = 1.2
-                            Dim im(0) As Integer
-                            im(0) = 148
+                            Dim bordo(0) As Integer
+                            Dim x(0) As Integer, y(0) As Integer
+                            x(0) = 1
+                            y(0) = 340
+                            Dim coeff(0) As Double
+                            coeff(0) = 1.2
+                            Dim imm(0) As Integer
+                            imm(0) = 148
 
-                            p_im2(laa, la, im, pi, b)
+                            p_im2(x, y, imm, coeff, bordo)
 
-                            Dim cs(0) As Color
-                            cs(0) = Color.DarkGray
-                            Dim ff(0) As Object
-                            ff(0) = New Font("arial", 12 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 350
-                            Dim ll(0) As Integer
-                            ll(0) = 30
+                            Dim colorito(0) As Color
+                            colorito(0) = Color.DarkGray
+                            Dim font(0) As Object
+                            font(0) = New Font("arial", 12 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 350
+                            Dim alt(0) As Integer
+                            alt(0) = 30
                             ' The 8 in these calls matches the eight statements in te(0) to te(7).
-                            laa = calc_posx(100, 280, 8, 1)
-                            la = calc_posy(350, 30, 8, 1)
+                            x = calc_posx(100, 280, 8, 1)
+                            y = calc_posy(350, 30, 8, 1)
                             Dim te(7) As String
                             te(0) = "Lunghezza della cattedra è maggiore di un metro"
                             te(1) = "Altezza della cattedra è maggiore di un metro"
@@ -257,7 +257,7 @@ Module int19
                             te(6) = "Altezza del sassofono è maggiore di un metro"
                             te(7) = "Altezza del computer è maggiore di un metro"
 
-                            p_c(ll, tl, te, laa, la, cs, ff)
+                            p_c(alt, larg, te, x, y, colorito, font)
                             ' ci lists the statements that are expected to be true. If the order
                             ' of te changes, these indices have to change with it, here and in the
                             ' branch below.
@@ -295,23 +295,23 @@ Module int19
                             Dim scr = "Misura la lunghezza della tromba usando i due listelli da un decimetro. Basta allineare i due listelli uno dopo l'altro e continuare così fino ad arrivare alla fine dell'oggetto da misurare." + vbCr + "Poi completa la frase scritta nel primo cartellino inserendo il numero esatto e premi 'Invio'."
                             Dim t = "Dopo aver completato un cartellino, premere 'Invio'."
                             p_cons8(scr, 110, 12, 12, 9, True, t, 3)
-                            Dim b(0) As Integer
-                            Dim laa(2) As Integer, la(2) As Integer
-                            laa(0) = 10
-                            laa(1) = 10
-                            laa(2) = 10
-                            la(0) = 240
-                            la(1) = 290
-                            la(2) = 370
-                            Dim pi(2) As Double
-                            pi(0) = 1.1
-                            pi(1) = 1.1
-                            pi(2) = 1.45
-                            Dim im(2) As Integer
-                            im(0) = 149
-                            im(1) = 149
-                            im(2) = 150
-                            p_im2(laa, la, im, pi, b)
+                            Dim bordo(0) As Integer
+                            Dim x(2) As Integer, y(2) As Integer
+                            x(0) = 10
+                            x(1) = 10
+                            x(2) = 10
+                            y(0) = 240
+                            y(1) = 290
+                            y(2) = 370
+                            Dim coeff(2) As Double
+                            coeff(0) = 1.1
+                            coeff(1) = 1.1
+                            coeff(2) = 1.45
+                            Dim imm(2) As Integer
+                            imm(0) = 149
+                            imm(1) = 149
+                            imm(2) = 150
+                            p_im2(x, y, imm, coeff, bordo)
                             ' These calls come after p_im2, and they raise pictures 1 and 2. The
                             ' list {1, 2} passed in every step below uses the same indices.
                             pt(1).BringToFront()
@@ -320,24 +320,24 @@ Module int19
                             Dim a2 As String = "Il clarinetto è lungo .. decimetri."
                             Dim a3 As String = "Il flauto è lungo .. decimetri."
                             Dim a4 As String = "Il microfono è lungo .. decimetri."
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
-                            Dim ff(0) As Object
-                            ff(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 550
-                            Dim ll(0) As Integer
-                            ll(0) = 30
-                            laa = calc_posx(1, 68, 4, 1)
-                            la = calc_posy(400, 40, 4, 1)
-                            Dim c(0) As Color
-                            c(0) = Color.Yellow
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
+                            Dim font(0) As Object
+                            font(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 550
+                            Dim alt(0) As Integer
+                            alt(0) = 30
+                            x = calc_posx(1, 68, 4, 1)
+                            y = calc_posy(400, 40, 4, 1)
+                            Dim back_c(0) As Color
+                            back_c(0) = Color.Yellow
                             Dim te(3) As Object
                             te(0) = a1
                             te(1) = a2
                             te(2) = a3
                             te(3) = a4
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
 
                             ' All four cards are disabled after p_t creates them. The answer call
                             ' for each step then receives only its own card, tt(1) to tt(4).
@@ -411,42 +411,42 @@ Module int19
                             Dim scr = "Misura la lunghezza di questi oggetti usando il listello da un metro e poi competa le frasi. Se su di un listello da un metro vengono segnati anche i decimetri, si possono misurare oggetti più piccoli di un metro senza dover allineare tanti listelli da un decimetro."
                             Dim t = "Dopo aver completato un cartellino, premere 'Invio'."
                             p_cons8(scr, 110, 12, 12, 9, True, t, 3)
-                            Dim b(0) As Integer
-                            Dim laa(1) As Integer, la(1) As Integer
-                            laa(0) = 10
-                            laa(1) = 10
-                            la(0) = 320
-                            la(1) = 390
-                            Dim pi(1) As Double
-                            pi(0) = 1.2
-                            pi(1) = 1.2
-                            Dim im(1) As Integer
-                            im(0) = 152
-                            im(1) = 151
-                            p_im2(laa, la, im, pi, b)
+                            Dim bordo(0) As Integer
+                            Dim x(1) As Integer, y(1) As Integer
+                            x(0) = 10
+                            x(1) = 10
+                            y(0) = 320
+                            y(1) = 390
+                            Dim coeff(1) As Double
+                            coeff(0) = 1.2
+                            coeff(1) = 1.2
+                            Dim imm(1) As Integer
+                            imm(0) = 152
+                            imm(1) = 151
+                            p_im2(x, y, imm, coeff, bordo)
                             pt(1).BringToFront()
                             Dim a1 As String = "Il banco è lungo .. decimetri."
                             Dim a2 As String = "Il mandolino è lungo .. decimetri."
                             Dim a3 As String = "La tastiera del computer è lunga .. decimetri."
                             Dim a4 As String = "Il monitor del computer è lungo .. decimetri."
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
-                            Dim ff(0) As Object
-                            ff(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 550
-                            Dim ll(0) As Integer
-                            ll(0) = 30
-                            laa = calc_posx(1, 68, 4, 1)
-                            la = calc_posy(400, 40, 4, 1)
-                            Dim c(0) As Color
-                            c(0) = Color.Yellow
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
+                            Dim font(0) As Object
+                            font(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 550
+                            Dim alt(0) As Integer
+                            alt(0) = 30
+                            x = calc_posx(1, 68, 4, 1)
+                            y = calc_posy(400, 40, 4, 1)
+                            Dim back_c(0) As Color
+                            back_c(0) = Color.Yellow
                             Dim te(3) As Object
                             te(0) = a1
                             te(1) = a2
                             te(2) = a3
                             te(3) = a4
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
 
                             For a = 1 To 4
                                 tt(a).enabled = False
@@ -516,47 +516,47 @@ Module int19
                             Dim scr = "Misura la lunghezza della carta da gioco usando i due listelli da un centimetro. Poi completa la frase scritta nel primo cartellino inserendo il numero esatto e premi 'Invio'."
                             Dim t = "Dopo aver completato un cartellino, premere 'Invio'."
                             p_cons8(scr, 110, 12, 12, 9, True, t, 3)
-                            Dim b(0) As Integer
-                            Dim laa(2) As Integer, la(2) As Integer
-                            laa(0) = 10
-                            laa(1) = 10
-                            laa(2) = 10
-                            la(0) = 240
-                            la(1) = 290
-                            la(2) = 370
-                            Dim pi(2) As Double
-                            pi(0) = 0.73
-                            pi(1) = 0.73
-                            pi(2) = 0.7
-                            Dim im(2) As Integer
-                            im(0) = 154
-                            im(1) = 154
-                            im(2) = 153
-                            p_im2(laa, la, im, pi, b)
+                            Dim bordo(0) As Integer
+                            Dim x(2) As Integer, y(2) As Integer
+                            x(0) = 10
+                            x(1) = 10
+                            x(2) = 10
+                            y(0) = 240
+                            y(1) = 290
+                            y(2) = 370
+                            Dim coeff(2) As Double
+                            coeff(0) = 0.73
+                            coeff(1) = 0.73
+                            coeff(2) = 0.7
+                            Dim imm(2) As Integer
+                            imm(0) = 154
+                            imm(1) = 154
+                            imm(2) = 153
+                            p_im2(x, y, imm, coeff, bordo)
                             pt(1).BringToFront()
                             pt(2).BringToFront()
                             Dim a1 As String = "La carta da gioco è lunga .. centimetri."
                             Dim a2 As String = "La caramella è lunga .. centimetri."
                             Dim a3 As String = "La gomma è lunga .. centimetri."
                             Dim a4 As String = "Il cerotto è lungo .. centimetri."
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
-                            Dim ff(0) As Object
-                            ff(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 550
-                            Dim ll(0) As Integer
-                            ll(0) = 30
-                            laa = calc_posx(1, 68, 4, 1)
-                            la = calc_posy(400, 40, 4, 1)
-                            Dim c(0) As Color
-                            c(0) = Color.Yellow
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
+                            Dim font(0) As Object
+                            font(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 550
+                            Dim alt(0) As Integer
+                            alt(0) = 30
+                            x = calc_posx(1, 68, 4, 1)
+                            y = calc_posy(400, 40, 4, 1)
+                            Dim back_c(0) As Color
+                            back_c(0) = Color.Yellow
                             Dim te(3) As Object
                             te(0) = a1
                             te(1) = a2
                             te(2) = a3
                             te(3) = a4
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
 
                             For a = 1 To 4
                                 tt(a).enabled = False
@@ -627,46 +627,46 @@ Module int19
                             Dim scr = "Misura l'altezza del liquido giallo nella prima provetta usando il righello da un decimetro e poi completa le frasi. Su questo righello sono segnati i centimetri."
                             Dim t = "Dopo aver completato un cartellino, premere 'Invio'."
                             p_cons8(scr, 90, 12, 12, 9, True, t, 3)
-                            Dim b(0) As Integer
-                            Dim laa(1) As Integer, la(1) As Integer
-                            laa(0) = 10
-                            laa(1) = 10
-                            la(0) = 330
-                            la(1) = 360
-                            Dim pi(1) As Double
-                            pi(0) = 0.5
-                            pi(1) = 1
-                            Dim im(1) As Integer
-                            im(0) = 156
-                            im(1) = 155
-                            p_im2(laa, la, im, pi, b)
+                            Dim bordo(0) As Integer
+                            Dim x(1) As Integer, y(1) As Integer
+                            x(0) = 10
+                            x(1) = 10
+                            y(0) = 330
+                            y(1) = 360
+                            Dim coeff(1) As Double
+                            coeff(0) = 0.5
+                            coeff(1) = 1
+                            Dim imm(1) As Integer
+                            imm(0) = 156
+                            imm(1) = 155
+                            p_im2(x, y, imm, coeff, bordo)
                             pt(1).BringToFront()
                             Dim a1 As String = "Il liquido giallo è alto .. centimetri."
                             Dim a2 As String = "Il liquido arancione è alto .. centimetri."
                             Dim a3 As String = "Il liquido blu è alto .. centimetri."
                             Dim a4 As String = "Il liquido rosso è alto .. centimetri."
                             Dim a5 As String = "Il liquido verde è alto .. centimetri."
-                            Dim cs(0) As Color
-                            cs(0) = Color.Black
-                            Dim ff(0) As Object
-                            ff(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
-                            Dim tl(0) As Integer
-                            tl(0) = 550
-                            Dim ll(0) As Integer
-                            ll(0) = 30
+                            Dim fore_c(0) As Color
+                            fore_c(0) = Color.Black
+                            Dim font(0) As Object
+                            font(0) = New Font("Arial", 14 * rsh, FontStyle.Bold)
+                            Dim larg(0) As Integer
+                            larg(0) = 550
+                            Dim alt(0) As Integer
+                            alt(0) = 30
                             ' The 5 here matches the five cards, and ne runs from 1 to 5 to match
                             ' eserc(7) = 5.
-                            laa = calc_posx(1, 68, 5, 1)
-                            la = calc_posy(400, 40, 5, 1)
-                            Dim c(0) As Color
-                            c(0) = Color.Yellow
+                            x = calc_posx(1, 68, 5, 1)
+                            y = calc_posy(400, 40, 5, 1)
+                            Dim back_c(0) As Color
+                            back_c(0) = Color.Yellow
                             Dim te(4) As Object
                             te(0) = a1
                             te(1) = a2
                             te(2) = a3
                             te(3) = a4
                             te(4) = a5
-                            p_t(ll, tl, te, laa, la, c, cs, ff)
+                            p_t(alt, larg, te, x, y, back_c, fore_c, font)
                             ' Only cards 2 to 5 are disabled here. Card 1 stays as p_t left it,
                             ' and it is the card passed in step 1.
                             For a = 2 To 5
