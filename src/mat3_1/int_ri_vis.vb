@@ -78,16 +78,16 @@ Module int_ri_vis
     End Sub
 
     Private Sub esercizio01()
-        Dim tasto = memorizza(, , , , , , , , , , , True)
-        Dim pignatta = memorizza(, , , , , , , , True)
-        Dim strappo = memorizza(, , , , , , , , , , , , , True)
-        Dim buco
+        Dim sorgente = memorizza(, , , , , , , , , , , True)
+        Dim numero = memorizza(, , , , , , , , True)
+        Dim evento = memorizza(, , , , , , , , , , , , , True)
+        Dim tasto
         ' Static keeps the label text between the mousedown call and the later mouseup call that
         ' restores it.
         Static temp_testo_input
 
         ' Key "c" on label 1 clears n_intervento and restarts through comincia.
-        If tasto = "c" And pignatta = 1 Then
+        If sorgente = "c" And numero = 1 Then
             n_intervento = -1
             scarica_tutto()
 
@@ -97,33 +97,33 @@ Module int_ri_vis
             Case 1
                 Select Case sotto_es
                     Case 1
-                        If tasto = "l" Then
-                            buco = memorizza(, , , , , , , True)
-                            strappo = memorizza(, , , , , , , , , , , , , True)
-                            If strappo = "mousedown" Then
+                        If sorgente = "l" Then
+                            tasto = memorizza(, , , , , , , True)
+                            evento = memorizza(, , , , , , , , , , , , , True)
+                            If evento = "mousedown" Then
 
 
-                                If buco = 1 Then
+                                If tasto = 1 Then
                                     lt(61).Visible = True
-                                    lt(61).text = contenuto(pignatta)
+                                    lt(61).text = contenuto(numero)
                                 End If
 
-                                If buco = 2 Then
+                                If tasto = 2 Then
                                     ' Holding the button shows the label's index in place of its
                                     ' text until mouseup.
-                                    temp_testo_input = (lt(pignatta).text)
-                                    lt(pignatta).text = pignatta
+                                    temp_testo_input = (lt(numero).text)
+                                    lt(numero).text = numero
                                 End If
 
                             End If
 
-                            If strappo = "mouseup" Then
+                            If evento = "mouseup" Then
 
-                                If buco = 1 Then
+                                If tasto = 1 Then
                                     lt(61).Visible = False
                                 End If
-                                If buco = 2 Then
-                                    lt(pignatta).text = temp_testo_input
+                                If tasto = 2 Then
+                                    lt(numero).text = temp_testo_input
                                 End If
                             End If
 
