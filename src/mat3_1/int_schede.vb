@@ -4,18 +4,18 @@ Module int_schede
     'ESERCIZIO 01 Leggere un testo
     Private Sub esercizio01()
         If ne = 1 Then
-            Dim var_elem_prec As Object = memorizza(, , , , , , , , , , , True)
-            Dim var_even As Object = memorizza(, , , , , , , , , , , , , True)         ' 1 a se clikato pulsante avanti
-            Dim cont_click As Object = memorizza(, , , , , , , , True)                 ' 0 1 2                 se cont_click=2 esercizio completato
-            Dim hit_giusto As Object = memorizza(, , , , , , , True)                   ' 0 1 0
+            Dim sorgente As Object = memorizza(, , , , , , , , , , , True)
+            Dim evento As Object = memorizza(, , , , , , , , , , , , , True)           ' 1 a se clikato pulsante avanti
+            Dim numero As Object = memorizza(, , , , , , , , True)                     ' 0 1 2                 se numero=2 esercizio completato
+            Dim tasto As Object = memorizza(, , , , , , , True)                        ' 0 1 0
             Select Case sotto_es
                 Case 1
                     ' On a mouseup over "c", a counter of 2 steps forward and 1 steps back. Any
                     ' other count leaves the page as it is.
-                    If var_elem_prec = "c" And var_even = "mouseup" And cont_click = 2 Then pag_succ(True)
-                    If var_elem_prec = "c" And var_even = "mouseup" And cont_click = 1 Then pag_succ(False)
+                    If sorgente = "c" And evento = "mouseup" And numero = 2 Then pag_succ(True)
+                    If sorgente = "c" And evento = "mouseup" And numero = 1 Then pag_succ(False)
                     ' A click on the page zooms it in or out.
-                    If var_elem_prec = "im" And var_even = "mouseup" And cont_click = 1 Then zuma()
+                    If sorgente = "im" And evento = "mouseup" And numero = 1 Then zuma()
             End Select
         End If
     End Sub
@@ -142,13 +142,13 @@ Module int_schede
         Dim y_el
         Dim fc = {New Font("arial", 12 * rsh, FontStyle.Bold)}
         Dim alt
-        Dim c_son = {215, 215}
+        Dim larg = {215, 215}
         alt = {30}
         x_el = {580, 580}
         y_el = {420, 450}
         color_bt = {Color.LightGray}
         testo_bt = {"precedente", "successiva"}
-        p_c(alt, c_son, testo_bt, x_el, y_el, color_bt, fc)
+        p_c(alt, larg, testo_bt, x_el, y_el, color_bt, fc)
 
         f.c.Left = 580 * rs
         f.c.Top = 480 * rsh
@@ -164,31 +164,31 @@ Module int_schede
         f.anteprima.Visible = True
         f.anteprima.BringToFront()
         '*********************** label risultato **************************
-        Dim str_dom
+        Dim dati_l
+        Dim x_l
         Dim y_l
-        Dim y_l_2
         Dim color_l
-        Dim tipo_l = {2}
-        Dim str_ids_dom = {1}
+        Dim align_l = {2}
+        Dim bordo = {1}
         Dim color_t = {Color.Black}
         fc = {New Font("arial", 18 * rsh, FontStyle.Bold)}
-        c_son = {50}
+        larg = {50}
         alt = {30}
-        y_l = {620, 700}
-        y_l_2 = {390}
+        x_l = {620, 700}
+        y_l = {390}
         color_l = {Color.GreenYellow, Color.Yellow}
-        str_dom = {"2", "4"}
-        p_l(alt, c_son, str_dom, y_l, y_l_2, color_l, fc, tipo_l, str_ids_dom, color_t)
+        dati_l = {"2", "4"}
+        p_l(alt, larg, dati_l, x_l, y_l, color_l, fc, align_l, bordo, color_t)
         '*********************** *************************
 
-        str_ids_dom = {0}
+        bordo = {0}
         Dim object_size = {PictureBoxSizeMode.StretchImage}
-        c_son = {400}
+        larg = {400}
         alt = {600}
         x_el = {0}
         y_el = {0}
         Dim src_h = {sch_ar_picturebox(1).image}
-        p_im(alt, c_son, x_el, y_el, src_h, object_size, str_ids_dom)
+        p_im(alt, larg, x_el, y_el, src_h, object_size, bordo)
 
 
         pt(1).Enabled = True
