@@ -34,12 +34,12 @@ Public Class f
     End Sub
 
     Private Sub f_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        Dim x As Integer
-        If e.Button = MouseButtons.Left Then x = 1
-        If e.Button = MouseButtons.Right Then x = 2
+        Dim tasto As Integer
+        If e.Button = MouseButtons.Left Then tasto = 1
+        If e.Button = MouseButtons.Right Then tasto = 2
         ' These are screen coordinates, unlike the sender position used for mousedown and the
         ' p-relative e.X and e.Y used on p.
-        memorizza(True, x, "form", , Control.MousePosition.X, Control.MousePosition.Y, , , , , , , "mouseup")
+        memorizza(True, tasto, "form", , Control.MousePosition.X, Control.MousePosition.Y, , , , , , , "mouseup")
         ritorno()
     End Sub
 
@@ -134,10 +134,10 @@ Public Class f
     End Sub
 
     Private Sub f_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
-        Dim x = 0
-        If e.Button = MouseButtons.Left Then x = 1
-        If e.Button = MouseButtons.Right Then x = 2
-        memorizza(True, x, "form", , sender.left, sender.top, , , , , , , "mousedown")
+        Dim tasto = 0
+        If e.Button = MouseButtons.Left Then tasto = 1
+        If e.Button = MouseButtons.Right Then tasto = 2
+        memorizza(True, tasto, "form", , sender.left, sender.top, , , , , , , "mousedown")
         ritorno()
     End Sub
 
@@ -166,10 +166,10 @@ Public Class f
     End Sub
 
     Private Sub p_MouseDown(sender As Object, e As MouseEventArgs) Handles p.MouseDown
-        Dim x = 0
-        If e.Button = MouseButtons.Left Then x = 1
-        If e.Button = MouseButtons.Right Then x = 2
-        memorizza(True, x, "p", , e.X, e.Y, , , , , , , "mousedown")
+        Dim tasto = 0
+        If e.Button = MouseButtons.Left Then tasto = 1
+        If e.Button = MouseButtons.Right Then tasto = 2
+        memorizza(True, tasto, "p", , e.X, e.Y, , , , , , , "mousedown")
         ritorno()
     End Sub
 
