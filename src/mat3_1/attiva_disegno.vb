@@ -8,11 +8,11 @@ Module attiva_disegno
     Public Function att_linea(x, y, x1, y1, spess, colo)
         Dim attivato = gen.memorizza(, , , , , , , , , , , True, , , , , , , )
         Dim tipo = gen.memorizza(, , , , , , , , , , , , , True, , , , , )
-        Dim ev = gen.memorizza(, , , , , , , , , , , , , , , True, , , )
+        Dim cod_tasto = gen.memorizza(, , , , , , , , , , , , , , , True, , , )
         'chiamata da ripeti in coordinate.att
         If attivato = "p" Then
             If tipo = "keydown" Then
-                If ev = Keys.Space Then 'lo eseguo spazio
+                If cod_tasto = Keys.Space Then 'lo eseguo spazio
                     Dim colore_punti As Color = New Color                                       'colore dei punti
                     colore_punti = colo
                     ' Focus moves to the panel so later key presses reach it.
@@ -60,10 +60,10 @@ Module attiva_disegno
         ElseIf sotto_es = 2 Then
             Dim attivato = memorizza(, , , , , , , , , , , True, , , , , , , )
             Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
-            Dim tasto = memorizza(, , , , , , , , True, , , , , , , , , , )
-            Dim ev = memorizza(, , , , , , , True, , , , , , , , , , , )
-            Dim XX = memorizza(, , , , , , , , , , , , , , , , , True, )
-            Dim YY = memorizza(, , , , , , , , , , , , , , , True, , , )
+            Dim numero = memorizza(, , , , , , , , True, , , , , , , , , , )
+            Dim tasto = memorizza(, , , , , , , True, , , , , , , , , , , )
+            Dim car = memorizza(, , , , , , , , , , , , , , , , , True, )
+            Dim cod_tasto = memorizza(, , , , , , , , , , , , , , , True, , , )
             Dim xs = memorizza(, , , , , , , , , True, , , , , , , , , )
             Dim ys = memorizza(, , , , , , , , , , True, , , , , , , , )
 
@@ -71,7 +71,7 @@ Module attiva_disegno
             pannello.focus()
             If attivato = "p" Then
                 If tipo = "mousedown" Then
-                    If ev = 1 Then
+                    If tasto = 1 Then
                         CLICCX(n_clic) = xs
                         CLICCY(n_clic) = ys
                         Dim gfxPath
@@ -98,8 +98,8 @@ Module attiva_disegno
                 If attivato = "p" Then
                     If tipo = "keydown" Then
                         ' The key code comes from the same memorizza slot that att_linea reads as
-                        ' ev.
-                        If YY = Keys.Space Then 'tasto spazio
+                        ' cod_tasto.
+                        If cod_tasto = Keys.Space Then 'tasto spazio
                             If n_clic = 1 Then
                                 Dim gfxPath3
                                 gfxPath3 = pannello.CreateGraphics()
