@@ -62,34 +62,34 @@ Module vecchie
 
             Dim punto(UBound(memPoint)) As Object
             Dim flag As Object
-            Dim x As Object
+            Dim sorgente As Object
 
             ' Each memorizza call reads a different stored event value, chosen by the position of
             ' the True argument. Moving a comma reads another value.
-            x = memorizza(, , , , , , , , , , , True)
+            sorgente = memorizza(, , , , , , , , , , , True)
+
+            Dim evento As Object
 
             Dim y As Object
 
-            Dim w As Object
+            Dim x As Object
 
-            Dim t As Object
+            evento = memorizza(, , , , , , , , , , , , , True)
 
-            y = memorizza(, , , , , , , , , , , , , True)
+            x = memorizza(, , , , , , , , , True)
 
-            t = memorizza(, , , , , , , , , True)
-
-            w = memorizza(, , , , , , , , , , True)
+            y = memorizza(, , , , , , , , , , True)
 
             'nel punto in cui clicco devo leggere le coordinate e salvare il primo che trovo vero e poi disegnare fino a quel punto che considero il punto di esattezza e fermo le risposte se sono maggiore del numero del punto
-            If x = pannello.Name Then
-                If y = "mousedown" Then
+            If sorgente = pannello.Name Then
+                If evento = "mousedown" Then
 
                     For a = 0 To UBound(punto)
                         punto(a) = memPoint(a)
                     Next a
 
                     For a = 0 To UBound(punto)
-                        punto(a) = val_p_int_ang3(mem_x1(a) * rs, mem_x2(a) * rs, mem_x3(a) * rs, mem_y1(a) * rs, mem_y2(a) * rs, mem_y3(a) * rs, t, w, mem_raggio * rs)
+                        punto(a) = val_p_int_ang3(mem_x1(a) * rs, mem_x2(a) * rs, mem_x3(a) * rs, mem_y1(a) * rs, mem_y2(a) * rs, mem_y3(a) * rs, x, y, mem_raggio * rs)
                     Next a
 
                     ' If several sectors contain the click, indice ends on the last one. flag is
@@ -232,20 +232,20 @@ Module vecchie
 
         ElseIf sotto_es = 2 Then
 
-            Dim op As Object
-            Dim x As Object
-            Dim w As Object
-            Dim y As Object
+            Dim sorgente As Object
+            Dim evento As Object
+            Dim numero As Object
+            Dim car As Object
 
 
-            op = memorizza(, , , , , , , , , , , True)
+            sorgente = memorizza(, , , , , , , , , , , True)
 
-            y = memorizza(, , , , , , , , , , , , , , , , , True)
-            x = memorizza(, , , , , , , , , , , , , True)
-            w = memorizza(, , , , , , , , True)
+            car = memorizza(, , , , , , , , , , , , , , , , , True)
+            evento = memorizza(, , , , , , , , , , , , , True)
+            numero = memorizza(, , , , , , , , True)
 
-            If op = "t" Then
-                If x = "keypress" Then
+            If sorgente = "t" Then
+                If evento = "keypress" Then
                     Dim primo As Object
                     Dim secondo As Object
 
@@ -262,7 +262,7 @@ Module vecchie
                     dato_pass = Mid$(mem_dato, secondo + 1, 1)
 
 
-                    If dato_pass = ChrW(y) Then
+                    If dato_pass = ChrW(car) Then
 
 
                         'prima volta che lo trovo
@@ -285,14 +285,14 @@ Module vecchie
 
                     ' A wrong letter leaves the text as it is, so secondo stays put and the same
                     ' letter is asked again.
-                    If dato_pass <> ChrW(y) Then
+                    If dato_pass <> ChrW(car) Then
                         errore()
                     End If
 
                     ' The answer is complete only when the last letter of mem_dato is typed right.
                     If secondo + 1 = Len(mem_dato) Then
 
-                        If dato_pass = ChrW(y) Then
+                        If dato_pass = ChrW(car) Then
 
                             completato = True
 
@@ -305,7 +305,7 @@ Module vecchie
 
             End If
 
-            If op = "ok" Then
+            If sorgente = "ok" Then
                 ' Pressing ok before the answer is complete counts as wrong.
                 If completato = False Then
 
