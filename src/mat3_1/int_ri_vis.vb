@@ -86,7 +86,7 @@ Module int_ri_vis
         ' restores it.
         Static temp_testo_input
 
-        ' Key "c" on label 1 clears n_intervento and restarts through comincia.
+        ' Button 1 ("c") clears n_intervento and restarts through comincia.
         If sorgente = "c" And numero = 1 Then
             n_intervento = -1
             scarica_tutto()

@@ -10,8 +10,8 @@ Module int_schede
             Dim tasto As Object = memorizza(, , , , , , , True)                        ' 0 1 0
             Select Case sotto_es
                 Case 1
-                    ' On a mouseup over "c", a counter of 2 steps forward and 1 steps back. Any
-                    ' other count leaves the page as it is.
+                    ' On a mouseup, button 2 ("c") steps forward and button 1 steps back. Any
+                    ' other button leaves the page as it is.
                     If sorgente = "c" And evento = "mouseup" And numero = 2 Then pag_succ(True)
                     If sorgente = "c" And evento = "mouseup" And numero = 1 Then pag_succ(False)
                     ' A click on the page zooms it in or out.
