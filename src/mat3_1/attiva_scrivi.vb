@@ -25,7 +25,7 @@ Module attiva_scrivi
         Static d As Object
         Static n_pun As Object
         Static trovato As Object
-        Dim immagine, dato_su, a_il_c, bersaglio, valore1, valore2 As Object
+        Dim sorgente, car, evento, numero, valore1, valore2 As Object
         Dim x_car, y_car, d_succ As Object
         Dim a_sin, so_sin As Object
         Select Case variabili_public.sotto_es
@@ -55,14 +55,14 @@ Module attiva_scrivi
                 Next
                 variabili_public.sotto_es = 2
             Case 2 ' attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
                 valore1 = gen.memorizza(, , , , , , , , , True)
                 valore2 = gen.memorizza(, , , , , , , , , , True)
-                If immagine = "t" Then
-                    If a_il_c = "keypress" Then
+                If sorgente = "t" Then
+                    If evento = "keypress" Then
                         ' Worked example: text of 12 characters, trailing text of 4 and 3
                         ' placeholders give x_car = 5 and y_car = 0. After the placeholders are
                         ' removed and one character is added, the length is 10 and n_pun is 0, so
@@ -71,7 +71,7 @@ Module attiva_scrivi
                         y_car = x_car - n_a_l
                         d_succ = Mid(d, y_car + 1, 1)
                         'se tasto OK aggiusto variabili
-                        If d_succ = ChrW(dato_su) Then
+                        If d_succ = ChrW(car) Then
                             ' The first correct key deletes the n_pun placeholders after the
                             ' caret. n_pun is zeroed so the next x_car is not reduced by
                             ' characters that are gone.
@@ -86,31 +86,31 @@ Module attiva_scrivi
                         End If
                         ' Mid returns an empty string past the end of d, so any key after the full
                         ' answer counts as an error.
-                        If d_succ <> ChrW(dato_su) Then gen.errore()
+                        If d_succ <> ChrW(car) Then gen.errore()
                         ' trovato becomes True only on the last character, so pressing OK before
                         ' that calls gen.errore.
                         If y_car + 1 = Len(d) Then
-                            If d_succ = ChrW(dato_su) Then
+                            If d_succ = ChrW(car) Then
                                 trovato = True
                             End If
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If trovato = False Then gen.errore()
                     If trovato = True Then
                         c_im.BackColor = Color.GreenYellow
                         prep.p_inizio(3, scro)
                     End If
                 End If
-                If immagine = "im" Then
-                    If a_il_c = "mousedown" Then
-                        If r_im(bersaglio).tag = True Then
+                If sorgente = "im" Then
+                    If evento = "mousedown" Then
+                        If r_im(numero).tag = True Then
                             ' The offset between the pointer and the image corner is stored so the
                             ' image keeps its position under the pointer while it moves.
-                            x = System.Windows.Forms.Control.MousePosition.X - r_im(bersaglio).Left
-                            y = System.Windows.Forms.Control.MousePosition.Y - r_im(bersaglio).top
-                            tag = bersaglio
+                            x = System.Windows.Forms.Control.MousePosition.X - r_im(numero).Left
+                            y = System.Windows.Forms.Control.MousePosition.Y - r_im(numero).top
+                            tag = numero
                             r_im(tag).BringToFront()
                             ' Step 21 sends mouse moves to the drag code until mouseup returns to
                             ' step 2. Keypresses are not handled while in step 21.
@@ -123,14 +123,14 @@ Module attiva_scrivi
             Case 4 ' quando viene premuto il tasto inizio
                 gen.fine()
             Case 21  'permette lo spostamento dell'immagine
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
                 valore1 = gen.memorizza(, , , , , , , , , True)
                 valore2 = gen.memorizza(, , , , , , , , , , True)
-                If immagine = "im" Then
-                    If a_il_c = "mousemove" Then
-                        If r_im(bersaglio).tag = True Then
+                If sorgente = "im" Then
+                    If evento = "mousemove" Then
+                        If r_im(numero).tag = True Then
                             a_sin = r_im(tag).Left
                             so_sin = r_im(tag).Top
                             ' The new location is the screen pointer position minus the offset
@@ -140,8 +140,8 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "im" Then
-                    If a_il_c = "mouseup" Then
+                If sorgente = "im" Then
+                    If evento = "mouseup" Then
                         variabili_public.sotto_es = 2
                     End If
                 End If
@@ -287,14 +287,14 @@ Module attiva_scrivi
     ''' must have the same bounds.
     ''' </summary>
     Public Sub att_scrivi_tab_t_3(dati, indici, Contr, scroll)
-        Static tasto_ok As Object
+        Static lung_iniz As Object
         Static vero As Object
         Static n_caratteri As Object
         Static scro As Object
         Static contenitore As Object
         Static n_pos As Object
         Static dati_mescolati As Object
-        Dim immagine, dato_su, a_il_c, bersaglio As Object
+        Dim sorgente, car, evento, numero As Object
         Dim x, y, d_succ As Object
         Select Case variabili_public.sotto_es
             Case 1 'attivazione campo di testo 
@@ -312,40 +312,40 @@ Module attiva_scrivi
                 f.AcceptButton = f.ok
                 f.ok.Visible = True
                 f.ok.Enabled = True
-                ReDim tasto_ok(UBound(n_pos))
+                ReDim lung_iniz(UBound(n_pos))
                 For variabili_public.a = 0 To UBound(n_pos)
-                    ' tasto_ok holds each field's starting length, so y = current length minus it
+                    ' lung_iniz holds each field's starting length, so y = current length minus it
                     ' counts the characters already typed. Example: starting length 4 and current
                     ' length 6 give y = 2, so the third character is expected next.
-                    tasto_ok(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
+                    lung_iniz(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
                 Next
 
                 variabili_public.sotto_es = 2
             Case 2 'attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
 
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
-                If immagine = "t" Then
-                    If a_il_c = "keypress" Then
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
+                If sorgente = "t" Then
+                    If evento = "keypress" Then
                         ' After the last field n_caratteri is past the end, and further keys are
                         ' ignored.
                         If n_caratteri <= UBound(n_pos) Then
                             ' Keys in any field other than the current one are ignored, with no
                             ' error.
-                            If bersaglio = n_pos(n_caratteri) Then
+                            If numero = n_pos(n_caratteri) Then
                                 x = Len(variabili_public.tt(n_pos(n_caratteri)).Text)
-                                y = x - tasto_ok(n_caratteri)
+                                y = x - lung_iniz(n_caratteri)
                                 d_succ = Mid(dati_mescolati(n_caratteri), y + 1, 1)
                                 'se tasto OK aggiusto variabili
-                                If d_succ = ChrW(dato_su) Then
+                                If d_succ = ChrW(car) Then
                                     variabili_public.tt(n_pos(n_caratteri)).SelectionStart = x + 1
                                     variabili_public.tt(n_pos(n_caratteri)).SelectedText = variabili_public.tt(n_pos(n_caratteri)).SelectedText + d_succ
                                 End If
-                                If d_succ <> ChrW(dato_su) Then gen.errore()
+                                If d_succ <> ChrW(car) Then gen.errore()
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If d_succ = ChrW(dato_su) Then
+                                    If d_succ = ChrW(car) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
@@ -356,7 +356,7 @@ Module attiva_scrivi
                 End If
                 ' OK with the current field unfinished is an error. Once the field is finished, OK
                 ' turns it green and moves focus to the next field.
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri <= UBound(dati_mescolati) Then
                         If vero = False Then gen.errore()
                         If vero = True Then
@@ -369,7 +369,7 @@ Module attiva_scrivi
                 End If
                 ' n_caratteri past the end means every field is finished. The last one is coloured
                 ' and the exercise goes on through prep.p_inizio.
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri > UBound(dati_mescolati) Then
                         variabili_public.tt(n_pos(n_caratteri - 1)).BackColor = Color.GreenYellow
                         prep.p_inizio(3, scro)
@@ -387,14 +387,14 @@ Module attiva_scrivi
     ''' Same as att_scrivi_tab_t_3, but each key is compared ignoring case.
     ''' </summary>
     Public Sub att_scrivi_tab_ucase_t_3(dati, indici, Contr, scroll)
-        Static tasto_ok As Object
+        Static lung_iniz As Object
         Static vero As Object
         Static n_caratteri As Object
         Static scro As Object
         Static contenitore As Object
         Static n_pos As Object
         Static dati_mescolati As Object
-        Dim immagine, dato_su, a_il_c, bersaglio As Object
+        Dim sorgente, car, evento, numero As Object
         Dim x, y, d_succ As Object
         Select Case variabili_public.sotto_es
             Case 1 'attivazione campo di testo 
@@ -412,32 +412,32 @@ Module attiva_scrivi
                 f.AcceptButton = f.ok
                 f.ok.Visible = True
                 f.ok.Enabled = True
-                ReDim tasto_ok(UBound(n_pos))
+                ReDim lung_iniz(UBound(n_pos))
                 For variabili_public.a = 0 To UBound(n_pos)
-                    tasto_ok(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
+                    lung_iniz(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
                 Next
 
                 variabili_public.sotto_es = 2
             Case 2 'attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
-                If immagine = "t" Then
-                    If a_il_c = "keypress" Then
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
+                If sorgente = "t" Then
+                    If evento = "keypress" Then
                         If n_caratteri <= UBound(n_pos) Then
-                            If bersaglio = n_pos(n_caratteri) Then
+                            If numero = n_pos(n_caratteri) Then
                                 x = Len(variabili_public.tt(n_pos(n_caratteri)).Text)
-                                y = x - tasto_ok(n_caratteri)
+                                y = x - lung_iniz(n_caratteri)
                                 d_succ = Mid(dati_mescolati(n_caratteri), y + 1, 1)
                                 'se tasto OK aggiusto variabili
-                                If UCase(d_succ) = UCase(ChrW(dato_su)) Then
+                                If UCase(d_succ) = UCase(ChrW(car)) Then
                                     variabili_public.tt(n_pos(n_caratteri)).SelectionStart = x + 1
                                     variabili_public.tt(n_pos(n_caratteri)).SelectedText = variabili_public.tt(n_pos(n_caratteri)).SelectedText + d_succ
                                 End If
-                                If UCase(d_succ) <> UCase(ChrW(dato_su)) Then gen.errore()
+                                If UCase(d_succ) <> UCase(ChrW(car)) Then gen.errore()
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If UCase(d_succ) = UCase(ChrW(dato_su)) Then
+                                    If UCase(d_succ) = UCase(ChrW(car)) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
@@ -446,7 +446,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri <= UBound(dati_mescolati) Then
                         If vero = False Then gen.errore()
                         If vero = True Then
@@ -457,7 +457,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri > UBound(dati_mescolati) Then
                         variabili_public.tt(n_pos(n_caratteri - 1)).BackColor = Color.GreenYellow
                         prep.p_inizio(3, scro)
@@ -486,7 +486,7 @@ Module attiva_scrivi
         Static conta_pos As Object
         Static lung As Object
         Static canc_succ As Object
-        Dim immagine, dato_su, a_il_c, bersaglio As Object
+        Dim sorgente, car, evento, numero As Object
         Dim x, y, d_succ As Object
         ' All state lives in Static locals shared by every call, so step 1 must run first to reset
         ' it. Only one exercise of this routine can run at a time.
@@ -528,14 +528,14 @@ Module attiva_scrivi
                 f.ok.Visible = True
                 variabili_public.sotto_es = 2
             Case 2 ' attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
-                If immagine = "t" Then
-                    If a_il_c = "keypress" Then
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
+                If sorgente = "t" Then
+                    If evento = "keypress" Then
                         If n_caratteri <= UBound(n_pos) Then
-                            If bersaglio = n_pos(n_caratteri) Then
+                            If numero = n_pos(n_caratteri) Then
                                 ' x is the caret position where the next answer character goes:
                                 ' current text length minus the trailing text and the placeholders
                                 ' still shown. Example: 15 characters, trailing text 5, 3
@@ -558,7 +558,7 @@ Module attiva_scrivi
                                 End If
                                 'se tasto OK aggiusto variabili
                                 'se + spazio aggiusto variabili
-                                If d_succ = ChrW(dato_su) Then
+                                If d_succ = ChrW(car) Then
                                     'se spazio precedente cancella anche quello
                                     If y = 0 Then
                                         ' On the first correct character the placeholders after
@@ -576,15 +576,15 @@ Module attiva_scrivi
                                 ' A space, whether expected or typed, never raises an error here;
                                 ' any other mismatch does.
                                 If d_succ <> " " Then
-                                    If ChrW(dato_su) <> " " Then
-                                        If d_succ <> ChrW(dato_su) Then gen.errore()
+                                    If ChrW(car) <> " " Then
+                                        If d_succ <> ChrW(car) Then gen.errore()
                                     End If
                                 End If
                                 ' Only a matching last character finishes a field. vero then stays
                                 ' True until OK is pressed, so n_caratteri counts finished fields,
                                 ' not characters.
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If d_succ = ChrW(dato_su) Then
+                                    If d_succ = ChrW(car) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
@@ -593,7 +593,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     ' The first OK block never changes n_caratteri, so only one of the two blocks
                     ' acts per press. vero is True only after n_caratteri was raised, so
                     ' n_pos(n_caratteri - 1) is the field just finished.
@@ -611,7 +611,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri > UBound(dati_mescolati) Then
                         variabili_public.tt(n_pos(n_caratteri - 1)).BackColor = Color.GreenYellow
                         prep.p_inizio(3, scro)
@@ -632,14 +632,14 @@ Module attiva_scrivi
     ''' and fields are not turned green.
     ''' </summary>
     Public Sub att_scrivi_tab_t4_3(dati, indici, scroll)
-        Static tasto_ok As Object
+        Static lung_iniz As Object
         Static vero As Object
         Static n_caratteri As Object
         Static scro As Object
         Static contenitore As Object
         Static n_pos As Object
         Static dati_mescolati As Object
-        Dim immagine, dato_su, a_il_c, bersaglio As Object
+        Dim sorgente, car, evento, numero As Object
         Dim x, y, d_succ As Object
         Select Case variabili_public.sotto_es
             Case 1 'attivazione campo di testo 
@@ -656,32 +656,32 @@ Module attiva_scrivi
                 f.AcceptButton = f.ok
                 f.ok.Visible = True
 
-                ReDim tasto_ok(UBound(n_pos))
+                ReDim lung_iniz(UBound(n_pos))
                 For variabili_public.a = 0 To UBound(n_pos)
-                    tasto_ok(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
+                    lung_iniz(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
                 Next
 
                 variabili_public.sotto_es = 2
             Case 2 'attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
-                If immagine = "t4" Then
-                    If a_il_c = "keypress" Then
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
+                If sorgente = "t4" Then
+                    If evento = "keypress" Then
                         If n_caratteri <= UBound(n_pos) Then
-                            If bersaglio = n_pos(n_caratteri) Then
+                            If numero = n_pos(n_caratteri) Then
                                 x = Len(contenitore(n_pos(n_caratteri)).Text)
-                                y = x - tasto_ok(n_caratteri)
+                                y = x - lung_iniz(n_caratteri)
                                 d_succ = Mid(dati_mescolati(n_caratteri), y + 1, 1)
                                 'se tasto OK aggiusto variabili
-                                If d_succ = ChrW(dato_su) Then
+                                If d_succ = ChrW(car) Then
                                     contenitore(n_pos(n_caratteri)).SelectionStart = x + 1
                                     contenitore(n_pos(n_caratteri)).SelectedText = contenitore(n_pos(n_caratteri)).SelectedText + d_succ
                                 End If
-                                If d_succ <> ChrW(dato_su) Then gen.errore()
+                                If d_succ <> ChrW(car) Then gen.errore()
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If d_succ = ChrW(dato_su) Then
+                                    If d_succ = ChrW(car) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
@@ -690,7 +690,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri <= UBound(dati_mescolati) Then
                         If vero = False Then gen.errore()
                         If vero = True Then
@@ -700,7 +700,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri > UBound(dati_mescolati) Then
                         prep.p_inizio(3, scro)
                     End If
@@ -716,14 +716,14 @@ Module attiva_scrivi
     ''' and fields are not turned green.
     ''' </summary>
     Public Sub att_scrivi_tab_t5_3(dati, indici, scroll)
-        Static tasto_ok As Object
+        Static lung_iniz As Object
         Static vero As Object
         Static n_caratteri As Object
         Static scro As Object
         Static contenitore As Object
         Static n_pos As Object
         Static dati_mescolati As Object
-        Dim immagine, dato_su, a_il_c, bersaglio As Object
+        Dim sorgente, car, evento, numero As Object
         Dim x, y, d_succ As Object
         Select Case variabili_public.sotto_es
             Case 1 'attivazione campo di testo 
@@ -739,32 +739,32 @@ Module attiva_scrivi
                 f.inizio.Text = ""
                 f.AcceptButton = f.ok
                 f.ok.Visible = True
-                ReDim tasto_ok(UBound(n_pos))
+                ReDim lung_iniz(UBound(n_pos))
                 For variabili_public.a = 0 To UBound(n_pos)
-                    tasto_ok(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
+                    lung_iniz(variabili_public.a) = Len(contenitore(n_pos(variabili_public.a)).Text)
                 Next
 
                 variabili_public.sotto_es = 2
             Case 2 'attivazione bersagli
-                immagine = gen.memorizza(, , , , , , , , , , , True)
-                dato_su = gen.memorizza(, , , , , , , , , , , , , , , , , True)
-                a_il_c = gen.memorizza(, , , , , , , , , , , , , True)
-                bersaglio = gen.memorizza(, , , , , , , , True)
-                If immagine = "t5" Then
-                    If a_il_c = "keypress" Then
+                sorgente = gen.memorizza(, , , , , , , , , , , True)
+                car = gen.memorizza(, , , , , , , , , , , , , , , , , True)
+                evento = gen.memorizza(, , , , , , , , , , , , , True)
+                numero = gen.memorizza(, , , , , , , , True)
+                If sorgente = "t5" Then
+                    If evento = "keypress" Then
                         If n_caratteri <= UBound(n_pos) Then
-                            If bersaglio = n_pos(n_caratteri) Then
+                            If numero = n_pos(n_caratteri) Then
                                 x = Len(contenitore(n_pos(n_caratteri)).Text)
-                                y = x - tasto_ok(n_caratteri)
+                                y = x - lung_iniz(n_caratteri)
                                 d_succ = Mid(dati_mescolati(n_caratteri), y + 1, 1)
                                 'se tasto OK aggiusto variabili
-                                If d_succ = ChrW(dato_su) Then
+                                If d_succ = ChrW(car) Then
                                     contenitore(n_pos(n_caratteri)).SelectionStart = x + 1
                                     contenitore(n_pos(n_caratteri)).SelectedText = contenitore(n_pos(n_caratteri)).SelectedText + d_succ
                                 End If
-                                If d_succ <> ChrW(dato_su) Then gen.errore()
+                                If d_succ <> ChrW(car) Then gen.errore()
                                 If y + 1 = Len(dati_mescolati(n_caratteri)) Then
-                                    If d_succ = ChrW(dato_su) Then
+                                    If d_succ = ChrW(car) Then
                                         vero = True
                                         n_caratteri = n_caratteri + 1
                                     End If
@@ -773,7 +773,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri <= UBound(dati_mescolati) Then
                         If vero = False Then gen.errore()
                         If vero = True Then
@@ -783,7 +783,7 @@ Module attiva_scrivi
                         End If
                     End If
                 End If
-                If immagine = "ok" Then
+                If sorgente = "ok" Then
                     If n_caratteri > UBound(dati_mescolati) Then
                         prep.p_inizio(3, scro)
                     End If
