@@ -125,8 +125,8 @@ Public Class f
 
 
     Private Sub t_KeyPress(sender As Object, e As KeyPressEventArgs) Handles t.KeyPress
-        Dim x = Asc(e.KeyChar)
-        memorizza(True, , "t", 1, , , , , , , , , "keypress", , , , x)
+        Dim car = Asc(e.KeyChar)
+        memorizza(True, , "t", 1, , , , , , , , , "keypress", , , , car)
         ' Clearing the key stops the text box from inserting it. The engine handles the key
         ' instead.
         e.KeyChar = Chr(0)
@@ -177,21 +177,21 @@ Public Class f
     End Sub
 
     Private Sub p_KeyPress(sender As Object, e As KeyPressEventArgs) Handles p.KeyPress
-        Dim x = Asc(e.KeyChar)
-        memorizza(True, , "p", , , , , , , , , , "keypress", , , , x)
+        Dim car = Asc(e.KeyChar)
+        memorizza(True, , "p", , , , , , , , , , "keypress", , , , car)
         e.KeyChar = Chr(0)
         ritorno()
     End Sub
 
     Private Sub p_KeyDown(sender As Object, e As KeyEventArgs) Handles p.KeyDown
-        Dim x = e.KeyCode
-        memorizza(True, , "p", , , , , , , , , , "keydown", , x)
+        Dim cod_tasto = e.KeyCode
+        memorizza(True, , "p", , , , , , , , , , "keydown", , cod_tasto)
         ritorno()
     End Sub
 
     Private Sub ok_KeyDown(sender As Object, e As KeyEventArgs) Handles ok.KeyDown
-        Dim x = e.KeyCode
-        memorizza(True, , "ok", , , , , , , , , , "keydown", , x)
+        Dim cod_tasto = e.KeyCode
+        memorizza(True, , "ok", , , , , , , , , , "keydown", , cod_tasto)
         ritorno()
     End Sub
 
