@@ -136,11 +136,11 @@ Module vecchie
             End If
 
         ElseIf sotto_es = 3 Then
-            Dim r As Object
+            Dim sorgente As Object
 
-            r = memorizza( , , , , , , , , , , , True)
+            sorgente = memorizza( , , , , , , , , , , , True)
 
-            If r = "inizio" Then
+            If sorgente = "inizio" Then
                 fine()
 
             End If
