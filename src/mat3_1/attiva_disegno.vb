@@ -2,16 +2,16 @@ Namespace mat3_1
 Module attiva_disegno
 
     ''' <summary>
-    ''' Returns "esatto" only for a space keydown while attivato is "p". Any other event draws
+    ''' Returns "esatto" only for a space keydown while sorgente is "p". Any other event draws
     ''' nothing and returns Nothing.
     ''' </summary>
     Public Function att_linea(x, y, x1, y1, spess, colo)
-        Dim attivato = gen.memorizza(, , , , , , , , , , , True, , , , , , , )
-        Dim tipo = gen.memorizza(, , , , , , , , , , , , , True, , , , , )
+        Dim sorgente = gen.memorizza(, , , , , , , , , , , True, , , , , , , )
+        Dim evento = gen.memorizza(, , , , , , , , , , , , , True, , , , , )
         Dim cod_tasto = gen.memorizza(, , , , , , , , , , , , , , , True, , , )
         'chiamata da ripeti in coordinate.att
-        If attivato = "p" Then
-            If tipo = "keydown" Then
+        If sorgente = "p" Then
+            If evento = "keydown" Then
                 If cod_tasto = Keys.Space Then 'lo eseguo spazio
                     Dim colore_punti As Color = New Color                                       'colore dei punti
                     colore_punti = colo
@@ -58,8 +58,8 @@ Module attiva_disegno
 
 
         ElseIf sotto_es = 2 Then
-            Dim attivato = memorizza(, , , , , , , , , , , True, , , , , , , )
-            Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
+            Dim sorgente = memorizza(, , , , , , , , , , , True, , , , , , , )
+            Dim evento = memorizza(, , , , , , , , , , , , , True, , , , , )
             Dim numero = memorizza(, , , , , , , , True, , , , , , , , , , )
             Dim tasto = memorizza(, , , , , , , True, , , , , , , , , , , )
             Dim car = memorizza(, , , , , , , , , , , , , , , , , True, )
@@ -69,8 +69,8 @@ Module attiva_disegno
 
             ' Focus is taken on every event so the panel keeps receiving the space bar.
             pannello.focus()
-            If attivato = "p" Then
-                If tipo = "mousedown" Then
+            If sorgente = "p" Then
+                If evento = "mousedown" Then
                     If tasto = 1 Then
                         CLICCX(n_clic) = xs
                         CLICCY(n_clic) = ys
@@ -95,8 +95,8 @@ Module attiva_disegno
                     End If
                 End If
 
-                If attivato = "p" Then
-                    If tipo = "keydown" Then
+                If sorgente = "p" Then
+                    If evento = "keydown" Then
                         ' The key code comes from the same memorizza slot that att_linea reads as
                         ' cod_tasto.
                         If cod_tasto = Keys.Space Then 'tasto spazio
@@ -187,11 +187,11 @@ Module attiva_disegno
         ElseIf tipo_esercizio = 2 Then
             Dim trovato
             Dim op = memorizza(, , , , , , , , , , , True, , , , , , , )
-            Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
+            Dim evento = memorizza(, , , , , , , , , , , , , True, , , , , )
             x = memorizza(, , , , , , , , , True, , , , , , , , , )
             y = memorizza(, , , , , , , , , , True, , , , , , , , )
             If op = "p" Then
-                If tipo = "mousedown" Then
+                If evento = "mousedown" Then
                     Dim risultati(UBound(xall))
                     For a = 0 To UBound(risultati)
                         risultati(a) = val_p_int_ang2(xall(a) * rs, yall(a) * rs, alfall(a), alfall2(a), x, y, angall(a) * rs)
@@ -265,12 +265,12 @@ Module attiva_disegno
             Dim trovato As Boolean
             Dim posto(UBound(xall))
             Dim op = memorizza(, , , , , , , , , , , True, , , , , , , )
-            Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
+            Dim evento = memorizza(, , , , , , , , , , , , , True, , , , , )
             Dim XX = memorizza(, , , , , , , , , True, , , , , , , , , )
             Dim YY = memorizza(, , , , , , , , , , True, , , , , , , , )
 
             If op = "p" Then
-                If tipo = "mousedown" Then
+                If evento = "mousedown" Then
                     For a = 0 To UBound(posto)
                         posto(a) = -1
                     Next
@@ -332,13 +332,13 @@ Module attiva_disegno
         ElseIf tipo_esercizio = 2 Then
             Dim trovato
             Dim op = memorizza(, , , , , , , , , , , True, , , , , , , )
-            Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
+            Dim evento = memorizza(, , , , , , , , , , , , , True, , , , , )
             Dim XX = memorizza(, , , , , , , , , True, , , , , , , , , )
             Dim YY = memorizza(, , , , , , , , , , True, , , , , , , , )
 
 
             If op = "p" Then
-                If tipo = "mousedown" Then
+                If evento = "mousedown" Then
                     ' This version checks a single angle, passed as scalars, not arrays.
                     Dim rr = val_p_int_ang2_nuova(xall * rsh, yall * rsh, alfall, ampall2, XX, YY, angall * rsh)
                     If rr = True Then trovato = True
@@ -395,11 +395,11 @@ Module attiva_disegno
             ' that many entries.
             Dim posto(UBound(xall))
             Dim op = memorizza(, , , , , , , , , , , True, , , , , , , )
-            Dim tipo = memorizza(, , , , , , , , , , , , , True, , , , , )
+            Dim evento = memorizza(, , , , , , , , , , , , , True, , , , , )
             Dim XX = memorizza(, , , , , , , , , True, , , , , , , , , )
             Dim YY = memorizza(, , , , , , , , , , True, , , , , , , , )
             If op = "p" Then
-                If tipo = "mousedown" Then
+                If evento = "mousedown" Then
 
                     For a = 0 To UBound(posto)
                         posto(a) = val_p_int_ang3(xall(a) * rs, ypall(a) * rs, yxall(a) * rs, yyall(a) * rs, ypall2(a) * rs, yxall2(a) * rs, XX, YY, rall * rs)
