@@ -12,49 +12,49 @@ Module int11
 
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        ' The twelfth flag asks memorizza for a state string. i is untyped, so the
+                        Dim sorgente, evento
+                        ' The twelfth flag asks memorizza for a state string. sorgente is untyped, so the
                         ' comparison below is late bound, and a Nothing result compares as an
                         ' empty string and fails the test.
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
 
                         ' The screen is built only when the state is "inizio". On any other value
                         ' a first attempt draws nothing and arms no check.
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Quante foglie ci sono in tutto nell'insieme rettangolare? Scrivilo nel cartellino vuoto dove c'è il cursore."
-                            ct11 = "Dopo aver completato il cartellino, premere 'Invio'"
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Quante foglie ci sono in tutto nell'insieme rettangolare? Scrivilo nel cartellino vuoto dove c'è il cursore."
+                            spieg = "Dopo aver completato il cartellino, premere 'Invio'"
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
 
 
-                            Dim nim
+                            Dim bordo
                             ' New Integer(0) {} has one element, because VB takes the upper bound,
                             ' not the length.
-                            nim = New Integer(0) {}
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {50}
                             Dim y2 As Integer() = {420}
-                            Dim fco() As Integer = {1}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {131}
+                            Dim coeff() As Integer = {1}
+                            Dim imm
+                            imm = New Integer() {131}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {57, 150}
-                            y = New Integer() {27, 45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {57, 150}
+                            alt = New Integer() {27, 45}
                             x2 = New Integer() {243, 200}
                             y2 = New Integer() {393, 441}
-                            clr = New Color() {Color.GreenYellow, Color.White}
-                            ln = New String() {"", ""}
-                            num = New Integer() {14, 24}
+                            back_c = New Color() {Color.GreenYellow, Color.White}
+                            dati = New String() {"", ""}
+                            car = New Integer() {14, 24}
 
-                            ' p_t3_7 takes y before x, as in every call here. Label 1
+                            ' p_t3_7 takes alt before larg, as in every call here. Label 1
                             ' (GreenYellow) holds the count. Label 2 (White) is the "etichetta
                             ' bianca" that the phase-2 text asks for.
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             ' The white label stays hidden until phase 2 shows it, so only the
                             ' count label is open now.
@@ -78,16 +78,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato cioè il 13."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato cioè il 13."
+                            p_cons1(cons)
                             t3_t(2).Visible = True
 
                             ' Both orders of the addends are accepted, since either gives 13. The
@@ -117,37 +117,37 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Quanti fiori ci sono in tutto nell'insieme rettangolare? Scrivilo nel cartellino vuoto dove c'è il cursore."
-                            ct11 = "Dopo aver completato il cartellino, premere 'Invio'"
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Quanti fiori ci sono in tutto nell'insieme rettangolare? Scrivilo nel cartellino vuoto dove c'è il cursore."
+                            spieg = "Dopo aver completato il cartellino, premere 'Invio'"
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
 
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {50}
                             Dim y2 As Integer() = {420}
-                            Dim fco() As Integer = {1}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {132}
+                            Dim coeff() As Integer = {1}
+                            Dim imm
+                            imm = New Integer() {132}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {57, 150}
-                            y = New Integer() {27, 45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {57, 150}
+                            alt = New Integer() {27, 45}
                             x2 = New Integer() {243, 200}
                             y2 = New Integer() {393, 441}
-                            clr = New Color() {Color.GreenYellow, Color.White}
-                            ln = New String() {"", ""}
-                            num = New Integer() {14, 24}
+                            back_c = New Color() {Color.GreenYellow, Color.White}
+                            dati = New String() {"", ""}
+                            car = New Integer() {14, 24}
 
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             t3_t(2).Visible = False
                             ' 15 = 8 + 7, the sum expected in phase 2.
@@ -164,16 +164,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons
 
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato cioè il 15."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato cioè il 15."
+                            p_cons1(cons)
                             t3_t(2).Visible = True
                             att_scrivi_etich_mult_t3_2(New String() {"8+7=15", "7+8=15"}, 2)
 
@@ -199,37 +199,37 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "In questo diagramma non sono disegnati gli elementi ma c'è il cartellino che ne indica la quantità. Completa il cartellino vuoto e poi schiaccia 'Invio'."
-                            ct11 = "Dopo aver completato il cartellino, premere 'Invio'"
-                            p_cons8(cs1, 120, 18, 12, 5, True, ct11, 3)
+                            cons = "In questo diagramma non sono disegnati gli elementi ma c'è il cartellino che ne indica la quantità. Completa il cartellino vuoto e poi schiaccia 'Invio'."
+                            spieg = "Dopo aver completato il cartellino, premere 'Invio'"
+                            p_cons8(cons, 120, 18, 12, 5, True, spieg, 3)
 
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {50}
                             Dim y2 As Integer() = {420}
-                            Dim fco() As Integer = {1}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {133}
+                            Dim coeff() As Integer = {1}
+                            Dim imm
+                            imm = New Integer() {133}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {57, 200}
-                            y = New Integer() {27, 45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {57, 200}
+                            alt = New Integer() {27, 45}
                             x2 = New Integer() {243, 200}
                             y2 = New Integer() {393, 441}
-                            clr = New Color() {Color.GreenYellow, Color.White}
-                            ln = New String() {"", ""}
-                            num = New Integer() {14, 24}
+                            back_c = New Color() {Color.GreenYellow, Color.White}
+                            dati = New String() {"", ""}
+                            car = New Integer() {14, 24}
 
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             t3_t(2).Visible = False
                             ' 80 = 50 + 30, the sum expected in phase 2.
@@ -248,16 +248,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato."
+                            p_cons1(cons)
                             t3_t(2).Visible = True
                             att_scrivi_etich_mult_t3_2(New String() {"50+30=80", "30+50=80"}, 2)
 
@@ -283,37 +283,37 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Completa il cartellino vuoto e poi schiaccia 'Invio'."
-                            ct11 = "Dopo aver completato il cartellino, premere 'Invio'"
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Completa il cartellino vuoto e poi schiaccia 'Invio'."
+                            spieg = "Dopo aver completato il cartellino, premere 'Invio'"
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
 
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {50}
                             Dim y2 As Integer() = {420}
-                            Dim fco() As Integer = {1}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {134}
+                            Dim coeff() As Integer = {1}
+                            Dim imm
+                            imm = New Integer() {134}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {57, 200}
-                            y = New Integer() {27, 45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {57, 200}
+                            alt = New Integer() {27, 45}
                             x2 = New Integer() {243, 200}
                             y2 = New Integer() {393, 441}
-                            clr = New Color() {Color.GreenYellow, Color.White}
-                            ln = New String() {"", ""}
-                            num = New Integer() {14, 24}
+                            back_c = New Color() {Color.GreenYellow, Color.White}
+                            dati = New String() {"", ""}
+                            car = New Integer() {14, 24}
 
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             t3_t(2).Visible = False
                             ' 160 = 100 + 60, the sum expected in phase 2.
@@ -332,16 +332,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che hai dovuto fare per trovare il risultato."
+                            p_cons1(cons)
                             t3_t(2).Visible = True
                             att_scrivi_etich_mult_t3_2(New String() {"100+60=160", "60+100=160"}, 2)
 
@@ -367,41 +367,41 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
-                            ct11 = "Fare clic sul giusto diagramma."
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
+                            spieg = "Fare clic sul giusto diagramma."
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
                             p_rtb(120, 560, 0, 80, Color.Yellow, "probl_10", "f.i.n.e.13")
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {5, 300}
                             Dim y2 As Integer() = {420, 420}
                             ' Two diagrams sit side by side at x 5 and 300. This exercise passes a
                             ' Double scale, where exercises 1 to 4 pass Integer 1.
-                            Dim fco() As Double = {0.5}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {135, 136}
+                            Dim coeff() As Double = {0.5}
+                            Dim imm
+                            imm = New Integer() {135, 136}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {200}
-                            y = New Integer() {45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {200}
+                            alt = New Integer() {45}
                             x2 = New Integer() {200}
                             y2 = New Integer() {441}
-                            clr = New Color() {Color.White}
-                            ln = New String() {""}
-                            num = New Integer() {24}
+                            back_c = New Color() {Color.White}
+                            dati = New String() {""}
+                            car = New Integer() {24}
 
                             ' Only one white label is built here, index 1, so phase 2 uses index 1
                             ' rather than 2.
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             ' The operation label stays hidden while the pupil picks a diagram.
                             t3_t(1).Visible = False
@@ -424,16 +424,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
+                            p_cons1(cons)
                             ' t_spieg is emptied before the writing step.
                             MainForm.t_spieg.Text = ""
                             t3_t(1).Visible = True
@@ -464,38 +464,38 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
-                            ct11 = "Fare clic sul giusto diagramma."
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
+                            spieg = "Fare clic sul giusto diagramma."
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
                             p_rtb(120, 560, 0, 80, Color.Yellow, "probl_11", "f.i.n.e.14")
 
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {5, 300}
                             Dim y2 As Integer() = {420, 420}
-                            Dim fco() As Double = {0.5}
-                            Dim Imgs_i
-                            Imgs_i = New Integer() {137, 138}
+                            Dim coeff() As Double = {0.5}
+                            Dim imm
+                            imm = New Integer() {137, 138}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {200}
-                            y = New Integer() {45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {200}
+                            alt = New Integer() {45}
                             x2 = New Integer() {200}
                             y2 = New Integer() {441}
-                            clr = New Color() {Color.White}
-                            ln = New String() {""}
-                            num = New Integer() {24}
+                            back_c = New Color() {Color.White}
+                            dati = New String() {""}
+                            car = New Integer() {24}
 
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             t3_t(1).Visible = False
                             att_risposta_im(1, False)
@@ -511,16 +511,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
+                            p_cons1(cons)
                             MainForm.t_spieg.Text = ""
                             t3_t(1).Visible = True
                             ' 15 + 6 = 21 is accepted in either order.
@@ -548,41 +548,41 @@ Module int11
             Case 1
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
-                            Dim cs1, ct11
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
+                            Dim cons, spieg
 
                             '  Scrivi il testo più lungo
-                            cs1 = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
-                            ct11 = "Fare clic sul giusto diagramma."
-                            p_cons8(cs1, 90, 18, 12, 5, True, ct11, 3)
+                            cons = "Leggi il problema e poi scegli con un clic il diagramma che lo rappresenta esattamente."
+                            spieg = "Fare clic sul giusto diagramma."
+                            p_cons8(cons, 90, 18, 12, 5, True, spieg, 3)
                             p_rtb(120, 560, 0, 80, Color.Yellow, "probl_12", "f.i.n.e.15")
 
-                            Dim nim
-                            nim = New Integer(0) {}
+                            Dim bordo
+                            bordo = New Integer(0) {}
                             Dim x2 As Integer() = {5, 300}
                             Dim y2 As Integer() = {420, 420}
-                            Dim fco() As Double = {0.5}
-                            Dim Imgs_i
+                            Dim coeff() As Double = {0.5}
+                            Dim imm
                             ' The images are listed 140 before 139. This exercise also passes 2 to
                             ' att_risposta_im where exercises 5 and 6 pass 1, so change the two
                             ' together.
-                            Imgs_i = New Integer() {140, 139}
+                            imm = New Integer() {140, 139}
 
-                            p_im2(x2, y2, Imgs_i, fco, nim)
-                            Dim x, y, clr
-                            Dim ln, num
-                            x = New Integer() {200}
-                            y = New Integer() {45}
+                            p_im2(x2, y2, imm, coeff, bordo)
+                            Dim larg, alt, back_c
+                            Dim dati, car
+                            larg = New Integer() {200}
+                            alt = New Integer() {45}
                             x2 = New Integer() {200}
                             y2 = New Integer() {441}
-                            clr = New Color() {Color.White}
-                            ln = New String() {""}
-                            num = New Integer() {24}
+                            back_c = New Color() {Color.White}
+                            dati = New String() {""}
+                            car = New Integer() {24}
 
-                            p_t3_7(y, x, ln, x2, y2, clr, num)
+                            p_t3_7(alt, larg, dati, x2, y2, back_c, car)
 
                             t3_t(1).Visible = False
                             att_risposta_im(2, False)
@@ -598,16 +598,16 @@ Module int11
             Case 2
                 Select Case sotto_es
                     Case 1
-                        Dim i, j
-                        i = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        j = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
-                        If i = "inizio" Then
+                        Dim sorgente, evento
+                        sorgente = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        evento = memorizza(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                        If sorgente = "inizio" Then
 
                             '  Scrivi il testo più lungo
-                            Dim cs1
+                            Dim cons
 
-                            cs1 = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
-                            p_cons1(cs1)
+                            cons = "Scrivi nell'etichetta bianca l'operazione che si deve fare per risolvere il problema."
+                            p_cons1(cons)
                             MainForm.t_spieg.Text = ""
                             t3_t(1).Visible = True
                             ' 11 + 9 = 20 is accepted in either order.
