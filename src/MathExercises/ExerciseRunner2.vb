@@ -5,15 +5,15 @@ Module int05
     If ne <> 1 And ne <> 2 And ne <> 3 And ne <> 4 Then Exit Sub
     Select Case sotto_es
       Case 1
-        Dim n1
-        Dim pronto
+        Dim sorgente
+        Dim evento
 
-        n1 = memorizza(, , , , , , , , , , , True)
-        pronto = memorizza(, , , , , , , , , , , , , True)
+        sorgente = memorizza(, , , , , , , , , , , True)
+        evento = memorizza(, , , , , , , , , , , , , True)
 
         ' The screen is built only when memorizza returns "inizio". Any other value leaves
         ' sub-step 1 drawing nothing.
-        If n1 = "inizio" Then
+        If sorgente = "inizio" Then
           scarica_es()
           Dim messaggio_1$ = "", messaggio_2
           If ne = 1 Then messaggio_1 = "Dall'insieme dei blocchi logici gialli è stato formato il sottoinsieme B. Come possiamo definirlo? Completa la frase scritta in fondo (leggi le spiegazioni a fianco)."
@@ -23,27 +23,27 @@ Module int05
           If ne = 2 Then messaggio_2 = "I blocchi logici possono essere di diversa grandezza (grandi e piccoli), di diversa forma (rettangolare, quadrata, circolare, triangolare), di diverso spessore (grossi, sottili), di diverso colore (giallo, rosso, blu). Scrivi nel cartelino la caratteristica del sottoinsieme e poi premi Invio."
           p_cons8(messaggio_1, 80, 12, 12, 0, True, messaggio_2, 3)
 
-          Dim distanza_init = 0, diametro_init = 0
-          Dim sfasamento_init
-          sfasamento_init = 10
-          Dim raggio_intorno = 90
-          Dim proporz_raggio_ins1 = 100
-          ' Variant 4 uses a wider distance and a smaller diameter than variants 1–3.
-          If ne = 1 Then distanza_init = 300
-          If ne = 2 Then distanza_init = 284
-          If ne = 3 Then distanza_init = 284
-          If ne = 4 Then distanza_init = 370
-          Dim diametro_ins2 = 445
-          If ne = 1 Then diametro_init = 180
-          If ne = 2 Then diametro_init = 180
-          If ne = 3 Then diametro_init = 180
-          If ne = 4 Then diametro_init = 100
-          Dim altezza_ins2 = 530
-          Dim rotaz_ins2 = 355
+          Dim y2 = 0, alt2 = 0
+          Dim x1
+          x1 = 10
+          Dim x2 = 90
+          Dim y1 = 100
+          ' Variant 4 uses a larger y2 and a smaller alt2 than variants 1–3.
+          If ne = 1 Then y2 = 300
+          If ne = 2 Then y2 = 284
+          If ne = 3 Then y2 = 284
+          If ne = 4 Then y2 = 370
+          Dim alt1 = 445
+          If ne = 1 Then alt2 = 180
+          If ne = 2 Then alt2 = 180
+          If ne = 3 Then alt2 = 180
+          If ne = 4 Then alt2 = 100
+          Dim larg1 = 530
+          Dim larg2 = 355
           Dim colore_ins1 = Color.Red
           Dim colore_intorno = Color.Black
           Dim sp_intorno = 4
-          p_2elliss(sfasamento_init, raggio_intorno, proporz_raggio_ins1, distanza_init, diametro_ins2, diametro_init, altezza_ins2, rotaz_ins2, colore_ins1, colore_intorno, sp_intorno)
+          p_2elliss(x1, x2, y1, y2, alt1, alt2, larg1, larg2, colore_ins1, colore_intorno, sp_intorno)
 
           Dim altezza_init
           ' The set label sits lower (420) for variant 4, in line with its different ellipse
@@ -52,11 +52,11 @@ Module int05
           If ne = 4 Then altezza_init = 420
           p_nome_ins(60, 150, 90, altezza_init, Color.Magenta)
 
-          Dim p_blocc() As Integer, nome_blocc() As Integer, pos_x_blocc, pos_y_blocc
+          Dim dx() As Integer, dy() As Integer, pos_x_blocc, pos_y_blocc
           Dim prop_blocc() As Double
           Dim lista_blocc() As Integer
-          ReDim p_blocc(0)
-          ReDim nome_blocc(0)
+          ReDim dx(0)
+          ReDim dy(0)
           pos_x_blocc = calc_posx(150, 68, 4, 4)
           pos_y_blocc = calc_posy(170, 90, 4, 4)
           ReDim prop_blocc(0)
@@ -74,17 +74,17 @@ Module int05
           If ne = 4 Then
             lista_blocc = {32, 33, 34, 40, 41, 42, 56, 57, 58, 64, 65, 66, 35, 39, 55, 67}
           End If
-          p_blocc_log(p_blocc, nome_blocc, pos_x_blocc, pos_y_blocc, prop_blocc, lista_blocc)
+          p_blocc_log(dx, dy, pos_x_blocc, pos_y_blocc, prop_blocc, lista_blocc)
 
           Dim col_cartellino = {Color.Black}
           Dim font_cartellino = {New Font("arial", 18 * rsh, FontStyle.Bold)}
-          Dim rip_x_cartellino = {540}
-          Dim rip_y_cartellino = {40}
-          Dim dim_binario_cartellino = {5}
-          Dim arr_y_sposta = {550}
+          Dim larg = {540}
+          Dim alt = {40}
+          Dim x = {5}
+          Dim y = {550}
           Dim colore_ins_cartellino = {Color.Yellow}
           Dim ins_cartellino = {" B è il sottoinsieme dei blocchi logici ........"}
-          p_t(rip_y_cartellino, rip_x_cartellino, ins_cartellino, dim_binario_cartellino, arr_y_sposta, colore_ins_cartellino, col_cartellino, font_cartellino)
+          p_t(alt, larg, ins_cartellino, x, y, colore_ins_cartellino, col_cartellino, font_cartellino)
 
           tt(1).select(0, 0)
 
@@ -110,11 +110,11 @@ Module int05
     If ne <> 1 And ne <> 2 And ne <> 3 And ne <> 4 Then Exit Sub
     Select Case sotto_es
       Case 1 'spostamento
-        Dim n1
-        Dim pronto
-        n1 = memorizza(, , , , , , , , , , , True)
-        pronto = memorizza(, , , , , , , , , , , , , True)
-        If n1 = "inizio" Then
+        Dim sorgente
+        Dim evento
+        sorgente = memorizza(, , , , , , , , , , , True)
+        evento = memorizza(, , , , , , , , , , , , , True)
+        If sorgente = "inizio" Then
           scarica_es()
           Dim messaggio$
           If ne = 1 Then messaggio = "Forma il sottoinsieme dei blocchi piccoli."
@@ -122,20 +122,20 @@ Module int05
           If ne = 3 Then messaggio = "Forma il sottoinsieme dei blocchi sottili."
           If ne = 4 Then messaggio = "Forma il sottoinsieme dei blocchi triangolari."
           p_cons8(messaggio, 80, 18, 12, 2, True, spieg_spost_im_ins1_ok, 3)
-          Dim sfasamento
-          sfasamento = 10
-          Dim raggio_intorno
-          raggio_intorno = 125
-          Dim proporz_raggio
-          proporz_raggio = 100
-          Dim distanza
-          distanza = 365
+          Dim x1
+          x1 = 10
+          Dim x2
+          x2 = 125
+          Dim y1
+          y1 = 100
+          Dim y2
+          y2 = 365
           Dim diametro
           diametro = 485
           Dim altezza
           altezza = 175
-          Dim rotazione
-          rotazione = 545
+          Dim larg1
+          larg1 = 545
           Dim diametro_ins2
           diametro_ins2 = 300
           Dim colore_ins1
@@ -145,7 +145,7 @@ Module int05
           Dim sp_intorno
           sp_intorno = 4
         
-          p_2elliss(sfasamento, raggio_intorno, proporz_raggio, distanza, diametro, altezza, rotazione, diametro_ins2, colore_ins1, colore_intorno, sp_intorno)
+          p_2elliss(x1, x2, y1, y2, diametro, altezza, larg1, diametro_ins2, colore_ins1, colore_intorno, sp_intorno)
          
           ' altezza is reused here as the label height, after the ellipses have already been drawn
           ' with 175.
@@ -153,13 +153,13 @@ Module int05
           p_nome_ins(80, 150, 100, altezza, Color.Magenta)
 
 
-          Dim p_blocc() As Integer, nome_blocc() As Integer, pos_x_blocc, pos_y_blocc
+          Dim dx() As Integer, dy() As Integer, pos_x_blocc, pos_y_blocc
           Dim prop_blocc() As Double
           ' Index bound 7 gives 8 blocks, coded 31, 33 … 45.
           Dim lista_blocc(7)
 
-          ReDim p_blocc(0)
-          ReDim nome_blocc(0)
+          ReDim dx(0)
+          ReDim dy(0)
 
           pos_x_blocc = calc_posx(150, 70, 2, 4)
           pos_y_blocc = calc_posy(190, 65, 2, 4)
@@ -168,23 +168,23 @@ Module int05
           For a = 0 To UBound(lista_blocc, 1)
             lista_blocc(a) = 31 + a * 2
           Next
-          p_blocc_log(p_blocc, nome_blocc, pos_x_blocc, pos_y_blocc, prop_blocc, lista_blocc)
+          p_blocc_log(dx, dy, pos_x_blocc, pos_y_blocc, prop_blocc, lista_blocc)
 
-          Dim p_blocc2(15), pos_x_blocc2, pos_y_blocc2
+          Dim lista_blocc2(15), pos_x_blocc2, pos_y_blocc2
           ' Both arrays are emptied again so the second group of blocks starts from fresh arrays
           ' and does not add to the first group.
-          ReDim p_blocc(0)
-          ReDim nome_blocc(0)
+          ReDim dx(0)
+          ReDim dy(0)
           pos_x_blocc2 = calc_posx(30, 65, 2, 8)
           pos_y_blocc2 = calc_posy(310, 50, 2, 8)
-          For a = 0 To UBound(p_blocc2, 1)
-            p_blocc2(a) = 47 + a * 2
+          For a = 0 To UBound(lista_blocc2, 1)
+            lista_blocc2(a) = 47 + a * 2
           Next
           ReDim prop_blocc(0)
           prop_blocc(0) = 0.65
-          p_blocc_log(p_blocc, nome_blocc, pos_x_blocc2, pos_y_blocc2, prop_blocc, p_blocc2)
+          p_blocc_log(dx, dy, pos_x_blocc2, pos_y_blocc2, prop_blocc, lista_blocc2)
 
-          ' The 24 equals the 8 blocks from lista_blocc (31, 33 … 45) plus the 16 from p_blocc2
+          ' The 24 equals the 8 blocks from lista_blocc (31, 33 … 45) plus the 16 from lista_blocc2
           ' (47, 49 … 77) placed above. Each list names the blocks that belong in the subset for
           ' that variant.
           If ne = 1 Then att_spost_im_ins1_ok({13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24}, 24)
