@@ -69,21 +69,21 @@ Module int29
                             Dim testo As Object = "Associa i cartellini di destra a quelli di sinistra in modo appropriato."
                             Dim tit As Object = spieg_ass_vert_l2_12
                             p_cons8(testo, 80, 18, 10, 1, True, tit, 3)
-                            Dim x1 As Object = 10
-                            Dim y1 As Object = 130
-                            Dim x2 As Object = 100
-                            Dim y2 As Object = 200
-                            Dim px As Object = 60
-                            Dim py As Object = 330
-                            Dim pd As Object = 150
-                            Dim pf As Object = 14
+                            Dim x As Object = 10
+                            Dim y As Object = 130
+                            Dim larg1 As Object = 100
+                            Dim larg2 As Object = 200
+                            Dim alt As Object = 60
+                            Dim dist_or As Object = 330
+                            Dim dist_vert As Object = 150
+                            Dim car As Object = 14
                             ' The leading vbLf starts the one-word labels with a line break, so
                             ' their text sits one line lower on the card.
                             Dim testo_sx As Object = New String() {vbLf & "Confine", "Regione interna", "Regione esterna"}
                             Dim testo_dx As Object = New String() {"Spazio all'interno del confine", "Spazio al di fuori del confine", vbLf & "Linea chiusa"}
                             Dim col_sx As Object = New Drawing.Color() {Drawing.Color.Yellow}
                             Dim col_dx As Object = New Drawing.Color() {Drawing.Color.Magenta}
-                            p_ass_vert_l2_12(x1, y1, x2, y2, px, py, pd, pf, testo_sx, testo_dx, col_sx, col_dx)
+                            p_ass_vert_l2_12(x, y, larg1, larg2, alt, dist_or, dist_vert, car, testo_sx, testo_dx, col_sx, col_dx)
                             ' Each entry names, for one right-hand card in order, the left card
                             ' that matches it: "Spazio all'interno del confine" pairs with left
                             ' card 2, "Spazio al di fuori del confine" with 3 and "Linea chiusa"
