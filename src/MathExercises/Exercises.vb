@@ -182,7 +182,7 @@ Module int40
                                 Dim cod0 As Object = prep_testo.spieg_ass_vert_l2_12
                                 prep_cons.p_cons8(testo0, 110, 16, 10, 1, True, cod0, 3)
 
-                                Dim x1 As Object = 10, x2 As Object = 200, x3 As Object = 220, x4 As Object = 100, y1 As Object = 45, y3 As Object = 350, y4 As Object = 70, fw As Object = 24
+                                Dim x As Object = 10, y As Object = 200, larg1 As Object = 220, larg2 As Object = 100, alt As Object = 45, dist_or As Object = 350, dist_vert As Object = 70, car As Object = 24
                                 ' Positions in ss and vs are what the numbers passed to att_ass_l2
                                 ' refer to, so neither list can be reordered on its own.
                                 Dim ss As Object = {"ettometro =", "decametro =", "metro =", "decimetro =", "centimetro ="}
@@ -190,7 +190,7 @@ Module int40
                                 Dim co1 As Object = {Color.Yellow}
                                 Dim co2 As Object = {Color.Magenta}
 
-                                prep_ass.p_ass_vert_l2_12(x1, x2, x3, x4, y1, y3, y4, fw, ss, vs, co1, co2)
+                                prep_ass.p_ass_vert_l2_12(x, y, larg1, larg2, alt, dist_or, dist_vert, car, ss, vs, co1, co2)
 
                                 ' For each symbol in vs, this gives the 1-based position of its
                                 ' unit in ss. For example, "dm" (vs 1) maps to "decimetro =" (ss
