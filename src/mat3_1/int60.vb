@@ -9,8 +9,8 @@ Module int60
                             Case "inizio"
                                 scarica_es()
                                 Dim scrivi = "Metti in ordine queste unità di misura dalla più piccola alla più grande."
-                                Dim point As Object = spieg_ass_vert_l2_12
-                                Call p_cons8(scrivi, 90, 18, 10, 1, True, point, 2)
+                                Dim spieg As Object = spieg_ass_vert_l2_12
+                                Call p_cons8(scrivi, 90, 18, 10, 1, True, spieg, 2)
                                 Dim Clin = Color.Magenta
                                 Dim Cgen = Color.GreenYellow
                                 Dim Ccub = Color.Green
@@ -41,8 +41,8 @@ Module int60
                             Case "inizio"
                                 scarica_es()
                                 Dim scrivi = "Metti in ordine questi simboli delle unità di misura dal più piccolo al più grande."
-                                Dim point As Object = spieg_ass_vert_l2_12
-                                Call p_cons8(scrivi, 90, 18, 10, 1, True, point, 2)
+                                Dim spieg As Object = spieg_ass_vert_l2_12
+                                Call p_cons8(scrivi, 90, 18, 10, 1, True, spieg, 2)
                                 Dim Clin = Color.Magenta
                                 Dim Cgen = Color.GreenYellow
                                 Dim Ccub = Color.Green
@@ -68,8 +68,8 @@ Module int60
                             Case "inizio"
                                 scarica_es()
                                 Dim scrivi = "Qual è la lunghezza di queste cose? Associa ad ognuna di esse la misura che più si adatta."
-                                Dim point As Object = spieg_ass_vert_l2_12
-                                Call p_cons8(scrivi, 90, 18, 10, 1, True, point, 2)
+                                Dim spieg As Object = spieg_ass_vert_l2_12
+                                Call p_cons8(scrivi, 90, 18, 10, 1, True, spieg, 2)
                                 Dim Clin = Color.Magenta
                                 Dim Cgen = Color.GreenYellow
                                 Dim Ccub = Color.Green
@@ -95,14 +95,14 @@ Module int60
                             Case "inizio"
                                 Dim scrivi = "Su ognuna di queste righe ci sono 3 misure di lunghezza. Indica per ogni riga la maggiore delle 3 misure."
                                 Call p_cons8(scrivi, 110, 18, 10, 7, True, "", 2)
-                                Dim ris = {100}
-                                Dim x = {40}
+                                Dim larg = {100}
+                                Dim alt = {40}
                                 Dim posx = calc_posx(70, 120, 6, 3)
                                 Dim posy = calc_posy(150, 70, 6, 3)
                                 ' Eighteen labels are read as six rows of three, matching the 6 by
                                 ' 3 grid of positions above.
                                 Dim scritte = {"9 mm", "5 mm", "1 cm", "8 mm", "12 mm", "1 cm", "2 cm", "8 mm", "17 mm", "7 hm", "8 hm", "1 km", "9 hm", "12 hm", "1 km", "1 km", "2000 m", "8000 m"}
-                                Call p_c_6(x, ris, posx, posy, 18, scritte)
+                                Call p_c_6(alt, larg, posx, posy, 18, scritte)
                                 ' 1-based positions in scritte of the largest measure in each row
                                 ' of three: row 1 gives 3 (1 cm), row 5 gives 14 (12 hm beats 1
                                 ' km), row 6 gives 18 (8000 m).
