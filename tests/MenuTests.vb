@@ -72,10 +72,14 @@ Public Class MenuTests
         Try
             Dim w = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name ^rtb$") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Assert.True(w.WaitForExit(30000))
-            Thread.Sleep(2000)
             Dim sx = Screen.PrimaryScreen.Bounds.Width / 800, sy = Screen.PrimaryScreen.Bounds.Height / 600
-            Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", CInt(749 * sx), CInt(585 * sy))).WaitForExit()
-            Assert.True(p.WaitForExit(10000))
+            ' The window is maximized and laid out a while after it shows, on a slow machine
+            ' seconds later: Chiudi is clicked until the program ends.
+            For i = 1 To 15
+                Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", CInt(749 * sx), CInt(585 * sy))).WaitForExit()
+                If p.WaitForExit(2000) Then Exit For
+            Next
+            Assert.True(p.HasExited)
             Assert.Equal(0, p.ExitCode)
         Finally
             If Not p.HasExited Then p.Kill()
