@@ -209,6 +209,8 @@ Public Class LezioniCTests
                 ' Exercises 4 to 6 repeat these inputs: both cards with the hint (-5, free on the last).
                 For e = 4 To 6
                     Assert.Equal(e, esercx)
+                    ' Each table's instruction gives its own rule.
+                    Assert.StartsWith({"Ricordando che un decametro è uguale a 10 m", "Ricordando che un ettometro è uguale a 100 m", "Ricordando che un hm è uguale a 10 dam"}(e - 4), fm.porta_cons.Text)
                     Evento(fm.esatto, "OnClick", EventArgs.Empty)
                     Evento(fm.esatto, "OnClick", EventArgs.Empty)
                 Next

@@ -154,7 +154,7 @@ Module int40
                         'qui le risposte correte 
 
                         'qui le risposte X metterle verde 
-                        att_risp.att_risposte_c({1, 2, 1}, False)
+                        att_risp.att_risposte_c({1, 4, 5, 8, 9, 12, 13}, True)
                     Case Else
                 End Select
             Case Else
@@ -206,7 +206,7 @@ Module int40
                         'qui le risposte correte 
 
                         'qui le risposte X metterle verde 
-                        attiva.att_ass_l2({2, 5, 3, 4, 6, 1})
+                        attiva.att_ass_l2({4, 1, 3, 5, 2})
                     Case Else
                 End Select
             Case Else
@@ -304,7 +304,7 @@ Module int40
                         'qui le risposte correte 
 
                         'qui le risposte X metterle verde 
-                        att_risp.att_risposte_c({1, 4, 5, 8, 9, 12, 13}, True)
+                        att_risp.att_risposte_c({1}, True)
                     Case Else
                 End Select
             Case Else
@@ -330,7 +330,7 @@ Module int40
 
                                 '-------------------------------------------------scrittura -----------
 
-                                Dim testo0 As Object = "Ricordando che un decametro è uguale a 10 m completa le seguenti equivalenze. (La prima è già risolta.)"
+                                Dim testo0 As Object = "Ricordando che un ettometro è uguale a 100 m completa le seguenti equivalenze. (La prima è già risolta.)"
                                 Dim cod0 As Object = prep_testo.spieg_scrivi_tab_mezzo_t_6
                                 prep_cons.p_cons8(testo0, 110, 18, 10, 1, True, cod0, 1)
 
@@ -500,7 +500,7 @@ Module int40
 
                         'qui le risposte X metterle verde 
 
-                        att_risp.att_risposte_c({1, 4, 5, 8, 9, 12, 13}, True)
+                        att_risp.att_risposte_c({1}, True)
                     Case Else
                 End Select
             Case Else
