@@ -204,7 +204,7 @@ Module att_risp
     End Sub
     Sub att_risposte_im(quali, g, scroll, evid)
         'att_risposte
-        Static arr0, d1, arr_t, n, arr2, arr3, b
+        Static arr0, d1, arr_t, n, arr2, arr3, b, presi
 
         Select Case sotto_es
 
@@ -220,6 +220,7 @@ Module att_risp
                 '--------------------------------
                 arr_t = pt
                 n = 0
+                presi = New HashSet(Of Integer)
                 For a = 0 To UBound(arr2)
 
                     arr_t(arr2(a)).tag = "int"
@@ -260,15 +261,15 @@ Module att_risp
                                 esatto()
                                 evid_im(che_id, Color.GreenYellow)
 
-                                n += 1
+                                If presi.Add(che_id) Then n += 1
                             End If
                             If mem_ges <> True Then
                                 errore()
 
                                 evid_im(che_id, Color.Red)
                             End If
-                            ' As in att_risposte_c, n counts every correct click and is compared
-                            ' with the number of ids in arr0.
+                            ' As in att_risposte_c, n counts the right pictures, each once however
+                            ' often it is clicked, and is compared with the number of ids in arr0.
                             If n = UBound(arr0) + 1 Then
                                 'qui lancio l'istruzione scroll
                                 prep.p_inizio(3, d1)
